@@ -1,0 +1,6 @@
+''' <summary>
+''' Code side of the empty, maximized print-preview window.
+''' </summary>
+Public Class frmPreview
+
+End Class
