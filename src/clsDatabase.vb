@@ -21,6 +21,7 @@ Public Class clsDatabase
     Dim PathDrive As String = Replace(Path.GetPathRoot(System.Windows.Forms.Application.ExecutablePath), "\", "")
 
     Function Connect() As Boolean
+        If Reader IsNot Nothing AndAlso Not Reader.IsClosed Then Reader.Close()
         Dim str As String = "SERVER=" & Server & ";USER ID=" & UserID & ";PASSWORD=" & Password & ";PORT=" & Port & ";Allow User Variables=True"
         If ConnectionString = str Then
             If Connection.State = ConnectionState.Closed Then
@@ -229,7 +230,7 @@ Public Class clsDatabase
         End If
     End Function
 
-    Private Function ExecuteReaderWithValues(ByVal CommandText As String, ByVal ParamArray Values() As String) As MySqlDataReader
+    Public Function ExecuteReaderWithValues(ByVal CommandText As String, ByVal ParamArray Values() As String) As MySqlDataReader
         Connect()
         If Connection.State = ConnectionState.Closed Then Return Nothing
         Dim Command As New MySqlCommand("use " & Database & ";" & CommandText & ";", Connection)

@@ -84,7 +84,7 @@ Public Class frmBayarJual
                     If e.KeyChar = Chr(Keys.Back) Then
                         ' On empty text the length passed to Left is -1, which throws; the empty
                         ' Catch below swallows it.
-                        tBayar.Text = Left(tBayar.Text, Len(tBayar.Text) - 1)
+                        tBayar.Text = Microsoft.VisualBasic.Left(tBayar.Text, Len(tBayar.Text) - 1)
                     ElseIf Not (e.KeyChar = Chr(Keys.Enter) Or e.KeyChar = Chr(Keys.Tab)) Then
                         If tBayar.SelectionLength = 0 Then
                             tBayar.AppendText(e.KeyChar)
@@ -101,7 +101,7 @@ Public Class frmBayarJual
             If Asc(e.KeyChar) = 1 Then
                 If Not tBayar.Focused Then
                     tBayar.Focus()
-                    tBayar.Text = Left(tBayar.Text, Len(tBayar.Text) - 1)
+                    tBayar.Text = Microsoft.VisualBasic.Left(tBayar.Text, Len(tBayar.Text) - 1)
                     tBayar.SelectAll()
                     e.Handled = True
                 End If

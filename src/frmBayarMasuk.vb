@@ -63,7 +63,7 @@ Public Class frmBayarMasuk
                     If e.KeyChar = Chr(8) Then
                         ' On empty text this is Left with -1, which throws, and the Catch below
                         ' swallows it.
-                        tBayar.Text = Left(tBayar.Text, Len(tBayar.Text) - 1) 'command hapus
+                        tBayar.Text = Microsoft.VisualBasic.Left(tBayar.Text, Len(tBayar.Text) - 1) 'command hapus
                     ElseIf e.KeyChar <> Chr(13) And e.KeyChar <> Chr(9) Then
                         If tBayar.SelectionLength = 0 Then 'command tambah karakter
                             tBayar.AppendText(e.KeyChar) 'penambahah karakter
@@ -84,7 +84,7 @@ Public Class frmBayarMasuk
                 If tBayar.Focused = False Then
                     tBayar.Focus()
 
-                    tBayar.Text = Left(tBayar.Text, Len(tBayar.Text) - 1) 'hilangkan karakter terakhirnya
+                    tBayar.Text = Microsoft.VisualBasic.Left(tBayar.Text, Len(tBayar.Text) - 1) 'hilangkan karakter terakhirnya
                     tBayar.SelectAll() 'lakukan select all'
                     e.Handled = True 'hilangkan beep 'command control + A  - ctrl + A
                 End If

@@ -46,6 +46,7 @@ Public Class frmInputPassword
                             HapusDB()
                             frmLogin.RefreshDB()
                         Case "pilih"
+                            frmLogin.PilihDB()
                     End Select
                     Me.Close()
                 Else

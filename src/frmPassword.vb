@@ -58,7 +58,7 @@ Public Class frmPassword
                     .Items("password", TulisKode2(tpassbaru.Text), False)
                     .Execute(.Update("tbadmin"), False, True, True)
                     ' Keeps the in-memory login in step with the database.
-                    Log.Password = tpassbaru.Text
+                    Log.Password = TulisKode2(tpassbaru.Text)
                     MsgBox("Password berhasil diganti", MsgBoxStyle.Information, "Ganti Password")
                     tpass2.Clear()
                     tpassbaru.Clear()

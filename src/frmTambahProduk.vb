@@ -289,7 +289,7 @@ Public Class frmTambahProduk
                 ' per unit. For stock 3 that is three rows; for zero or negative stock the loop
                 ' does not run.
                 str += "delete from tbsnproduk where id_produk='" & newid & "';"
-                For i = 1 To tStok.Value Step 1
+                For i As Integer = 1 To tStok.Value Step 1
                     .Add()
                     .Items("sn", "-", False)
                     .Items("id_produk", newid, False)
