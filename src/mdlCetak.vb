@@ -105,16 +105,16 @@ Module mdlCetak
         End With
     End Function
     ''' <summary>
-    ''' Reads the stock-in document from tbmasuk/tbdetailmasuk with serials from tbsnkeluar, and
-    ''' lays it out with the sales invoice class under the title "Stok Masuk".
+    ''' Reads the stock-out document from tbkeluar/tbdetailkeluar with serials from tbsnkeluar, and
+    ''' lays it out with the sales invoice class under the title "Stok Keluar".
     ''' </summary>
     Public Function CetakFakturKeluar(ByVal Faktur As String, Optional ByVal Preview As Boolean = False, Optional ByVal Printer As String = "", Optional ByVal Test As Boolean = False) As clsPreview
         If Printer = "" Then Printer = Setting.PrinterStruk.CurrentPreset
         Dim lapor As New clsFakturJual
         With lapor
-            .Table = db.GetDatatable("select * from tbmasuk,tbdetailmasuk where  tbmasuk.faktur=tbdetailmasuk.faktur and tbdetailmasuk.faktur='" & MySqlHelper.EscapeString(If(Faktur, "")) & "'")
+            .Table = db.GetDatatable("select * from tbkeluar,tbdetailkeluar where  tbkeluar.faktur=tbdetailkeluar.faktur and tbdetailkeluar.faktur='" & MySqlHelper.EscapeString(If(Faktur, "")) & "'")
             .TableSN = db.GetDatatable("select * from tbsnkeluar where faktur='" & MySqlHelper.EscapeString(If(Faktur, "")) & "' and sn<>'-'")
-            .Judul = "Stok Masuk"
+            .Judul = "Stok Keluar"
             .PrintController = New Printing.StandardPrintController
             .Printer = Setting.PrinterStruk(Printer)
             If Preview = False Then
@@ -145,7 +145,7 @@ Module mdlCetak
     End Function
 
     ''' <summary>
-    ''' Uses the same tbmasuk/tbdetailmasuk query as CetakFakturKeluar, but with the purchase
+    ''' Reads tbmasuk/tbdetailmasuk as CetakFakturKeluar reads its own tables, but with the purchase
     ''' layout, the title "Pembelian" and no serial-number table.
     ''' </summary>
     Public Function CetakFakturMasuk(ByVal Faktur As String, Optional ByVal Preview As Boolean = False, Optional ByVal Printer As String = "") As clsPreview
