@@ -758,14 +758,15 @@ Public Class clsSetting
                     ' kanan, atas and bawah columns.
                     sMargins = New Drawing.Printing.Margins(.Reader("kiri"), .Reader("kanan"), .Reader("atas"), .Reader("bawah"))
                     sUkuran = New Drawing.Size(.Reader("lebar"), .Reader("tinggi"))
-                    ' The flag columns become True only when the stored value equals 1. IIf
-                    ' evaluates both branches before choosing.
-                    sLogo = IIf(.Reader("logo") = 1, True, False)
+                    ' The setters store a flag as 'True'/'False'; CBool reads that text as well as
+                    ' a number (1 or -1 is True, 0 False).
+                    sLogo = CBool(.Reader("logo"))
                     sMode = .Reader("mode")
-                    sShowHarga = IIf(.Reader("harga") = 1, True, False)
-                    sShowNamaProduk = IIf(.Reader("produk") = 1, True, False)
-                    sShowNamaToko = IIf(.Reader("toko") = 1, True, False)
-                    sShowKode = IIf(.Reader("kode") = 1, True, False)
+                    sShowHarga = CBool(.Reader("harga"))
+                    sShowNamaProduk = CBool(.Reader("produk"))
+                    sShowNamaToko = CBool(.Reader("toko"))
+                    sShowKode = CBool(.Reader("kode"))
+                    sFooter = .Reader("footer").ToString
                     ' NULL columns get defaults: an empty NamaToko and a BarcodeSize of 20.
                     sNamaToko = IIf(.Reader("NamaToko") Is DBNull.Value, "", .Reader("NamaToko"))
                     sBarcodeSize = IIf(.Reader("BarcodeSize") Is DBNull.Value, 20, .Reader("BarcodeSize"))
