@@ -240,8 +240,8 @@ Public Class frmTambahBeli
             .Columns("nama_produk").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
             ' Columns must exist before they are styled, so DataSource is bound first.
             .Columns("nama_produk").Width = Me.Width / 2
-            .Columns("NO").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
-            .Columns("NO").Width = 50
+            .Columns("no").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+            .Columns("no").Width = 50
             .Columns("id_produk").Visible = False
             .Columns("modal").Visible = False
         End With

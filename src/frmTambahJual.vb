@@ -527,8 +527,8 @@ nextproses:
             .ColumnHeadersDefaultCellStyle.Font = New Font(.DefaultCellStyle.Font.FontFamily, 14)
             .Columns("nama_produk").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
             .Columns("nama_produk").Width = Me.Width / 2.5
-            .Columns("NO").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
-            .Columns("NO").Width = 50
+            .Columns("no").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+            .Columns("no").Width = 50
             .Columns("id_produk").Visible = False
             .Columns("modal").Visible = False
             .Columns("level").Visible = False

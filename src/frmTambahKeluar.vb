@@ -353,8 +353,8 @@ selesai:
             .Columns("nama_produk").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
             .Columns("nama_produk").Width = Me.Width / 2
 
-            .Columns("NO").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
-            .Columns("NO").Width = 50
+            .Columns("no").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+            .Columns("no").Width = 50
             ' modal (cost) is hidden from staff but carried into Simpan for harga_pokok and the
             ' laba calculation.
             .Columns("id_produk").Visible = False

@@ -229,8 +229,8 @@ Public Class frmTambahMasuk
             .Columns("nama_produk").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
             ' Column lookup by name is not case-sensitive, so NO below finds the no column.
             .Columns("nama_produk").Width = Me.Width / 2
-            .Columns("NO").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
-            .Columns("NO").Width = 50
+            .Columns("no").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
+            .Columns("no").Width = 50
             .Columns("id_produk").Visible = False
             .Columns("modal").Visible = False
         End With
