@@ -109,6 +109,7 @@ Module mdlLisensi
                 .Execute(String.Format("update tblisensi set tanggal_instal='{0}' ,masa_aktif='{1}',serihd='{2}';",
               TulisKode(Format(Today(), "dd/MM/yyyy")), MasaAktif, TulisKode(GetDriveSerialNumber())), True, True, True)
                 Lisensi.TanggalInstal = Format(Today(), "dd/MM/yyyy")
+                Lisensi.MasaAktif = MasaAktif
             End If
 
             ' Only a stored "ACTIVE" becomes "AKTIF", the value the timer checks; anything else,
