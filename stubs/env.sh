@@ -5,10 +5,10 @@
 # DISPLAY defaults to :99 (or $KASIR_DISPLAY; stubs/start then starts Xvfb there). Sourcing twice is safe.
 KASIR_STUBS=$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)
 KASIR_ROOT=$(dirname "$KASIR_STUBS")
-case "${HOMEDRIVE:-}" in /*) ;; *) HOMEDRIVE=$HOME/.kasir ;; esac
+case "${HOMEDRIVE:-}" in /*) ;; *) HOMEDRIVE=${HOME:-/root}/.kasir ;; esac
 export KASIR_STUBS KASIR_ROOT HOMEDRIVE
 export SystemDrive=$HOMEDRIVE SystemRoot=$HOMEDRIVE/Windows windir=$HOMEDRIVE/Windows
-export USERNAME=${USERNAME:-${USER:-$(id -un)}} COMPUTERNAME=${COMPUTERNAME:-$(hostname)}
+export USERNAME=${USERNAME:-${USER:-$(id -un)}} COMPUTERNAME=${COMPUTERNAME:-$(uname -n)}
 export HOMEPATH=/Users/$USERNAME USERPROFILE=$HOMEDRIVE/Users/$USERNAME PUBLIC=$HOMEDRIVE/Users/Public
 export APPDATA=$USERPROFILE/AppData/Roaming LOCALAPPDATA=$USERPROFILE/AppData/Local
 export TEMP=$USERPROFILE/AppData/Local/Temp TMP=$USERPROFILE/AppData/Local/Temp
