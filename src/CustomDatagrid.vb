@@ -151,7 +151,7 @@ Public Class CustomDatagrid
                     AllColumnWidth += .Columns(i).Width
                 End If
             Next
-            If .Width > AllColumnWidth Then
+            If .Width >= AllColumnWidth Then
                 .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
             Else
                 If Me.HorizontalScrollBar.Visible = False Then
