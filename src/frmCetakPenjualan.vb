@@ -1,10 +1,17 @@
+''' <summary>
+''' The preview dialog of the sales report; frmCetakPembelian, frmCetakMasuk and frmCetakKeluar are
+''' this dialog drawing their own report.
+''' </summary>
 Public Class frmCetakPenjualan
     Private WithEvents Preview As clsPreview
+    Protected Overridable Function Laporan() As clsPreview
+        Return CetakLaporJual(Tgl1.Value, Tgl2.Value, cMode.Text, cFilter.Text, "", True)
+    End Function
     Sub Tampil()
         ' Disposing the old preview first keeps each rebuild from leaving the previous control
         ' alive; the new one is added to pPreview.
         If Not IsNothing(Preview) Then Preview.Dispose()
-        Preview = CetakLaporJual(Tgl1.Value, Tgl2.Value, cMode.Text, cFilter.Text, "", True)
+        Preview = Laporan()
         pPreview.Controls.Add(Preview)
         With Preview
             .Dock = DockStyle.Fill
