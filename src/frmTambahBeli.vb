@@ -57,7 +57,8 @@ Public Class frmTambahBeli
             .Columns("id_produk").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
             ' A zero width keeps id_produk out of sight while leaving it in the row, where Pilih
             ' reads it as Cells(0).
-            .Columns("id_produk").Width = 0
+            ' .NET raises a width of 0 to MinimumWidth; Mono throws on it, so MinimumWidth is given.
+            .Columns("id_produk").Width = .Columns("id_produk").MinimumWidth
             tCari.Text = ""
             ' Setting an already empty tCari to "" raises no TextChanged, so the filter is applied
             ' explicitly here.

@@ -65,7 +65,8 @@ Public Class frmTambahJual
             .Columns("id_produk").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
             ' Pilih reads the product id through Cells(0), so id_produk must stay the first column
             ' of the query.
-            .Columns("id_produk").Width = 0
+            ' .NET raises a width of 0 to MinimumWidth; Mono throws on it, so MinimumWidth is given.
+            .Columns("id_produk").Width = .Columns("id_produk").MinimumWidth
 
             tCari.Text = ""
 

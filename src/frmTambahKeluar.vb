@@ -56,7 +56,8 @@ Public Class frmTambahKeluar
             .Columns("id_produk").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
             ' Zero width hides id_produk from view while keeping it as Cells(0), which Pilih reads
             ' as the product id.
-            .Columns("id_produk").Width = 0
+            ' .NET raises a width of 0 to MinimumWidth; Mono throws on it, so MinimumWidth is given.
+            .Columns("id_produk").Width = .Columns("id_produk").MinimumWidth
             ' Clearing the text raises TextChanged, which already runs FilterData. The explicit
             ' call below covers the case where the text was already empty and no event fires.
             tCari.Text = ""

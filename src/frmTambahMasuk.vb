@@ -45,7 +45,8 @@ Public Class frmTambahMasuk
             .Columns("id_produk").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
             ' A width of 0 with AutoSizeMode None keeps id_produk in the grid for lookups while
             ' leaving it out of sight; Pilih still reads it as Cells(0).
-            .Columns("id_produk").Width = 0
+            ' .NET raises a width of 0 to MinimumWidth; Mono throws on it, so MinimumWidth is given.
+            .Columns("id_produk").Width = .Columns("id_produk").MinimumWidth
             tCari.Text = ""
             ' Called directly as well, because setting Text to an already empty string raises no
             ' TextChanged and the grid would keep its previous filter.
