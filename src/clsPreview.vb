@@ -76,6 +76,9 @@ Public Class clsPreview
         tPrintDialog.PrinterSettings = Pv.Document.PrinterSettings
         tPrintDialog.Document = Pv.Document
         If tPrintDialog.ShowDialog = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        ' Mono's preview leaves its own preview controller on the document; printing through it
+        ' would only redraw the preview, so the pages go to the printer through a standard one.
+        tPrintDialog.Document.PrintController = New StandardPrintController
         tPrintDialog.Document.Print()
     End Sub
 
