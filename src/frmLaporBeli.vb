@@ -269,6 +269,7 @@ Public Class frmLaporBeli
             End If
 
             dgv.Filter(pencarian)
+            hitung()
         Catch ex As Exception
 
         End Try

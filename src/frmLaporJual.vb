@@ -339,6 +339,7 @@ Public Class frmLaporJual
 
         End If
         dgv.Filter(f)
+        hitung()
 
     End Sub
     Private Sub TCari_TextChanged(sender As System.Object, e As System.EventArgs) Handles tCari.TextChanged

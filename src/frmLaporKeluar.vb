@@ -388,6 +388,7 @@ Public Class frmLaporKeluar
             sql = "(nama_produk like '%" & tCari.Text & "%' or kode_produk like '%" & tCari.Text & "%' or sn like '%" & tCari.Text & "%') and operator " & operater
         End If
         dgv.Filter(sql)
+        hitung()
 
     End Sub
 

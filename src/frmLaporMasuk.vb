@@ -237,6 +237,7 @@ Public Class frmLaporMasuk
             ' Any error while building or applying the filter is swallowed, and the grid keeps its
             ' previous filter.
             Me.dgv.Filter(filter)
+            hitung()
         Catch ex As Exception
 
         End Try
