@@ -726,7 +726,9 @@ pAwal:
 pLanjut:
             ' If a row breaks the page, xFilter already equals this label, so the next page
             ' continues the same group without a new heading.
-            If p.IH + p.Y < Y + GetHeightString(r("nama_produk"), fnDetail, ColNo + 20, True, ColDes) Then
+            ' The last row needs room for its group's subtotal too: drawn and counted here, it must
+            ' not be drawn and counted again on the next page.
+            If p.IH + p.Y < Y + GetHeightString(r("nama_produk"), fnDetail, ColNo + 20, True, ColDes) + IIf(i = Table.Rows.Count - 1, 2 + GetHeightString(Filter, fnHeader2) * IIf(Leveling.LevelIndex = 0, 4, 2), 0) Then
                 e.HasMorePages = True
                 iKonten = i : Y = p.Y
                 Page += 1

@@ -678,7 +678,9 @@ x:
                 ' Requires room for the group title and the column heading before a header starts.
                 If p.IH + p.Y < (Y + GetHeightString(Filter, fnHeader) + GetHeightString(Filter, fnHeader2)) Then
                     e.HasMorePages = True
-                    iKonten = i
+                    ' iNum 0 closes the previous group: the next page opens this one without
+                    ' printing that group's subtotal again.
+                    iKonten = i : iNum = 0
                     Y = p.Y
                     Page += 1 : Exit Sub
                 End If
@@ -704,7 +706,9 @@ x:
             End If
             ' Rows are indented 20 beyond the header's number column, and the fit check uses the
             ' same indent and width limit.
-            If p.IH + p.Y < (Y + GetHeightString(r("nama_produk"), fnDetail, ColNo + 20, True, ColDes)) Then
+            ' The last row needs room for its group's subtotal too: drawn and counted here, it must
+            ' not be drawn and counted again on the next page.
+            If p.IH + p.Y < (Y + GetHeightString(r("nama_produk"), fnDetail, ColNo + 20, True, ColDes)) + IIf(i = Table.Rows.Count - 1, 2 + GetHeightString(Filter, fnHeader2) * IIf(Leveling.LevelIndex = 0, 4, 2), 0) Then
                 e.HasMorePages = True
                 iKonten = i
                 Y = p.Y

@@ -639,7 +639,9 @@ Jump_New_Page:
                 ' ends and this row becomes the restart point.
                 If p.IH + p.Y < (Y + GetHeightString(Filter, fnHeader) + GetHeightString(Filter, fnHeader2)) Then
                     e.HasMorePages = True
-                    iKonten = ii
+                    ' iNum 0 closes the previous group: the next page opens this one without
+                    ' printing that group's subtotal again.
+                    iKonten = ii : iNum = 0
                     Y = p.Y
                     Page += 1
                     Exit Sub
@@ -664,7 +666,9 @@ Print_Filter:
             End If
             ' Same row-fit check as the merged layout, but measured at the grouped indent of ColNo
             ' + 20.
-            If p.IH + p.Y < Y + GetHeightString(r("nama_produk"), fnDetail, ColNo + 20, True, ColDes) Then
+            ' The last row needs room for its group's subtotal too: drawn and counted here, it must
+            ' not be drawn and counted again on the next page.
+            If p.IH + p.Y < Y + GetHeightString(r("nama_produk"), fnDetail, ColNo + 20, True, ColDes) + IIf(ii = Table.Rows.Count - 1, 2 + GetHeightString(Filter, fnHeader2) * IIf(Leveling.LevelIndex = 0, 4, 2), 0) Then
                 e.HasMorePages = True
                 iKonten = ii
                 Y = p.Y

@@ -690,7 +690,9 @@ Generate2:
             Y = DrawRight("Qty", fnHeader2, ColQty)
             DrawRight("Modal", fnHeader2, ColHarga)
 Generate1:
-            If p.IH + p.Y < Y + GetHeightString(r("nama_produk"), fnDetail, ColNo + 20, True, ColDes) Then
+            ' The last row needs room for its group's subtotal too: drawn and counted here, it must
+            ' not be drawn and counted again on the next page.
+            If p.IH + p.Y < Y + GetHeightString(r("nama_produk"), fnDetail, ColNo + 20, True, ColDes) + IIf(i = Table.Rows.Count - 1, 2 + GetHeightString(Filter, fnHeader2) * IIf(Leveling.LevelIndex = 0, 4, 2), 0) Then
                 e.HasMorePages = True
                 iKonten = i
                 Y = p.Y
