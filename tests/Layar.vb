@@ -6,7 +6,7 @@ Imports MySql.Data.MySqlClient
 ''' <summary>
 ''' Runs the program's forms on one UI thread, as the program does, and answers what they ask:
 ''' each message box is recorded in Pesan and answered from Jawaban (else its first button), each
-''' file dialog gets the next name of NamaFile.
+''' file dialog gets the next name of NamaFile (a print dialog: the printer's name).
 ''' </summary>
 Friend Module Layar
     Private ReadOnly Antrian As New BlockingCollection(Of Action)
@@ -76,13 +76,14 @@ Friend Module Layar
                 Case "MessageBoxForm"
                     Pesan.Add(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                     Dim tombol = CType(f.GetType.GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button()).Where(Function(b) b IsNot Nothing)
-                    Dim pilih = If(Jawaban.Count > 0, Jawaban.Dequeue, tombol.First.DialogResult)
-                    tombol.First(Function(b) b.DialogResult = pilih).PerformClick()
+                    ' Mono's buttons carry no DialogResult (Yes is None, No is Cancel): found by text.
+                    Dim pilih = If(Jawaban.Count > 0, Jawaban.Dequeue.ToString, tombol.First.Text.Replace("&", ""))
+                    tombol.First(Function(b) b.Text.Replace("&", "") = pilih).PerformClick()
                 Case "DialogForm"
                     If NamaFile.Count = 0 Then Continue For
                     Dim isian = Cari(Of ComboBox)(f).First(Function(c) c.Name = "" OrElse True)
                     isian.Text = NamaFile.Dequeue
-                    Cari(Of Button)(f).First(Function(b) b.Text.Replace("&", "") = "Open" Or b.Text.Replace("&", "") = "Save").PerformClick()
+                    Cari(Of Button)(f).First(Function(b) b.Text.Replace("&", "") = "Open" Or b.Text.Replace("&", "") = "Save" Or b.Text = "OK").PerformClick()
             End Select
         Next
     End Sub
