@@ -64,8 +64,8 @@ Public Class frmTambahJual
 
             .Columns("id_produk").AutoSizeMode = DataGridViewAutoSizeColumnMode.None
             ' Pilih reads the product id through Cells(0), so id_produk must stay the first column
-            ' of the query.
-            .Columns("id_produk").Width = 0
+            ' of the query; it stays at its narrowest (.NET raises 0 to MinimumWidth, Mono throws).
+            .Columns("id_produk").Width = .Columns("id_produk").MinimumWidth
 
             tCari.Text = ""
 
@@ -556,6 +556,10 @@ nextproses:
             .ColumnHeadersDefaultCellStyle.Font = New Font(.DefaultCellStyle.Font.FontFamily, 14)
             .Columns(0).AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
             .Columns(2).Visible = False
+            ' Its window is made now, while hidden: a grid first shown by dgvSN_RowStateChanged
+            ' gets its rows rebuilt by Mono, which keeps the old selected row and then fails on it
+            ' when the form closes.
+            Call .Handle.ToInt64()
 
 
         End With
