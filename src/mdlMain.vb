@@ -190,6 +190,12 @@ Module mdlMain
         ' symbol of the culture in effect at launch.
         SimbolKurs = NumberFormatInfo.CurrentInfo.CurrencySymbol
         Dim ci As New CultureInfo("id-ID")
+        ' Times go to MySQL as Format(..., "HH:mm:ss"), so ':' stays the separator as in Windows'
+        ' id-ID (Mono's id-ID data has '.', and MySQL reads "03.31.26" as 00:00:03); the time
+        ' patterns follow, so dates turned into text (DateValue(tgl.Value)) still read back.
+        ci.DateTimeFormat.TimeSeparator = ":"
+        ci.DateTimeFormat.LongTimePattern = "HH:mm:ss"
+        ci.DateTimeFormat.ShortTimePattern = "HH:mm"
         ' Only the current thread's culture changes; other threads keep their own.
         Thread.CurrentThread.CurrentCulture = ci
     End Sub
