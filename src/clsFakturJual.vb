@@ -195,8 +195,9 @@ Public Class clsFakturJual
             End If
             g.DrawString(arr(xCnt) & " ", fn, Brushes.Black, p.X + iX + X2, Y, sf)
             ' X2 advances by the measured width of the word plus its space, which places the
-            ' next word directly after it.
-            X2 += g.MeasureString(arr(xCnt) & " ", fn).Width
+            ' next word directly after it. The space is measured on purpose: GDI+ leaves trailing
+            ' spaces out, and libgdiplus (Mono) adds no padding either, so words ran together.
+            X2 += g.MeasureString(arr(xCnt) & " ", fn, 0, New StringFormat(StringFormatFlags.MeasureTrailingSpaces)).Width
         Next
         Y += fn.Height
         pos += fn.Height

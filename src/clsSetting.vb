@@ -218,12 +218,14 @@ Public Class clsSetting
         ''' </summary>
         ReadOnly Property NamaToko() As String
             Get
-                Return mdlLisensi.Lisensi.NamaUsaha
+                ' A licence not yet activated holds empty strings, which BacaKode gives back as
+                ' Nothing; the receipts split these texts, so they get "" instead.
+                Return mdlLisensi.Lisensi.NamaUsaha & ""
             End Get
         End Property
         ReadOnly Property Alamat() As String
             Get
-                Return mdlLisensi.Lisensi.AlamatUsaha
+                Return mdlLisensi.Lisensi.AlamatUsaha & ""
             End Get
         End Property
 
