@@ -41,8 +41,8 @@ Public Class frmBayarJual
                 ' path.
                 With frmKreditJual
                     .cCustomer.DataSource = frmTambahJual.cCustomer.DataSource
-                    .cCustomer.Text = frmTambahJual.cCustomer.Text
                     .cCustomer.DisplayMember = frmTambahJual.cCustomer.DisplayMember
+                    .cCustomer.Text = frmTambahJual.cCustomer.Text
                     .tTotal.Text = Me.tTotal.Value
                     .tBayar.Text = Me.tBayar.Value
                 End With
@@ -61,6 +61,9 @@ Public Class frmBayarJual
         frmTambahJual.refreshcustomer()
         frmTambahJual.cCustomer.Text = customer
         frmTambahJual.Simpan(bayar)
+        ' frmKreditJual, still open, keeps this dialog disabled, and Mono does not close a
+        ' disabled form: it goes first.
+        frmKreditJual.Close()
         Me.Close()
     End Sub
 

@@ -127,7 +127,8 @@ selesai:        frmTambahJual.hitung()
 
     Private Sub frmEditPilihJual_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         tJual.ReadOnly = Not Konfig.EditHargaJual
-        cLevel.Enabled = frmTambahJual.cLevel.Enabled
+        ' ShowForm disables frmTambahJual (so its cLevel reads as disabled) before this loads.
+        cLevel.Enabled = frmTambahJual.grosir
     End Sub
 
     Private Sub cLevel_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cLevel.SelectedIndexChanged

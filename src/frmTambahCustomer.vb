@@ -34,9 +34,10 @@ Public Class frmTambahCustomer
     Private Sub frmTambahCustomer_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
             ' Both calls bind by name at run time, so an owner without these members throws; the
-            ' empty Catch lets the form close anyway.
+            ' empty Catch lets the form close anyway. The owners keep ccustomer inside a panel, so Find
+            ' searches all children.
             CallByName(Me.Owner, "refreshcustomer", CallType.Method)
-            Me.Owner.Controls("ccustomer").Text = bSimpan.Tag
+            Me.Owner.Controls.Find("ccustomer", True)(0).Text = bSimpan.Tag
         Catch ex As Exception
 
         End Try
