@@ -187,7 +187,8 @@ Public Class frmPenjualan
     ''' loaded rows are visible.
     ''' </summary>
     Public Sub hitung()
-        bHapus.Enabled = Log.Level = "SUPERADMIN"
+        ' Level names compare as the server does, without case (the seeded level is 'superadmin').
+        bHapus.Enabled = UCase(Log.Level) = "SUPERADMIN"
         ' Under On Error Resume Next a failing statement is skipped and the next one runs. A row
         ' whose total cannot be added to the Integer tot, such as a null total, is therefore left
         ' out instead of stopping the loop.
@@ -272,11 +273,14 @@ Public Class frmPenjualan
             ' Taken before the reloads so that dgv.setBaris can be given it after the grid is
             ' rebound.
             Dim i As Integer = .Index - 1
+            ' Read now: under Mono every message box re-enables this page, whose EnabledChanged
+            ' reloads the grid and leaves this row without its columns.
+            Dim jumlah As String = .Cells("qty").Value
 InputQty:
             ' Offers the remaining quantity as the default. Cancel or an empty answer returns an
             ' empty string and ends the return. Non-numeric input, or input above the remaining
             ' amount, loops back to this prompt through the InputQty label.
-            Dim tqty As String = InputBox("Masukkan Qty/Jumlah yang diretur!" & vbCr & "Jumlah barang : " & .Cells("qty").Value & vbCr & "Sudah diretur : " & hitung.Rows(0)(0) & vbCr & "Bisa diretur : " & qty, "Retur Penjualan " & nm, qty)
+            Dim tqty As String = InputBox("Masukkan Qty/Jumlah yang diretur!" & vbCr & "Jumlah barang : " & jumlah & vbCr & "Sudah diretur : " & hitung.Rows(0)(0) & vbCr & "Bisa diretur : " & qty, "Retur Penjualan " & nm, qty)
             If tqty = "" Then
                 Exit Sub
             End If
@@ -374,6 +378,9 @@ InputQty:
                 If MsgBox("Hapus Transaksi " & .Cells("faktur").Value & " ?", vbQuestion + vbYesNo, "Hapus Penjualan") = vbNo Then
                     Exit Sub
                 End If
+                ' Under Mono the box re-enables this page, whose EnabledChanged reloads the grid onto
+                ' its first row: the sale is selected again for the dgv.CurrentRow reads below.
+                dgv.SetBarisX(.Cells("faktur").Value)
                 Dim js As String = ""
                 Dim j As DataRow, tfak As String, i2 As DataRow
                 For Each j In db.GetDatatable("select * from tbdetailjual where faktur='" & SqlText(.Cells("faktur").Value) & "'").Rows
@@ -530,6 +537,8 @@ InputQty:
             Else
                 dgvSN.Filter("id_produk='" & dgv.CurrentRow.Cells("ID_PRODUK").Value & "' and sn<>'-' AND faktur='" & dgv.CurrentRow.Cells("faktur").Value & "'")
             End If
+            ' Mono raises no RowStateChanged when the filter leaves no row, so the panel is sized here.
+            dgvSN_RowStateChanged(dgvSN, Nothing)
         Catch ex As Exception
 
         End Try
