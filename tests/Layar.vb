@@ -77,7 +77,8 @@ Friend Module Layar
                     Pesan.Add(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                     Dim tombol = CType(f.GetType.GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button()).Where(Function(b) b IsNot Nothing)
                     Dim pilih = If(Jawaban.Count > 0, Jawaban.Dequeue, tombol.First.DialogResult)
-                    tombol.First(Function(b) b.DialogResult = pilih).PerformClick()
+                    ' Mono's Yes/No buttons carry no DialogResult of their own: found by their text.
+                    tombol.First(Function(b) b.DialogResult = pilih OrElse b.Text.Replace("&", "") = pilih.ToString).PerformClick()
                 Case "DialogForm"
                     If NamaFile.Count = 0 Then Continue For
                     Dim isian = Cari(Of ComboBox)(f).First(Function(c) c.Name = "" OrElse True)
