@@ -187,8 +187,7 @@ Public Class frmPenjualan
     ''' loaded rows are visible.
     ''' </summary>
     Public Sub hitung()
-        ' Level names compare as the server does, without case (the seeded level is 'superadmin').
-        bHapus.Enabled = UCase(Log.Level) = "SUPERADMIN"
+        bHapus.Enabled = Log.Level = "SUPERADMIN"
         ' Under On Error Resume Next a failing statement is skipped and the next one runs. A row
         ' whose total cannot be added to the Integer tot, such as a null total, is therefore left
         ' out instead of stopping the loop.

@@ -67,11 +67,11 @@ Module mdlTools
     End Function
 
     ''' <summary>
-    ''' The name of the level at position i when the levels are ordered by level_index.
+    ''' The name of the i-th level counted from the highest (1 is the level of index 0).
     ''' </summary>
     Function GetLevels(ByVal i As Integer) As String
         Dim dt As DataTable = db.GetDatatable("select nama_level from tblevel order by level_index")
-        If i < dt.Rows.Count Then Return dt.Rows(i)("nama_level")
+        If i >= 1 And i <= dt.Rows.Count Then Return dt.Rows(i - 1)("nama_level")
         Return ""
     End Function
 

@@ -37,7 +37,7 @@ Public Class ReportTests
                   Forms.frmMain.mnPengaturan.PerformClick()
                   Forms.frmPengaturan.mnAkun.PerformClick()
                   With Forms.frmAdmin
-                      .tUser.Text = "t7kasir" : .tpass.Text = "t7pass" : .tpass2.Text = "t7pass" : .clevel.Text = "admin"
+                      .tUser.Text = "t7kasir" : .tpass.Text = "t7pass" : .tpass2.Text = "t7pass" : .clevel.Text = "ADMIN"
                       .bSimpan.PerformClick()
                   End With
                   Jual(Hari1, 0, "2*T7KBL", "T7CHG")

@@ -21,7 +21,7 @@ Public Class StartTests
         Assert.Equal(2, Pesan.Count)
         Assert.True(Masuk())
         Jalan(Sub()
-                  Assert.Equal("superadmin", Log.Level)
+                  Assert.Equal("SUPERADMIN", Log.Level)
                   Assert.Equal(TulisKode2("admin"), Log.Password)
                   Assert.True(Leveling.Status("menu_master"))
                   Assert.Equal(0, Leveling.LevelIndex)
