@@ -190,6 +190,7 @@ Module mdlMain
         ' symbol of the culture in effect at launch.
         SimbolKurs = NumberFormatInfo.CurrentInfo.CurrencySymbol
         Dim ci As New CultureInfo("id-ID")
+        ci.DateTimeFormat.TimeSeparator = ":"
         ' Only the current thread's culture changes; other threads keep their own.
         Thread.CurrentThread.CurrentCulture = ci
     End Sub
