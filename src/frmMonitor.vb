@@ -14,7 +14,7 @@ Public Class frmMonitor
         Dim group = Replace(cGroup.Text, " ", "_")
         dgv.DataSource = db.GetDatatable("select " & group & ",CAST(count(stok) AS DOUBLE) as Item,CAST(sum(stok) AS DOUBLE) as jumlah,CAST(sum(harga_pokok * stok) AS DOUBLE) as modal from tbproduk  where  status='aktif' group by " & group)
         Dim dt As DataTable = dgv.DataSource
-        lTotal.Text = "Total Modal : " & NoRp(Convert.ToInt32(dt.Compute("SUM(modal)", String.Empty)))
+        lTotal.Text = "Total Modal : " & NoRp(Convert.ToInt64(dt.Compute("SUM(modal)", String.Empty)))
     End Sub
 
     Private Sub cGroup_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cGroup.SelectedIndexChanged
