@@ -464,7 +464,7 @@ Public Class frmEditProduk
                     tSN.Focus()
                     Return
                 End If
-                DGVSN.Rows.Remove(DGVSN.CurrentRow)
+                DGVSN.CurrentRow.DataBoundItem.Delete()
                 tStok.Text -= 1
                 HITUNG()
 

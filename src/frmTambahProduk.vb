@@ -434,7 +434,7 @@ Public Class frmTambahProduk
             If e.KeyCode = Keys.Delete Then
                 ' Removes the selected serial and lowers tStok by one to keep it equal to the
                 ' serial count.
-                DGVSN.Rows.Remove(DGVSN.CurrentRow)
+                DGVSN.CurrentRow.DataBoundItem.Delete()
                 tStok.Text -= 1
                 HITUNG()
             End If
