@@ -31,6 +31,9 @@ Friend Module Layar
                 Utas = New Thread(AddressOf Putar) With {.IsBackground = True}
                 Utas.SetApartmentState(ApartmentState.STA)
                 Utas.Start()
+                ' At the end the UI thread leaves its loop, before the runtime would abort it.
+                AddHandler AppDomain.CurrentDomain.DomainUnload, AddressOf Berhenti
+                AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf Berhenti
             End If
         End SyncLock
         Dim selesai As New ManualResetEventSlim
@@ -67,7 +70,12 @@ Friend Module Layar
         Do
             Dim kerja As Action = Nothing
             If Antrian.TryTake(kerja, 10) Then kerja() Else Application.DoEvents()
-        Loop
+        Loop Until Antrian.IsAddingCompleted
+    End Sub
+
+    Private Sub Berhenti(ByVal sender As Object, ByVal e As EventArgs)
+        Antrian.CompleteAdding()
+        Utas.Join(10000)
     End Sub
 
     Private Sub Jawab(ByVal sender As Object, ByVal e As EventArgs)
@@ -77,10 +85,10 @@ Friend Module Layar
                     Pesan.Add(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                     Dim tombol = CType(f.GetType.GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button()).Where(Function(b) b IsNot Nothing)
                     Dim pilih = If(Jawaban.Count > 0, Jawaban.Dequeue, tombol.First.DialogResult)
-                    tombol.First(Function(b) b.DialogResult = pilih).PerformClick()
+                    tombol.First(Function(b) b.DialogResult = pilih OrElse b.Text = pilih.ToString).PerformClick()
                 Case "DialogForm"
                     If NamaFile.Count = 0 Then Continue For
-                    Dim isian = Cari(Of ComboBox)(f).First(Function(c) c.Name = "" OrElse True)
+                    Dim isian = Cari(Of ComboBox)(f).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                     isian.Text = NamaFile.Dequeue
                     Cari(Of Button)(f).First(Function(b) b.Text.Replace("&", "") = "Open" Or b.Text.Replace("&", "") = "Save").PerformClick()
             End Select
