@@ -31,6 +31,9 @@ Friend Module Layar
                 Utas = New Thread(AddressOf Putar) With {.IsBackground = True}
                 Utas.SetApartmentState(ApartmentState.STA)
                 Utas.Start()
+                ' At the end the UI thread leaves its loop, before the runtime would abort it.
+                AddHandler AppDomain.CurrentDomain.DomainUnload, AddressOf Berhenti
+                AddHandler AppDomain.CurrentDomain.ProcessExit, AddressOf Berhenti
             End If
         End SyncLock
         Dim selesai As New ManualResetEventSlim
@@ -67,7 +70,12 @@ Friend Module Layar
         Do
             Dim kerja As Action = Nothing
             If Antrian.TryTake(kerja, 10) Then kerja() Else Application.DoEvents()
-        Loop
+        Loop Until Antrian.IsAddingCompleted
+    End Sub
+
+    Private Sub Berhenti(ByVal sender As Object, ByVal e As EventArgs)
+        Antrian.CompleteAdding()
+        Utas.Join(10000)
     End Sub
 
     Private Sub Jawab(ByVal sender As Object, ByVal e As EventArgs)
@@ -81,7 +89,7 @@ Friend Module Layar
                     tombol.First(Function(b) b.Text.Replace("&", "") = pilih).PerformClick()
                 Case "DialogForm"
                     If NamaFile.Count = 0 Then Continue For
-                    Dim isian = Cari(Of ComboBox)(f).First(Function(c) c.Name = "" OrElse True)
+                    Dim isian = Cari(Of ComboBox)(f).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                     isian.Text = NamaFile.Dequeue
                     Cari(Of Button)(f).First(Function(b) b.Text.Replace("&", "") = "Open" Or b.Text.Replace("&", "") = "Save" Or b.Text = "OK").PerformClick()
             End Select
