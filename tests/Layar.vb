@@ -89,7 +89,8 @@ Friend Module Layar
                     tombol.First(Function(b) b.Text.Replace("&", "") = pilih).PerformClick()
                 Case "DialogForm"
                     If NamaFile.Count = 0 Then Continue For
-                    Dim isian = Cari(Of ComboBox)(f).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                    ' A file dialog's name box is the editable one; a print dialog has only its printer list.
+                    Dim isian = Cari(Of ComboBox)(f).OrderBy(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDown).First
                     isian.Text = NamaFile.Dequeue
                     Cari(Of Button)(f).First(Function(b) b.Text.Replace("&", "") = "Open" Or b.Text.Replace("&", "") = "Save" Or b.Text = "OK").PerformClick()
             End Select

@@ -99,7 +99,7 @@ Public Class MasterTests
         Assert.Equal(3, CInt(mutasi.Rows(0)("stok_awal")))
         ' The time of day is stored as it is, not read back as a few seconds past midnight.
         Assert.InRange(Math.Abs((Now.TimeOfDay - CType(mutasi.Rows(0)("waktu"), TimeSpan)).TotalMinutes), 0, 5)
-        Assert.Equal(mutasi.Rows(0)("waktu"), terima.Rows(0)("waktu"))
+        Assert.Equal(mutasi.Rows(0)("waktu").ToString, terima.Rows(0)("waktu").ToString)
 
         ' An empty name is refused and nothing is added.
         Dim jumlah = Nilai("select count(*) from tbproduk")
@@ -637,9 +637,10 @@ Public Class MasterTests
                   End With
               End Sub)
 
-        ' Capital beyond the Int32 range still sums.
-        Dim besar = TambahProduk(Unik("HP MAHAL"), "HP", "NO VENDOR", 1, 1200000000, 0)
-        Dim besar2 = TambahProduk(Unik("HP MAHAL"), "HP", "NO VENDOR", 1, 1200000000, 0)
+        ' Capital beyond the Int32 range still sums: stock set outside the program, so no stock-in
+        ' of that size lands in the day's reports, and taken away the same way.
+        Dim besar = TambahProduk(Unik("HP MAHAL"), "HP", "NO VENDOR", 0, 1200000000, 0)
+        Baca("update tbproduk set stok=2 where id_produk='" & besar & "'")
         Dim modal = CDbl(Nilai("select sum(harga_pokok*stok) from tbproduk where status='aktif'"))
         Jalan(Sub()
                   Forms.frmProduk.bMonitor.PerformClick()
@@ -649,11 +650,8 @@ Public Class MasterTests
                       Assert.Equal("nama_supplier", .dgv.Columns(0).Name.ToLower)
                       .Close()
                   End With
-                  For Each x In {besar, besar2}
-                      Forms.frmProduk.dgv.SetBarisX(x)
-                      Forms.frmProduk.bHapus.PerformClick()
-                  Next
               End Sub)
+        Baca("update tbproduk set stok=0, status='NON AKTIF' where id_produk='" & besar & "'")
     End Sub
 
     <Fact>

@@ -79,15 +79,16 @@ Public Class ReportTests
     Shared Sub Jual(tgl As Date, customer As Integer, ParamArray cari() As String)
         With Forms.frmTambahJual
             ShowFormX(Forms.frmTambahJual, Forms.frmMain)
-            .cCustomer.SelectedIndex = customer
+            .cCustomer.SelectedIndex = If(customer = 0, 0, .cCustomer.FindStringExact("TOKO BUDI T7"))
             For Each c In cari
                 .tCari.Text = c
                 .Pilih(.DGV.Rows(0))
             Next
-            .bSimpan.PerformClick()
-            Forms.frmBayarJual.tBayar.Text = 100000
-            Forms.frmBayarJual.bSimpan.PerformClick()
-            Ubah("update tbpenjualan set tanggal=@t order by faktur desc limit 1", tgl)
+            Tanggali("tbpenjualan", tgl, Sub()
+                                     .bSimpan.PerformClick()
+                                     Forms.frmBayarJual.tBayar.Text = 100000
+                                     Forms.frmBayarJual.bSimpan.PerformClick()
+                                 End Sub)
             .Close()
         End With
     End Sub
@@ -95,15 +96,16 @@ Public Class ReportTests
     Shared Sub StokKeluar(tgl As Date, customer As Integer, ParamArray cari() As String)
         With Forms.frmTambahKeluar
             ShowFormX(Forms.frmTambahKeluar, Forms.frmMain)
-            .cCustomer.SelectedIndex = customer
+            .cCustomer.SelectedIndex = If(customer = 0, 0, .cCustomer.FindStringExact("TOKO BUDI T7"))
             For Each c In cari
                 .tCari.Text = c
                 .Pilih(.DGV.Rows(0))
             Next
-            .bSimpan.PerformClick()
-            Forms.frmBayarKeluar.tBayar.Text = 100000
-            Forms.frmBayarKeluar.bSimpan.PerformClick()
-            Ubah("update tbkeluar set tanggal=@t order by faktur desc limit 1", tgl)
+            Tanggali("tbkeluar", tgl, Sub()
+                                     .bSimpan.PerformClick()
+                                     Forms.frmBayarKeluar.tBayar.Text = 100000
+                                     Forms.frmBayarKeluar.bSimpan.PerformClick()
+                                 End Sub)
             .Close()
         End With
     End Sub
@@ -111,15 +113,16 @@ Public Class ReportTests
     Shared Sub Beli(tgl As Date, supplier As Integer, kode As String, qty As Integer)
         With Forms.frmTambahBeli
             ShowFormX(Forms.frmTambahBeli, Forms.frmMain)
-            .cSupplier.SelectedIndex = supplier
+            .cSupplier.SelectedIndex = If(supplier = 0, 0, .cSupplier.FindStringExact("SUP A T7"))
             .tCari.Text = kode
             .Pilih(.DGV.Rows(0))
             Forms.frmEditPilihBeli.tQty.Text = qty
             Forms.frmEditPilihBeli.bSimpan.PerformClick()
-            .bSimpan.PerformClick()
-            Forms.frmBayarBeli.tBayar.Text = 100000
-            Forms.frmBayarBeli.bSimpan.PerformClick()
-            Ubah("update tbpembelian set tanggal=@t order by faktur desc limit 1", tgl)
+            Tanggali("tbpembelian", tgl, Sub()
+                                     .bSimpan.PerformClick()
+                                     Forms.frmBayarBeli.tBayar.Text = 100000
+                                     Forms.frmBayarBeli.bSimpan.PerformClick()
+                                 End Sub)
             .Close()
         End With
     End Sub
@@ -127,17 +130,29 @@ Public Class ReportTests
     Shared Sub StokMasuk(tgl As Date, supplier As Integer, kode As String, qty As Integer)
         With Forms.frmTambahMasuk
             ShowFormX(Forms.frmTambahMasuk, Forms.frmMain)
-            .cSupplier.SelectedIndex = supplier
+            .cSupplier.SelectedIndex = If(supplier = 0, 0, .cSupplier.FindStringExact("SUP A T7"))
             .tCari.Text = kode
             .Pilih(.DGV.Rows(0))
             Forms.frmEditPilihMasuk.tQty.Text = qty
             Forms.frmEditPilihMasuk.bSimpan.PerformClick()
-            .bSimpan.PerformClick()
-            Forms.frmBayarMasuk.tBayar.Text = 100000
-            Forms.frmBayarMasuk.bSimpan.PerformClick()
-            Ubah("update tbmasuk set tanggal=@t order by faktur desc limit 1", tgl)
+            Tanggali("tbmasuk", tgl, Sub()
+                                     .bSimpan.PerformClick()
+                                     Forms.frmBayarMasuk.tBayar.Text = 100000
+                                     Forms.frmBayarMasuk.bSimpan.PerformClick()
+                                 End Sub)
             .Close()
         End With
+    End Sub
+
+    ''' <summary>
+    ''' Saves a document through simpan and moves the one it added in tabel to day tgl.
+    ''' </summary>
+    Shared Sub Tanggali(tabel As String, tgl As Date, simpan As Action)
+        Dim lama = Baca("select faktur from " & tabel).AsEnumerable.Select(Function(r) CStr(r(0))).ToList
+        simpan()
+        For Each faktur In Baca("select faktur from " & tabel).AsEnumerable.Select(Function(r) CStr(r(0))).Except(lama)
+            Ubah("update " & tabel & " set tanggal=@t where faktur='" & faktur & "'", tgl)
+        Next
     End Sub
 
     ''' <summary>
