@@ -265,11 +265,12 @@ Public Class frmTambahBeli
     End Sub
 
     ''' <summary>
-    ''' Clears the list for a new purchase and returns to the first supplier, which Simpan treats as
-    ''' having no address or phone. hitung then shows a zero total.
+    ''' Clears the list and its serials for a new purchase and returns to the first supplier, which
+    ''' Simpan treats as having no address or phone. hitung then shows a zero total.
     ''' </summary>
     Sub KOSONGKAN()
         dtList.Rows.Clear()
+        dtSNList.Rows.Clear()
         cSupplier.SelectedIndex = 0
         Call hitung()
         tCari.Focus()

@@ -257,11 +257,12 @@ Public Class frmTambahMasuk
     End Sub
 
     ''' <summary>
-    ''' Empties the receipt list, resets the supplier to the first entry and the total to 0, and
-    ''' returns focus to an empty search.
+    ''' Empties the receipt list and its serials, resets the supplier to the first entry and the
+    ''' total to 0, and returns focus to an empty search.
     ''' </summary>
     Sub KOSONGKAN()
         dtList.Rows.Clear()
+        dtSNList.Rows.Clear()
         ' Fails if the supplier list is empty, and hitung and the focus change below then do not
         ' run.
         cSupplier.SelectedIndex = 0
