@@ -117,7 +117,7 @@ Public Class frmEditPilihBeli
     ''' <summary>
     ''' If the product is already listed, qty is added to that row and subtotal is recomputed from
     ''' that row's own beli. For example, 2 + 3 at 50000 gives 250000, and tBaru is ignored.
-    ''' Otherwise a new row is appended with the next row number and markup False.
+    ''' Otherwise a new row is appended with the next row number and the markup box as ticked.
     ''' </summary>
     Public Sub simpan()
         Dim x As Integer
@@ -132,7 +132,7 @@ Public Class frmEditPilihBeli
                     GoTo lewat
                 End If
             Next
-            .Rows.Add(idProduk, .Rows.Count + 1, NamaProduk, False, tLama.Value, tBaru.Value, tJual.Value, tQty.Value, tTotal.Value)
+            .Rows.Add(idProduk, .Rows.Count + 1, NamaProduk, cxMarkup.Checked, tLama.Value, tBaru.Value, tJual.Value, tQty.Value, tTotal.Value)
             frmTambahBeli.listDGV.setBaris(.Rows.Count - 1)
 lewat:
             frmTambahBeli.FILTERSN()

@@ -114,7 +114,7 @@ Public Class frmEditPilihMasuk
         Next
         ' Values are positional, so their order must match dtList's columns. The second value
         ' numbers the line after the existing rows.
-        dt.Rows.Add(idProduk, dt.Rows.Count + 1, NamaProduk, False, tLama.Value, tBaru.Value, tJual.Value, tQty.Value, tTotal.Value)
+        dt.Rows.Add(idProduk, dt.Rows.Count + 1, NamaProduk, cxMarkup.Checked, tLama.Value, tBaru.Value, tJual.Value, tQty.Value, tTotal.Value)
         frmTambahMasuk.listDGV.setBaris(dt.Rows.Count - 1)
 NS:
         frmTambahMasuk.FILTERSN() : frmTambahMasuk.hitung() : frmTambahMasuk.tCari.Text = ""
