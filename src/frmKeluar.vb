@@ -529,6 +529,8 @@ Public Class frmKeluar
             Else
                 dgvSN.Filter("id_produk='" & dgv.CurrentRow.Cells("ID_PRODUK").Value & "' and sn<>'-' AND faktur='" & dgv.CurrentRow.Cells("faktur").Value & "'")
             End If
+            ' A filter that leaves no rows raises no RowStateChanged, so the width follows here.
+            dgvSN_RowStateChanged(dgvSN, Nothing)
         Catch ex As Exception
 
         End Try

@@ -1148,6 +1148,8 @@ finkode:
                 Exit Sub
             End If
             dgvSN.Filter("id_produk='" & listDGV.CurrentRow.Cells(0).Value & "' and sn<>'-'")
+            ' A filter that leaves no rows raises no RowStateChanged, so the visibility follows here.
+            dgvSN.Visible = dgvSN.Rows.Count > 0
         Catch ex As Exception
 
         End Try

@@ -835,6 +835,8 @@ Public Class frmTambahMasuk
         Try
             If listDGV.CurrentRow.Index < 0 Then Exit Sub
             dgvSN.Filter("id_produk='" & listDGV.CurrentRow.Cells(0).Value & "' and sn<>'-'")
+            ' A filter that leaves no rows raises no RowStateChanged, so the visibility follows here.
+            dgvSN.Visible = dgvSN.Rows.Count > 0
         Catch ex As Exception
         End Try
     End Sub
