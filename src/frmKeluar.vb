@@ -357,6 +357,13 @@ Public Class frmKeluar
                         query += db.Update("tbproduk")
 
                         query += SetMutasi(fakturx, ID, "Keluar", -qty)
+                        ' A serial returned from view 2 goes back among the product's serials.
+                        If SN <> "" Then
+                            .Add()
+                            .Items("sn", SN, False)
+                            .Items("id_produk", ID, False)
+                            query += .Update("tbsnproduk")
+                        End If
                     End If
                     ' Header, detail, stock and mutation statements are sent together as one
                     ' script.
@@ -388,6 +395,9 @@ Public Class frmKeluar
                 If MsgBox("Hapus Transaksi " & .Cells("faktur").Value & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Hapus Keluar") = MsgBoxResult.No Then
                     Exit Sub
                 End If
+                ' Mono's message box disables and re-enables the main form, whose EnabledChanged
+                ' reloads this list; the row asked about is made current again for the reads below.
+                dgv.SetBarisX(.Cells("faktur").Value)
                 Dim query As String = ""
                 ' Reads the invoice's lines fresh from the database rather than from the grid.
                 For Each dr As DataRow In db.GetDatatable("select * from tbdetailKeluar where faktur='" & MySqlHelper.EscapeString(.Cells("faktur").Value.ToString()) & "'").Rows

@@ -176,6 +176,9 @@ Public Class frmMasuk
                 If MsgBox("Hapus Transaksi " & .Cells("faktur").Value & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Hapus Masuk") = MsgBoxResult.No Then
                     Exit Sub
                 End If
+                ' Mono's message box disables and re-enables the main form, whose EnabledChanged
+                ' reloads this list; the row asked about is made current again for the reads below.
+                dgv.SetBarisX(.Cells("faktur").Value)
                 Dim oldfaktur As String
                 Dim q As String = ""
 

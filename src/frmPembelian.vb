@@ -174,6 +174,9 @@ Public Class frmPembelian
             Dim index As Integer = .Index - 1
 
             If MsgBox("Hapus Transaksi " & .Cells("faktur").Value & " ?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Hapus Pembelian") = MsgBoxResult.No Then Exit Sub
+            ' Mono's message box disables and re-enables the main form, whose EnabledChanged
+            ' reloads this list; the row asked about is made current again for the reads below.
+            dgv.SetBarisX(.Cells("faktur").Value)
 
             Dim q, f As String
             q = ""
