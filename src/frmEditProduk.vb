@@ -132,7 +132,7 @@ Public Class frmEditProduk
             If Not PasswordBenar Then Return
         End If
         'CEK SUPPLIER
-        If cSupplier.SelectedIndex < 0 Then
+        If cSupplier.FindStringExact(cSupplier.Text) < 0 Then
             With db
                 .Execute("insert into tbsupplier values('" & .Notis("tbsupplier", "id_supplier", "S", 4) & "','" & MySqlHelper.EscapeString(cSupplier.Text) & "','-','-','-') on duplicate key update id_supplier=id_supplier;", True, True, True)
                 cSupplier.Tag = cSupplier.Text
@@ -298,10 +298,10 @@ Public Class frmEditProduk
             .Execute(q, True, True, True)
             ' A typed category or vendor that is not in its list is inserted only after the main
             ' batch; "on duplicate key" turns a repeat insert into no change.
-            If cKategori.SelectedIndex < 0 Then
+            If cKategori.FindStringExact(cKategori.Text) < 0 Then
                 .Execute("insert into tbkategori values('" & MySqlHelper.EscapeString(cKategori.Text) & "','-') on duplicate key update kategori=kategori;", True, True, True)
             End If
-            If cVendor.SelectedIndex < 0 Then
+            If cVendor.FindStringExact(cVendor.Text) < 0 Then
                 .Execute("insert into TBVENDOR values('" & MySqlHelper.EscapeString(cVendor.Text) & "','-') on duplicate key update vendor=vendor;", True, True, True)
             End If
 

@@ -319,7 +319,7 @@ Public Class frmKeluar
 
                 With db
                     ' The same fakturx links the new header row and its detail row.
-                    Dim fakturx As String = .Notis("tbKeluar", "faktur", "JL", 10)
+                    Dim fakturx As String = .Notis("tbKeluar", "faktur", "KL", 10)
                     .Add()
                     .Items("faktur", fakturx, False)
                     .Items("tanggal", Format(Today(), "yyyy-MM-dd"), False)

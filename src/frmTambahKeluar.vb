@@ -970,7 +970,7 @@ finkode:
     Sub Simpan(ByVal bayar As Integer)
         With db
             ' The invoice number returned by db.Notis ties every row of this sale together.
-            Dim fj As String = .Notis("tbKeluar", "faktur", "JL", 10)
+            Dim fj As String = .Notis("tbKeluar", "faktur", "KL", 10)
             Dim q As String = ""
             .Add()
             .Items("faktur", fj, False)

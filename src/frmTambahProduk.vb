@@ -139,7 +139,7 @@ Public Class frmTambahProduk
             ' A SelectedIndex below zero means the supplier name was typed rather than picked. It
             ' is inserted with '-' for the other three columns, and an existing key is left
             ' unchanged.
-            If cSupplier.SelectedIndex < 0 Then
+            If cSupplier.FindStringExact(cSupplier.Text) < 0 Then
                 .Execute("insert into tbsupplier values('" & .Notis("tbsupplier", "id_supplier", "S", 4) & "','" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(cSupplier.Text) & "','-','-','-') on duplicate key update id_supplier=id_supplier;", True, True, True)
                 cSupplier.Tag = cSupplier.Text
                 Call refreshsupplier()
@@ -300,8 +300,8 @@ Public Class frmTambahProduk
             ' Category and vendor inserts run after the main batch, and each runs only when its
             ' name was typed rather than picked from the list.
             .Execute(str, True, True, True)
-            If cKategori.SelectedIndex < 0 Then .Execute("insert into tbkategori values('" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(cKategori.Text) & "','-') on duplicate key update kategori=kategori;", True, True, True)
-            If cVendor.SelectedIndex < 0 Then .Execute("insert into TBVENDOR values('" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(cVendor.Text) & "','-') on duplicate key update vendor=vendor;", True, True, True)
+            If cKategori.FindStringExact(cKategori.Text) < 0 Then .Execute("insert into tbkategori values('" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(cKategori.Text) & "','-') on duplicate key update kategori=kategori;", True, True, True)
+            If cVendor.FindStringExact(cVendor.Text) < 0 Then .Execute("insert into TBVENDOR values('" & MySql.Data.MySqlClient.MySqlHelper.EscapeString(cVendor.Text) & "','-') on duplicate key update vendor=vendor;", True, True, True)
             ' Always uses the newly generated id, so the product list highlights the row just
             ' saved.
             Call segarkan(newid)

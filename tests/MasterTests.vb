@@ -89,7 +89,10 @@ Public Class MasterTests
         Pesan.Clear()
         Dim nama = Unik("HP UJI")
         Dim id = TambahProduk(nama, "HP", "NO VENDOR", 3, 1000000, 1500000)
-        Dim id2 = TambahProduk(Unik("HP UJI"), "HP", "NO VENDOR", 0, 500000, 700000)
+        ' A category typed rather than picked joins the category list.
+        Dim kategori = Unik("KAT")
+        Dim id2 = TambahProduk(Unik("HP UJI"), kategori, "NO VENDOR", 0, 500000, 700000)
+        Assert.Equal(1L, Nilai("select count(*) from tbkategori where kategori='" & kategori & "'"))
         Assert.Equal(3, CInt(Nilai("select stok from tbproduk where id_produk='" & id & "'")))
         Assert.Equal(3L, Nilai("select count(*) from tbsnproduk where sn='-' and id_produk='" & id & "'"))
         Assert.Equal(0L, Nilai("select count(*) from tbsnproduk where id_produk='" & id2 & "'"))

@@ -303,10 +303,10 @@ Public Class StockTests
         Assert.Equal(2, Nilai("select count(*) from tbsnkeluar where faktur='" & r("faktur") & "' and id_produk='" & hp & "'"))
         Assert.Equal(2, Nilai("select keluar from tbmutasi where nomer='" & r("faktur") & "' and id_produk='" & kabel & "'"))
         Assert.Equal(1, Cetakan(sejak, 1, r("faktur"), cust, snB))
-        ' The reprint takes the highest faktur of tbkeluar, which may be another test's.
-        Dim akhir = Baca("select faktur from tbkeluar order by faktur desc limit 1").Rows(0)(0), sejak2 = Now
+        ' The reprint takes the last stock-out, the one just saved, whatever else tbkeluar holds.
+        Dim sejak2 = Now
         Jalan(Sub() Forms.frmTambahKeluar.bCetakUlang.PerformClick())
-        Assert.Equal(1, Cetakan(sejak2, 1, akhir))
+        Assert.Equal(1, Cetakan(sejak2, 1, r("faktur"), cust))
     End Sub
 
     <Fact>
