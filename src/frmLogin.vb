@@ -40,6 +40,7 @@ Public Class frmLogin
             .LogTime = Format(Now, "dd/MM/yyyy HH:mm")
         End With
         Leveling.CekLevel()
+        CloseChild()
         Me.Hide()
         frmMain.Show()
     End Sub

@@ -158,22 +158,25 @@ Module mdlTools
     Sub MainKey(ByVal frm As Form)
         frm.KeyPreview = True
         AddHandler frm.KeyDown, Sub(sender As Object, e As KeyEventArgs)
-                                    Dim tombol As String = IIf(e.KeyCode = Keys.Delete, "DEL", e.KeyCode.ToString)
+                                    Dim tombol As String = IIf(e.KeyCode = Keys.Delete, "DEL", IIf(e.KeyCode = Keys.Enter, "Enter", e.KeyCode.ToString))
                                     Dim fokus As Control = frm.ActiveControl
                                     While TypeOf fokus Is ContainerControl AndAlso CType(fokus, ContainerControl).ActiveControl IsNot Nothing
                                         fokus = CType(fokus, ContainerControl).ActiveControl
                                     End While
                                     If e.KeyCode = Keys.Delete And TypeOf fokus Is TextBoxBase Then Exit Sub
-                                    Dim b As Button = CariTombol(frm, "[" & tombol & "]")
+                                    Dim b As Button = CariTombol(frm, tombol)
                                     If b IsNot Nothing Then b.PerformClick() : e.Handled = True
                                 End Sub
     End Sub
 
-    Private Function CariTombol(ByVal induk As Control, ByVal teks As String) As Button
+    ''' <summary>
+    ''' The visible, enabled button whose leading "[...]" lists the key, e.g. "[ F2/Enter ] Edit".
+    ''' </summary>
+    Private Function CariTombol(ByVal induk As Control, ByVal tombol As String) As Button
         For Each c As Control In induk.Controls
             If c.Visible And c.Enabled Then
-                If TypeOf c Is Button And c.Text.StartsWith(teks) Then Return c
-                Dim b As Button = CariTombol(c, teks)
+                If TypeOf c Is Button AndAlso c.Text.StartsWith("[") AndAlso Split(Split(Mid(c.Text, 2), "]")(0), "/").Any(Function(k) Trim(k) = tombol) Then Return c
+                Dim b As Button = CariTombol(c, tombol)
                 If b IsNot Nothing Then Return b
             End If
         Next
