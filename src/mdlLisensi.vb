@@ -86,8 +86,8 @@ Module mdlLisensi
             Replace(My.Resources.dblisensi, "jp001", IdAplikasi, 1, -1, CompareMethod.Text) & "use " & IdAplikasi & "_dblisensi;select * from tblisensi;", True)
             If .Reader.HasRows Then
                 .Reader.Read()
-                Lisensi.NamaUsaha = Replace(BacaKode(.Reader("nama_usaha")), "\", "")
-                Lisensi.AlamatUsaha = BacaKode(.Reader("alamat_usaha"))
+                Lisensi.NamaUsaha = Replace(BacaKode(.Reader("nama_usaha")), "\", "") & ""
+                Lisensi.AlamatUsaha = BacaKode(.Reader("alamat_usaha")) & ""
                 Lisensi.TanggalInstal = BacaKode(.Reader("tanggal_instal"))
                 ' The serial check applies only once an install date exists, so a fresh record
                 ' passes and gets bound below.
