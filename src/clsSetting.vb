@@ -82,7 +82,7 @@ Public Class clsSetting
     ''' statement runs with the same Execute flags.
     ''' </summary>
     Public Sub Update(ByVal query As String)
-        dbSetting.Execute(query, True, True, True)
+        dbSetting.Execute(query, False, True, True)
     End Sub
 
     ''' <summary>
