@@ -70,17 +70,24 @@ Friend Module Layar
         Loop
     End Sub
 
+    Private ReadOnly Dilihat As New Dictionary(Of Form, Date)
+
     Private Sub Jawab(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             Select Case f.GetType.Name
                 Case "MessageBoxForm"
                     Pesan.Add(f.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                     Dim tombol = CType(f.GetType.GetField("buttons", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f), Button()).Where(Function(b) b IsNot Nothing)
-                    Dim pilih = If(Jawaban.Count > 0, Jawaban.Dequeue, tombol.First.DialogResult)
-                    tombol.First(Function(b) b.DialogResult = pilih).PerformClick()
+                    ' Mono's box buttons set the box's DialogResult when clicked; their own is None.
+                    Dim pilih = If(Jawaban.Count > 0, Jawaban.Dequeue.ToString, tombol.First.Text)
+                    tombol.First(Function(b) b.Text = pilih).PerformClick()
                 Case "DialogForm"
                     If NamaFile.Count = 0 Then Continue For
-                    Dim isian = Cari(Of ComboBox)(f).First(Function(c) c.Name = "" OrElse True)
+                    ' Open/Save waits for the thumbnails the dialog draws of pictures in its folder
+                    ' (clicked while it draws them, Mono's dialog hangs).
+                    If Not Dilihat.ContainsKey(f) Then Dilihat(f) = Now
+                    If Now < Dilihat(f).AddSeconds(2) Then Continue For
+                    Dim isian = Cari(Of ComboBox)(f).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                     isian.Text = NamaFile.Dequeue
                     Cari(Of Button)(f).First(Function(b) b.Text.Replace("&", "") = "Open" Or b.Text.Replace("&", "") = "Save").PerformClick()
             End Select

@@ -39,6 +39,9 @@ Friend Module Program
                       .frmLogin.tPass.Text = pass
                       .frmLogin.bMasuk.PerformClick()
                       berhasil = .frmMain.Visible
+                      ' The side menu follows the user's rights on the status bar's next tick.
+                      Dim menu = {"Master", "Transaksi", "Laporan", "Alat", "Pengaturan"}
+                      If berhasil Then Tunggu(Function() menu.All(Function(m) .frmMain.menuside.Controls("mn" & m).Visible = Leveling.Status("menu_" & m)))
                   End With
               End Sub)
         Return berhasil
