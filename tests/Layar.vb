@@ -78,6 +78,8 @@ Friend Module Layar
         Utas.Join(10000)
     End Sub
 
+    Private ReadOnly Dilihat As New Dictionary(Of Form, Date)
+
     Private Sub Jawab(ByVal sender As Object, ByVal e As EventArgs)
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             Select Case f.GetType.Name
@@ -89,6 +91,10 @@ Friend Module Layar
                     tombol.First(Function(b) b.Text.Replace("&", "") = pilih).PerformClick()
                 Case "DialogForm"
                     If NamaFile.Count = 0 Then Continue For
+                    ' Open/Save waits for the thumbnails the dialog draws of pictures in its folder
+                    ' (clicked while it draws them, Mono's dialog hangs).
+                    If Not Dilihat.ContainsKey(f) Then Dilihat(f) = Now
+                    If Now < Dilihat(f).AddSeconds(2) Then Continue For
                     ' A file dialog's name box is the editable one; a print dialog has only its printer list.
                     Dim isian = Cari(Of ComboBox)(f).OrderBy(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDown).First
                     isian.Text = NamaFile.Dequeue
