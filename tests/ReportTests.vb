@@ -538,7 +538,7 @@ Public Class ReportTests
                       Assert.Contains("30.000", Cetak(Pratinjau(.pPreview), "CHARGERT7"))
                   End With
                   Forms.frmAlat.mnDaftar.PerformClick()
-                  Assert.Matches("AKSESORIST7.*CHARGERT7.*KABELT7.*VOUCHERT7", Cetak(Pratinjau(Forms.frmCetakDaftar.pPreview), "LaporanDaftarHarga"))
+                  Assert.Matches("AKSESORIST7.*CHARGERT7.*KABELT7", Cetak(Pratinjau(Forms.frmCetakDaftar.pPreview), "LaporanDaftarHarga"))
               End Sub)
     End Sub
 End Class

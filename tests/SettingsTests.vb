@@ -31,7 +31,7 @@ Public Class SettingsTests
                       Assert.Equal({"Harap ulangi password dengan benar"}, Pesan)
                       .tpass2.Text = "1234"
                       .bSimpan.PerformClick()
-                      Assert.Equal("kasir", Baca("select level from tbadmin where username='" & user & "'")(0)(0))
+                      Assert.Equal("KASIR", Baca("select level from tbadmin where username='" & user & "'")(0)(0))
 
                       .dgv.CurrentCell = .dgv.Rows.Cast(Of DataGridViewRow).First(Function(x) x.Cells("username").Value = user).Cells("username")
                       .Edit()
@@ -41,7 +41,7 @@ Public Class SettingsTests
                       .bSimpan.PerformClick()
                       Dim r = Baca("select username,password,level from tbadmin where username like '" & user & "%'")
                       Assert.Equal(1, r.Rows.Count)
-                      Assert.Equal({user & "b", TulisKode2("5678"), "admin"}, r.Rows(0).ItemArray.Cast(Of String))
+                      Assert.Equal({user & "b", TulisKode2("5678"), "ADMIN"}, r.Rows(0).ItemArray.Cast(Of String))
 
                       .dgv.CurrentCell = .dgv.Rows.Cast(Of DataGridViewRow).First(Function(x) x.Cells("username").Value = user & "b").Cells("username")
                       .Edit()

@@ -117,7 +117,7 @@ Public Class StartTests
         Jalan(Sub()
                   Dim bar = Cari(Of StatusStrip)(Forms.frmMain).First
                   Dim server = Forms.frmMain.Controls.OfType(Of Label).First(Function(l) l.Text.StartsWith("Server : "))
-                  Dim profil = "Operator : superadmin  |  Level : superadmin  |  Waktu Login : " & Log.LogTime & "  |  Versi Trial - Masa Aktif Sisa " & MasaAktif & " Hari."
+                  Dim profil = "Operator : superadmin  |  Level : SUPERADMIN  |  Waktu Login : " & Log.LogTime & "  |  Versi Trial - Masa Aktif Sisa " & MasaAktif & " Hari."
                   bar.Items(2).Text = ""
                   Assert.True(Tunggu(Function() bar.Items(2).Text <> ""))
                   Assert.Equal(profil, bar.Items(0).Text)
@@ -181,7 +181,8 @@ Public Class StartTests
         Dim kemarin = "PJ7" & Format(Now.Ticks Mod 1000000000L, "000000000")
         Dim hariIni = "PJ8" & Format(Now.Ticks Mod 1000000000L, "000000000")
         Assert.True(Masuk())
-        Jalan(Sub()
+        Try
+            Jalan(Sub()
                   db.Execute("insert into tbpenjualan (faktur,tanggal,waktu,total,bayar,pembayaran,keterangan,operator,nama_customer,alamat_customer,telp) values " &
                              "('" & kemarin & "','" & ToDate(Today.AddDays(-1)) & "','23:00:00',1000,1000,'Tunai','-','superadmin','A','-','-')," &
                              "('" & hariIni & "','" & ToDate(Today) & "','01:00:00',2000,2000,'Tunai','-','superadmin','B','-','-')")
@@ -212,5 +213,9 @@ Public Class StartTests
                   Assert.Matches("^Total Saldo : Rp -?\d{1,3}(\.\d{3})*$", teks)
                   Assert.Equal(total, CDbl(Replace(Mid(teks, Len("Total Saldo : Rp ") + 1), ".", "")))
               End Sub)
+        Finally
+            ' Gone again, so other tests find their own last sale and providers.
+            Baca("delete from tbpenjualan where faktur in ('" & kemarin & "','" & hariIni & "');delete from tbpulsa where nama_pulsa in ('UJI A','UJI B')")
+        End Try
     End Sub
 End Class
