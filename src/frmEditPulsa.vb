@@ -27,9 +27,7 @@ Public Class frmEditPulsa
         With db
             ' A True result from CheckID stops the save with nothing written.
             If .CheckID("tbpulsa", "nama_pulsa", tNama.Text, "nama_pulsa", tNama.Tag, "") Then Exit Sub
-            .Edit("id_pulsa=" & CLng(Me.Tag))
-            .Items("nama_pulsa", tNama.Text, False)
-            .Execute(.Update("tbpulsa"), True, True, True)
+            .ExecuteReaderWithValues("update tbpulsa set nama_pulsa=@p0 where id_pulsa=@p1", tNama.Text, Me.Tag)
         End With
 
         ' Reloads the list, reselects this provider and reapplies the nominal filter.

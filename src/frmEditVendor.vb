@@ -40,17 +40,11 @@ Public Class frmEditVendor
                 Exit Sub
             End If
 
-            ' The row is matched by the old name in Tag, so renaming still finds it. CheckString
-            ' escapes it the same way Items escapes the values.
-            .Edit("vendor='" & .CheckString(tVendor.Tag) & "'")
-            .Items("vendor", sVendor, False)
-            .Items("keterangan", tKet.Text, False)
-            .Execute(.Update("tbVendor"), True, True, True)
+            ' The row is matched by the old name in Tag, so renaming still finds it.
+            .ExecuteReaderWithValues("update tbvendor set vendor=@p0,keterangan=@p1 where vendor=@p2", sVendor, tKet.Text, tVendor.Tag)
             ' Products are renamed after the vendor row, matched by the old name.
             If MsgBox("Ganti vendor menjadi '" & sVendor & "' dari setiap produk dengan vendor '" & tVendor.Tag & "' ?", vbYesNo + vbQuestion, "Edit Vendor") = vbYes Then
-                .Edit("vendor='" & .CheckString(tVendor.Tag) & "'")
-                .Items("vendor", sVendor, False)
-                .Execute(.Update("tbproduk"), True, True, True)
+                .ExecuteReaderWithValues("update tbproduk set vendor=@p0 where vendor=@p1", sVendor, tVendor.Tag)
             End If
         End With
 

@@ -33,10 +33,7 @@ Public Class frmTambahKategori
             If .CheckID("tbKategori", "kategori", sKategori, "kategori", "", "") = True Then
                 Exit Sub
             End If
-            .Add()
-            .Items("kategori", sKategori, False)
-            .Items("keterangan", tKet.Text, False)
-            .Execute(.Update("tbKategori"), True, True, True)
+            .ExecuteReaderWithValues("insert into tbkategori (kategori,keterangan) values (@p0,@p1)", sKategori, tKet.Text)
         End With
 
         ' The list is reloaded before the new row is selected by its name.

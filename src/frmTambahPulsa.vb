@@ -30,10 +30,7 @@ Public Class frmTambahPulsa
         With db
             ' A True result from CheckID (the name is taken) stops the save before anything is added.
             If .CheckID("tbpulsa", "nama_pulsa", nama, "nama_pulsa", "", "") Then Exit Sub
-            .Add()
-            .Items("nama_pulsa", nama, False)
-            .Items("saldo", 0, False)
-            .Execute(.Update("tbpulsa"), True, True, True)
+            .ExecuteReaderWithValues("insert into tbpulsa (nama_pulsa,saldo) values (@p0,0)", nama)
         End With
 
         Kosongkan()

@@ -33,10 +33,7 @@ Public Class frmTambahVendor
             If .CheckID("tbVendor", "vendor", sVendor, "vendor", "", "") = True Then
                 Exit Sub
             End If
-            .Add()
-            .Items("vendor", sVendor, False)
-            .Items("keterangan", tKet.Text, False)
-            .Execute(.Update("tbVendor"), True, True, True)
+            .ExecuteReaderWithValues("insert into tbvendor (vendor,keterangan) values (@p0,@p1)", sVendor, tKet.Text)
         End With
 
         ' The list is reloaded before the new row is selected by its name.

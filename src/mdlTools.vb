@@ -49,7 +49,6 @@ Module mdlTools
     ''' </summary>
     Sub LoadDatabase()
         db.Database = Setting.Database.CurrentDatabase
-        db.Execute("select 1", True, True, True)
     End Sub
 
     Sub HapusDB()
