@@ -341,122 +341,70 @@ Public Class ReportTests
               End Sub)
     End Sub
 
-    <Fact>
-    Sub SalesPreviewShowsEveryModeAndPrints()
+    ''' <summary>
+    ''' Opens the report page with the data's two days and its preview dialog ([F3]), which must
+    ''' take those days; shows the modes of urutan with the filter at index filter, then prints
+    ''' through periksa and closes the dialog.
+    ''' </summary>
+    Shared Sub UjiPratinjau(menu As Func(Of Button), halaman As Func(Of Form), dialog As Func(Of frmCetakPenjualan),
+                            filter As Integer, urutan As Integer(), periksa As Action(Of frmCetakPenjualan))
         Siap()
         Jalan(Sub()
-                  Laporan(Forms.frmLaporan.mnJual)
-                  With Forms.frmLaporJual
-                      .Tgl1.Value = Hari1 : .Tgl2.Value = Hari2
-                      .bPrint.PerformClick()
-                  End With
-                  With Forms.frmCetakPenjualan
-                      Try
-                          Assert.Equal({Hari1, Hari2}, {.Tgl1.Value.Date, .Tgl2.Value.Date})
-                          .cFilter.SelectedIndex = 3
-                          For m = 0 To 2
-                              .cMode.SelectedIndex = m
-                              Pratinjau(.pPreview)
-                          Next
-                          MarginLebar(.bRefresh, Sub()
-                                          Dim teks = Cetak(Pratinjau(.pPreview), "LaporanPenjualan(RingkasBerdasarkanNamaCustomer)Tanggal:10Maret2001-11Maret2001")
-                                          Assert.Matches("1\.TOKOBUDIT7.*45\.0002\.UMUM.*84\.000Jumlah:13Total:Rp129\.000Modal:Rp95\.000Laba:Rp34\.000", teks)
-                                          .cMode.SelectedIndex = 1
-                                          .Tgl1.Value = Hari1.AddDays(-9) : .Tgl2.Value = Hari1.AddDays(-5)
-                                          .bRefresh.PerformClick()
-                                          teks = Cetak(Pratinjau(.pPreview), "LaporanPenjualan(Penggabungan)Tanggal:01Maret2001-05Maret2001")
-                                          Assert.Contains("Jumlah:0Total:Rp0Modal:Rp0Laba:Rp0", teks)
-                                      End Sub)
-                      Finally
-                          .Close()
-                      End Try
-                  End With
+                  Laporan(menu())
+                  Dim h = Function(nama As String) halaman().Controls.Find(nama, True)(0)
+                  CType(h("Tgl1"), DateTimePicker).Value = Hari1 : CType(h("Tgl2"), DateTimePicker).Value = Hari2
+                  CType(h("bPrint"), Button).PerformClick()
+                  Dim d = dialog()
+                  Try
+                      Assert.Equal({Hari1, Hari2}, {d.Tgl1.Value.Date, d.Tgl2.Value.Date})
+                      d.cFilter.SelectedIndex = filter
+                      For Each m In urutan
+                          d.cMode.SelectedIndex = m
+                          Pratinjau(d.pPreview)
+                      Next
+                      MarginLebar(d.bRefresh, Sub() periksa(d))
+                  Finally
+                      d.Close()
+                  End Try
               End Sub)
+    End Sub
+
+    <Fact>
+    Sub SalesPreviewShowsEveryModeAndPrints()
+        UjiPratinjau(Function() Forms.frmLaporan.mnJual, Function() Forms.frmLaporJual, Function() Forms.frmCetakPenjualan, 3, {0, 1, 2},
+                     Sub(d)
+                         Dim teks = Cetak(Pratinjau(d.pPreview), "LaporanPenjualan(RingkasBerdasarkanNamaCustomer)Tanggal:10Maret2001-11Maret2001")
+                         Assert.Matches("1\.TOKOBUDIT7.*45\.0002\.UMUM.*84\.000Jumlah:13Total:Rp129\.000Modal:Rp95\.000Laba:Rp34\.000", teks)
+                         d.cMode.SelectedIndex = 1
+                         d.Tgl1.Value = Hari1.AddDays(-9) : d.Tgl2.Value = Hari1.AddDays(-5)
+                         d.bRefresh.PerformClick()
+                         teks = Cetak(Pratinjau(d.pPreview), "LaporanPenjualan(Penggabungan)Tanggal:01Maret2001-05Maret2001")
+                         Assert.Contains("Jumlah:0Total:Rp0Modal:Rp0Laba:Rp0", teks)
+                     End Sub)
     End Sub
 
     <Fact>
     Sub PurchasePreviewShowsEveryModeAndPrints()
-        Siap()
-        Jalan(Sub()
-                  Laporan(Forms.frmLaporan.mnBeli)
-                  With Forms.frmLaporBeli
-                      .Tgl1.Value = Hari1 : .Tgl2.Value = Hari2
-                      .bPrint.PerformClick()
-                  End With
-                  With Forms.frmCetakPembelian
-                      Try
-                          Assert.Equal({Hari1, Hari2}, {.Tgl1.Value.Date, .Tgl2.Value.Date})
-                          .cFilter.SelectedIndex = 3
-                          For m = 0 To 2
-                              .cMode.SelectedIndex = m
-                              Pratinjau(.pPreview)
-                          Next
-                          MarginLebar(.bRefresh, Sub()
-                                          Dim teks = Cetak(Pratinjau(.pPreview), "LaporanPembelian(RingkasBerdasarkanNamaSupplier)Tanggal:10Maret2001-11Maret2001")
-                                          Assert.Matches("1\.SUPAT7.*8.*65\.0002\.UMUM.*2.*40\.000Jumlah:10TotalModal:Rp105\.000", teks)
-                                      End Sub)
-                      Finally
-                          .Close()
-                      End Try
-                  End With
-              End Sub)
+        UjiPratinjau(Function() Forms.frmLaporan.mnBeli, Function() Forms.frmLaporBeli, Function() Forms.frmCetakPembelian, 3, {0, 1, 2},
+                     Sub(d) Assert.Matches("1\.SUPAT7.*8.*65\.0002\.UMUM.*2.*40\.000Jumlah:10TotalModal:Rp105\.000",
+                                           Cetak(Pratinjau(d.pPreview), "LaporanPembelian(RingkasBerdasarkanNamaSupplier)Tanggal:10Maret2001-11Maret2001")))
     End Sub
 
     <Fact>
     Sub StockInPreviewShowsEveryModeAndPrints()
-        Siap()
-        Jalan(Sub()
-                  Laporan(Forms.frmLaporan.mnMasuk)
-                  With Forms.frmLaporMasuk
-                      .Tgl1.Value = Hari1 : .Tgl2.Value = Hari2
-                      .bPrint.PerformClick()
-                  End With
-                  With Forms.frmCetakMasuk
-                      Try
-                          Assert.Equal({Hari1, Hari2}, {.Tgl1.Value.Date, .Tgl2.Value.Date})
-                          .cFilter.SelectedIndex = 4
-                          For m = 2 To 0 Step -1
-                              .cMode.SelectedIndex = m
-                              Pratinjau(.pPreview)
-                          Next
-                          .cMode.SelectedIndex = 1
-                          MarginLebar(.bRefresh, Sub()
-                                          Dim teks = Cetak(Pratinjau(.pPreview), "LaporanStokMasuk(Penggabungan)Tanggal:10Maret2001-11Maret2001")
-                                          Assert.Matches("1\.VOUCHERT7.*4.*20\.0002\.KABELT7.*2.*20\.0003\.CHARGERT7.*1.*20\.000Jumlah:7Total:Rp60\.000", teks)
-                                      End Sub)
-                      Finally
-                          .Close()
-                      End Try
-                  End With
-              End Sub)
+        UjiPratinjau(Function() Forms.frmLaporan.mnMasuk, Function() Forms.frmLaporMasuk, Function() Forms.frmCetakMasuk, 4, {2, 1, 0},
+                     Sub(d)
+                         d.cMode.SelectedIndex = 1
+                         Assert.Matches("1\.VOUCHERT7.*4.*20\.0002\.KABELT7.*2.*20\.0003\.CHARGERT7.*1.*20\.000Jumlah:7Total:Rp60\.000",
+                                        Cetak(Pratinjau(d.pPreview), "LaporanStokMasuk(Penggabungan)Tanggal:10Maret2001-11Maret2001"))
+                     End Sub)
     End Sub
 
     <Fact>
     Sub StockOutPreviewShowsEveryModeAndPrints()
-        Siap()
-        Jalan(Sub()
-                  Laporan(Forms.frmLaporan.mnKeluar)
-                  With Forms.frmLaporKeluar
-                      .Tgl1.Value = Hari1 : .Tgl2.Value = Hari2
-                      .bPrint.PerformClick()
-                  End With
-                  With Forms.frmCetakKeluar
-                      Try
-                          Assert.Equal({Hari1, Hari2}, {.Tgl1.Value.Date, .Tgl2.Value.Date})
-                          .cFilter.SelectedIndex = 2
-                          For m = 2 To 0 Step -1
-                              .cMode.SelectedIndex = m
-                              Pratinjau(.pPreview)
-                          Next
-                          MarginLebar(.bRefresh, Sub()
-                                          Dim teks = Cetak(Pratinjau(.pPreview), "LaporanStokKeluar(PengelompokanBerdasarkanKategori)Tanggal:10Maret2001-11Maret2001")
-                                          Assert.Matches("1\.AKSESORIST7.*CHARGERT7.*KABELT7.*Jumlah:3Total:Rp75\.000Modal:Rp50\.000Laba:Rp25\.0002\.VOUCHERT7.*Jumlah:2Total:Rp12\.000.*Jumlah:5Total:Rp87\.000Modal:Rp60\.000Laba:Rp27\.000", teks)
-                                      End Sub)
-                      Finally
-                          .Close()
-                      End Try
-                  End With
-              End Sub)
+        UjiPratinjau(Function() Forms.frmLaporan.mnKeluar, Function() Forms.frmLaporKeluar, Function() Forms.frmCetakKeluar, 2, {2, 1, 0},
+                     Sub(d) Assert.Matches("1\.AKSESORIST7.*CHARGERT7.*KABELT7.*Jumlah:3Total:Rp75\.000Modal:Rp50\.000Laba:Rp25\.0002\.VOUCHERT7.*Jumlah:2Total:Rp12\.000.*Jumlah:5Total:Rp87\.000Modal:Rp60\.000Laba:Rp27\.000",
+                                           Cetak(Pratinjau(d.pPreview), "LaporanStokKeluar(PengelompokanBerdasarkanKategori)Tanggal:10Maret2001-11Maret2001")))
     End Sub
 
     ''' <summary>
