@@ -70,7 +70,7 @@ Public Class frmPenjualan
             ' One row per serial number: qty is the literal '1' and total is worked out per unit
             ' as harga_jual minus potongan. For example, 1,200,000 less 50,000 shows 1,150,000 on
             ' each serial row.
-            dtSN = db.GetDatatable("select tbpenjualan.faktur,waktu,tbsnjual.id_produk,kode_produk, nama_produk,sn,harga_jual,potongan,'1' as qty ,(harga_jual-potongan) as 'total' , nama_customer,operator from tbpenjualan,tbdetailjual,tbsnjual where tanggal='" & Format(DateValue(tgl.Value), "yyyy-MM-dd") & "' and tbpenjualan.faktur=tbdetailjual.faktur and tbsnjual.faktur=tbdetailjual.faktur and tbsnjual.id_produk=tbdetailjual.id_produk")
+            dtSN = db.GetDatatable("select tbpenjualan.faktur,waktu,tbsnjual.id_produk,kode_produk, nama_produk,sn,harga_jual,potongan,'1' as qty ,(harga_jual-potongan) as 'total' , nama_customer,operator,keterangan from tbpenjualan,tbdetailjual,tbsnjual where tanggal='" & Format(DateValue(tgl.Value), "yyyy-MM-dd") & "' and tbpenjualan.faktur=tbdetailjual.faktur and tbsnjual.faktur=tbdetailjual.faktur and tbsnjual.id_produk=tbdetailjual.id_produk")
             dgv.DataSource = dtSN
             dgv.Columns("id_produk").Visible = False
             bHapus.Text = "[DEL] Retur"
@@ -256,7 +256,7 @@ Public Class frmPenjualan
             End If
             Dim row As DataRow = db.GetDatatable("select harga_pokok,kategori,alamat_customer,telp,tanggal,waktu from tbpenjualan,tbdetailjual where tanggal='" & Format(DateValue(tgl.Value), "yyyy-MM-dd") & "' and tbpenjualan.faktur=tbdetailjual.faktur and tbdetailjual.faktur='" & SqlText(fak) & "' and id_produk='" & SqlText(id) & "'").Rows(0), hp_pokok As String = row("harga_pokok"), kategori As String = row("kategori"), alamat As String = row("alamat_customer"), telp As String = row("telp"), ks As String = "Retur Transaksi " & fak & " Produk " & nm & " Tanggal " & row("tanggal") & " Pukul " & row("waktu")
             ' Mencari data transaksi menggunakan faktur, perlu pencocokan tanggal agar id produk tidak dobel
-            Dim hitung As DataTable = db.GetDatatable("SELECT -sum(QTY) FROM tbdetailjual,tbpenjualan WHERE keterangan LIKE '%" & SqlText(fak) & "%' AND tbdetailjual.faktur=tbpenjualan.faktur") 'Hitung Jumlah retur yang pernah dilakukan
+            Dim hitung As DataTable = db.GetDatatable("SELECT -sum(QTY) FROM tbdetailjual,tbpenjualan WHERE keterangan LIKE '%" & SqlText(fak) & "%' AND tbdetailjual.faktur=tbpenjualan.faktur AND id_produk='" & SqlText(id) & "'") 'Hitung Jumlah retur yang pernah dilakukan
             Try
                 ' With no earlier returns the sum is NULL, the subtraction throws, and qty keeps
                 ' the full sold amount. For example, sold 5 with 2 returned before gives 5 - 2 = 3
@@ -344,6 +344,13 @@ InputQty:
                     .Items("stok", "stok+" & qty, True)
                     s += db.Update("tbproduk")
                     s += SetMutasi(tfak, id, "penjualan", -qty)
+                    ' A serial returned from the serial view goes back among the product's serials.
+                    If SN <> "" Then
+                        .Add()
+                        .Items("sn", SN, False)
+                        .Items("id_produk", id, False)
+                        s += .Update("tbsnproduk")
+                    End If
                 ElseIf id.Contains("Pulsa") Then
                     s += String.Format("update tbpulsa set saldo=saldo+{0} where id_pulsa={1};", hp_pokok, GetAngka(id))
                 End If
