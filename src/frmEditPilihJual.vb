@@ -71,7 +71,7 @@ Public Class frmEditPilihJual
 
     Private Sub bSimpan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bSimpan.Click
         ' E.g. stock 2 and quantity 5 show a shortfall of 3; answering No keeps the form open.
-        If tStok.Value < tQty.Value Then
+        If Val(tStok.Value) < Val(tQty.Value) Then
             If MsgBox("Sisa stok tinggal : " & tStok.Value & _
                        vbCr & "Kurang : " & tQty.Value - tStok.Value & vbCr & _
                        "Apakah anda akan melanjutkan?", _

@@ -65,7 +65,7 @@ Public Class frmLaporKeluar
         Else
             ' Serial mode gives one row per serial, joined on both invoice and product. qty is the
             ' text '1', and total is the unit price less discount.
-            dtSN = db.GetDatatable("select tbkeluar.faktur,tanggal,waktu,tbsnkeluar.id_produk,kode_produk, nama_produk,sn,(harga_pokok * qty) as 'modal',harga_jual,potongan,'1' as qty ,(harga_jual-potongan) as 'total' , nama_customer,operator from tbkeluar,tbdetailkeluar,tbsnkeluar where tanggal between " & BetweenDate(Tgl1.Value, Tgl2.Value) & " and tbkeluar.faktur=tbdetailkeluar.faktur and tbsnkeluar.faktur=tbdetailkeluar.faktur and tbsnkeluar.id_produk=tbdetailkeluar.id_produk")
+            dtSN = db.GetDatatable("select tbkeluar.faktur,tanggal,waktu,tbsnkeluar.id_produk,kode_produk, nama_produk,sn,harga_pokok as 'modal',harga_jual,potongan,'1' as qty ,(harga_jual-potongan) as 'total' , nama_customer,operator from tbkeluar,tbdetailkeluar,tbsnkeluar where tanggal between " & BetweenDate(Tgl1.Value, Tgl2.Value) & " and tbkeluar.faktur=tbdetailkeluar.faktur and tbsnkeluar.faktur=tbdetailkeluar.faktur and tbsnkeluar.id_produk=tbdetailkeluar.id_produk")
             dgv.DataSource = dtSN
             dgv.Columns("id_produk").Visible = False
             dgv.Columns("modal").Visible = False

@@ -263,7 +263,7 @@ Public Class frmProduk
         End Try
     End Sub
 
-    Private Sub CKategori_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cKategori.SelectedIndexChanged
+    Private Sub CKategori_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cKategori.SelectedIndexChanged, cVendor.SelectedIndexChanged
         FilterData()
     End Sub
     ''' <summary>

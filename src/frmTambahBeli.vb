@@ -161,8 +161,9 @@ Public Class frmTambahBeli
     End Sub
 
     ''' <summary>
-    ''' Opens frmEditPilihBeli for a product row. The form starts at quantity 1, with old and new
-    ''' price both set to the current cost and markup unchecked, and dr2 gives it the source row.
+    ''' Opens frmEditPilihBeli for a product row. The form starts at the quantity of an n* prefix
+    ''' (else 1), with old and new price both set to the current cost and markup unchecked, and dr2
+    ''' gives it the source row.
     ''' </summary>
     Sub Pilih(dr As DataGridViewRow)
         Dim i As Long, harga As Long, subtotal As Long, namaP, id As String, harga_j As Long, modal As Long, qty As Long
@@ -189,11 +190,11 @@ Public Class frmTambahBeli
             .tLama.Text = harga
             .tBaru.Text = harga
             .tStok.Text = qty
-            .tQty.Text = 1
+            .tQty.Text = i
             .dr2 = dr
             .tJual.Text = harga_j
             .cxMarkup.Checked = False
-            .tTotal.Text = harga
+            .tTotal.Text = subtotal
             .kosongkan(dr)
             ShowForm(frmEditPilihBeli, Me, True)
         End With

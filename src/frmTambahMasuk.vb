@@ -177,11 +177,11 @@ Public Class frmTambahMasuk
                 .tLama.Text = modal
                 .tBaru.Text = modal
                 .tStok.Text = stok
-                .tQty.Text = 1
+                .tQty.Text = qty
                 .dr2 = dr
                 .tJual.Text = hargajual
                 .cxMarkup.Checked = False
-                .tTotal.Text = modal
+                .tTotal.Text = modal * qty
                 .kosongkan(dr)
                 Call ShowForm(frmEditPilihMasuk, Me, True)
             End With
