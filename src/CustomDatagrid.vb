@@ -163,6 +163,23 @@ Public Class CustomDatagrid
         End With
     End Sub
 
+    ''' <summary>
+    ''' Mono draws no cell text once the font is taller than the row allows (a 22 px row draws
+    ''' 11 pt text, not 12 pt or the 14 pt of the cashier grids): before the grid is drawn its rows
+    ''' and column headers grow to their fonts, e.g. 28 px for 14 pt.
+    ''' </summary>
+    Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+        If ColumnHeadersHeight < ColumnHeadersDefaultCellStyle.Font.Height + 6 Then ColumnHeadersHeight = ColumnHeadersDefaultCellStyle.Font.Height + 6
+        Dim tinggi As Integer = DefaultCellStyle.Font.Height + 6
+        If RowTemplate.Height < tinggi Then
+            RowTemplate.Height = tinggi
+            For Each r As DataGridViewRow In Rows
+                r.Height = tinggi
+            Next
+        End If
+        MyBase.OnPaint(e)
+    End Sub
+
     Private Sub CustomDatagrid_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
     End Sub
 

@@ -79,7 +79,7 @@ Public Class clsPreview
         ' Mono's preview leaves its own preview controller on the document; printing through it
         ' would only redraw the preview, so the pages go to the printer through a standard one.
         tPrintDialog.Document.PrintController = New StandardPrintController
-        tPrintDialog.Document.Print()
+        CetakDokumen(tPrintDialog.Document)
     End Sub
 
     Private Sub bRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bRefresh.Click

@@ -389,7 +389,7 @@ Public Class clsSetting
 
         Dim Parent As clsSetting
         Dim Table As String
-        WithEvents Dokumen As System.Drawing.Printing.PrintDocument
+        WithEvents Dokumen As New System.Drawing.Printing.PrintDocument
 #Region " Database "
         ''' <summary>
         ''' Passes this instance's own Preset as the second argument, unlike clsPrinter.CekPreset,
@@ -615,7 +615,7 @@ Public Class clsSetting
                 ' StandardPrintController sends the job without the progress dialog that the
                 ' default controller shows.
                 .PrintController = New System.Drawing.Printing.StandardPrintController()
-                .Print()
+                CetakDokumen(Dokumen)
             End With
         End Sub
 
@@ -624,13 +624,15 @@ Public Class clsSetting
         ''' page. HasMorePages is left False, so the job is a single page.
         ''' </summary>
         Private Sub Dokumen_PrintPage(sender As Object, e As System.Drawing.Printing.PrintPageEventArgs) Handles Dokumen.PrintPage
-            Using g As Graphics = e.Graphics
+            ' With, not Using: the print job still ends the page on this Graphics (under Mono a
+            ' disposed one ends the program).
+            With e.Graphics
                 Using f As New Font("times new roman", 12)
                     Using s As New SolidBrush(Color.Black)
-                        g.DrawString("tes print by Welnovex Program", f, s, 0, 0)
+                        .DrawString("tes print by Welnovex Program", f, s, 0, 0)
                     End Using
                 End Using
-            End Using
+            End With
         End Sub
         ''' <summary>
         ''' Left margin in drawing units through toPoint, or 0 if that throws. Y, R and B below work

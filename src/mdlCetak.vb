@@ -25,6 +25,32 @@ Module mdlCetak
         Return False
     End Function
     ''' <summary>
+    ''' Prints a document: every printout passes here. Under Mono its pages go through
+    ''' CetakMonoController; elsewhere the document's own controller prints them.
+    ''' </summary>
+    Public Sub CetakDokumen(ByVal Dokumen As Printing.PrintDocument)
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then Dokumen.PrintController = New CetakMonoController
+        Dokumen.Print()
+    End Sub
+
+    ''' <summary>
+    ''' Mono's print path (libgdiplus to the CUPS queue) places and sizes DrawString text in points
+    ''' whatever the page unit, while lines, rectangles and images follow the page unit Display
+    ''' (1/100 in): printed text landed 100/72 times too far right and down, off the page. In points
+    ''' scaled by 0.72 both keep the Display units the printouts are laid out in, as the preview
+    ''' shows them.
+    ''' </summary>
+    Private Class CetakMonoController
+        Inherits Printing.StandardPrintController
+        Public Overrides Function OnStartPage(ByVal document As Printing.PrintDocument, ByVal e As Printing.PrintPageEventArgs) As Graphics
+            Dim g As Graphics = MyBase.OnStartPage(document, e)
+            g.PageUnit = GraphicsUnit.Point
+            g.Transform = New Drawing2D.Matrix(0.72F, 0, 0, 0.72F, 0, 0)
+            Return g
+        End Function
+    End Class
+
+    ''' <summary>
     ''' Prints the sales invoice on the receipt printer preset. With Test set, it builds a one-row
     ''' sample table in memory instead of reading the sale, but the serial-number table is still
     ''' queried by Faktur.
@@ -98,7 +124,7 @@ Module mdlCetak
             ' Unlike the report functions below, printing here is not wrapped in Try, so a print
             ' failure reaches the caller.
             If Preview = False Then
-                .Print()
+                CetakDokumen(lapor)
             Else
                 Return lapor.Preview
             End If
@@ -118,7 +144,7 @@ Module mdlCetak
             .PrintController = New Printing.StandardPrintController
             .Printer = Setting.PrinterStruk(Printer)
             If Preview = False Then
-                .Print()
+                CetakDokumen(lapor)
             Else
                 Return lapor.Preview
             End If
@@ -137,7 +163,7 @@ Module mdlCetak
             .PrintController = New Printing.StandardPrintController
             .Printer = Setting.PrinterStruk(Printer)
             If Preview = False Then
-                .Print()
+                CetakDokumen(lapor)
             Else
                 Return lapor.Preview
             End If
@@ -157,7 +183,7 @@ Module mdlCetak
             .Printer = Setting.PrinterStruk(Printer)
             .Judul = "Pembelian"
             If Preview = False Then
-                .Print()
+                CetakDokumen(Lapor)
             Else
                 Return Lapor.Preview
             End If
@@ -184,7 +210,7 @@ Module mdlCetak
                 ' A print failure is caught and shown as a "printer not found" message. The
                 ' function then returns Nothing, the same as a successful print.
                 Try
-                    .Print()
+                    CetakDokumen(lapor)
                 Catch ex As Exception
                     MsgBox("Printer tidak ditemukan, silahkan atur printer pada menu pengaturan.", MsgBoxStyle.Exclamation, "Tidak Dapat Mencetak")
                 End Try
@@ -213,7 +239,7 @@ Module mdlCetak
             .Generate()
             If Preview = False Then
                 Try
-                    .Print()
+                    CetakDokumen(lapor)
                 Catch ex As Exception
                     MsgBox("Printer tidak ditemukan, silahkan atur printer pada menu pengaturan.", MsgBoxStyle.Exclamation, "Tidak Dapat Mencetak")
                 End Try
@@ -236,7 +262,7 @@ Module mdlCetak
             .Generate()
             If Preview = False Then
                 Try
-                    .Print()
+                    CetakDokumen(lapor)
                 Catch ex As Exception
                     MsgBox("Printer tidak ditemukan, silahkan atur printer pada menu pengaturan.", MsgBoxStyle.Exclamation, "Tidak Dapat Mencetak")
                 End Try
@@ -262,7 +288,7 @@ Module mdlCetak
             .Generate()
             If Preview = False Then
                 Try
-                    .Print()
+                    CetakDokumen(lapor)
                 Catch ex As Exception
                     MsgBox("Printer tidak ditemukan, silahkan atur printer pada menu pengaturan.", MsgBoxStyle.Exclamation, "Tidak Dapat Mencetak")
                 End Try
@@ -286,7 +312,7 @@ Module mdlCetak
             .Generate()
             If Preview = False Then
                 Try
-                    .Print()
+                    CetakDokumen(lapor)
                 Catch ex As Exception
                     MsgBox("Printer tidak ditemukan, silahkan atur printer pada menu pengaturan.", MsgBoxStyle.Exclamation, "Tidak Dapat Mencetak")
                 End Try
@@ -317,7 +343,7 @@ Module mdlCetak
             .Generate()
             If Preview = False Then
                 Try
-                    .Print()
+                    CetakDokumen(lapor)
                 Catch ex As Exception
                     MsgBox("Printer tidak ditemukan, silahkan atur printer pada menu pengaturan.", MsgBoxStyle.Exclamation, "Tidak Dapat Mencetak")
                 End Try
@@ -343,7 +369,7 @@ Module mdlCetak
             .Generate()
             If Preview = False Then
                 Try
-                    .Print()
+                    CetakDokumen(lapor)
                 Catch ex As Exception
                     MsgBox("Printer tidak ditemukan, silahkan atur printer pada menu pengaturan.", MsgBoxStyle.Exclamation, "Tidak Dapat Mencetak")
                 End Try
@@ -369,7 +395,7 @@ Module mdlCetak
             .Generate()
             If Preview = False Then
                 Try
-                    .Print()
+                    CetakDokumen(lapor)
                 Catch ex As Exception
                     MsgBox("Printer tidak ditemukan, silahkan atur printer pada menu pengaturan.", MsgBoxStyle.Exclamation, "Tidak Dapat Mencetak")
                 End Try
