@@ -292,6 +292,17 @@ Public Class MasterTests
         Assert.Equal(2L, Nilai("select count(*) from tbvendor where vendor in ('" & v1 & "','" & v2 & "')"))
 
         Dim id = TambahProduk(Unik("HP VEN"), "HP", v1, 0, 0, 0)
+        TambahProduk(Unik("HP LAIN"), "HP", "NO VENDOR", 0, 0, 0)
+        ' Choosing a vendor in the product list's Vendor box filters the list at once.
+        Jalan(Sub()
+                  With Forms.frmProduk
+                      .tCari.Text = ""
+                      .Refreshvendor()
+                      .cVendor.SelectedIndex = .cVendor.FindStringExact(v1)
+                      Assert.Equal({id}, .dgv.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("id_produk").Value)))
+                      .cVendor.SelectedIndex = 0
+                  End With
+              End Sub)
         Buka(Function(m) m.bVendor)
         Dim baru = v1 & " Baru"
         Jalan(Sub()

@@ -190,9 +190,8 @@ Public Class ReportTests
     End Function
 
     ''' <summary>
-    ''' Mono prints text at 4/3 the scale of the lines, so the right-hand columns of an A4 report
-    ''' fall off the page; with a wide right margin on the Laporan preset they stay on it. The
-    ''' dialog's Terapkan builds the preview again with it.
+    ''' The Laporan preset with a page tinggi mm high (and the wide right margin these page breaks
+    ''' were worked out with) while kerja runs; the dialog's Terapkan builds the preview with it.
     ''' </summary>
     Shared Sub MarginLebar(terapkan As Button, kerja As Action, Optional tinggi As Integer = 297)
         Dim pr = Setting.PrinterLaporan(Setting.PrinterLaporan.CurrentPreset)
@@ -333,6 +332,9 @@ Public Class ReportTests
                       .tCari.Text = "VOUCHER T7"
                       Assert.Equal({"12.000", "10.000", "Total Transaksi : 2/4"}, {.tTotal.Text, .tHPP.Text, .lInfo.Text})
                       .tCari.Text = ""
+                      ' A row a unit in the serial view, each at its unit cost.
+                      .cFilter.SelectedIndex = 2
+                      Assert.Equal({"87.000", "60.000", "27.000", "Total Transaksi : 5/5"}, {.tTotal.Text, .tHPP.Text, .tLaba.Text, .lInfo.Text})
                       .cFilter.SelectedIndex = 0
                       .Tgl1.Value = Hari1.AddDays(-9) : .Tgl2.Value = Hari1.AddDays(-5)
                       .bRefresh.PerformClick()
@@ -362,7 +364,7 @@ Public Class ReportTests
                           d.cMode.SelectedIndex = m
                           Pratinjau(d.pPreview)
                       Next
-                      MarginLebar(d.bRefresh, Sub() periksa(d))
+                      periksa(d)
                   Finally
                       d.Close()
                   End Try

@@ -13,6 +13,7 @@ Public Class SalesTests
     ''' After each test: the cashier closed and the user logged out, as the program starts.
     ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        antre.Clear()
         TutupKasir()
         Jalan(Sub()
                   If Not Forms.frmMain.Visible Then Exit Sub
@@ -115,12 +116,14 @@ Public Class SalesTests
         Return Nilai("select faktur from tbpenjualan order by faktur desc limit 1")
     End Function
 
+    Private Shared antre As New Queue(Of String)
+
     ''' <summary>
     ''' Answers the next InputBox forms (Mono's has a TextBox and an OK/Cancel pair) in turn; ""
-    ''' presses Cancel.
+    ''' presses Cancel. Answers left over are dropped by the next call and at the test's end.
     ''' </summary>
     Private Shared Sub Isian(ByVal ParamArray teks() As String)
-        Dim antre As New Queue(Of String)(teks)
+        antre = New Queue(Of String)(teks)
         Dim jam As New Windows.Forms.Timer With {.Interval = 50}
         AddHandler jam.Tick, Sub()
                                  For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
@@ -414,6 +417,12 @@ Public Class SalesTests
                       Assert.Equal("Barang yang sudah dibeli tidak dapat ditukar", .Footer)
                   End With
               End Sub)
+        ' Each Test button beside a printer prints a test page on it.
+        For Each tombol In New Func(Of Button)() {Function() Forms.frmPrinter.bTestStruk, Function() Forms.frmPrinter.bTestLaporan}
+            Dim mulai = Now
+            Jalan(Sub() tombol().PerformClick())
+            Assert.Contains("tes print", Cetakan(mulai, "tes print"))
+        Next
     End Sub
 
     <Fact>
@@ -456,7 +465,7 @@ Public Class SalesTests
     <Fact>
     Sub ReturnLineFromSalesListRestocksAndRefusesTooMany()
         Dim id = Produk(Unik("EARPHONE "), 30000, 45000, 6)
-        Dim hp = Produk(Unik("HP "), 900000, 1000000, 1, sn:={Unik("S")})
+        Dim sn = Unik("S"), hp = Produk(Unik("HP "), 900000, 1000000, 1, sn:={sn})
         BukaKasir()
         Jalan(Sub()
                   ' A line with a serial beside it: only that one is returned from the serial view.
@@ -484,16 +493,27 @@ Public Class SalesTests
                       ' One left to return: 2 is refused and asked again, then cancelled.
                       Isian("2", "")
                       .bHapus.PerformClick()
+                      ' The serial from the serial view: the earphones returned don't count against it.
+                      .cFilter.SelectedIndex = 2
+                      For Each r As DataGridViewRow In .dgv.Rows
+                          If r.Cells("sn").Value = sn Then .dgv.CurrentCell = r.Cells(1)
+                      Next
+                      Isian("1", "")
+                      .bHapus.PerformClick()
                       .cFilter.SelectedIndex = 0
                   End With
               End Sub)
-        Assert.Equal(2, Pesan.Count)
+        Assert.Equal(3, Pesan.Count)
         Assert.Contains("Kembali Rp 90.000", Pesan(0))
         Assert.Contains("Qty tidak boleh lebih", Pesan(1))
+        Assert.Contains("Kembali Rp 1.000.000", Pesan(2))
         Assert.Equal(5, CInt(Nilai("select stok from tbproduk where id_produk='" & id & "'")))
-        With Baca("select * from tbpenjualan,tbdetailjual where tbpenjualan.faktur=tbdetailjual.faktur and keterangan like 'Retur Transaksi " & ft & "%'")
-            Assert.Equal(1, .Rows.Count)
+        Assert.Equal(1, CInt(Nilai("select stok from tbproduk where id_produk='" & hp & "'")))
+        Assert.Equal(1L, Nilai("select count(*) from tbsnproduk where sn='" & sn & "' and id_produk='" & hp & "'"))
+        With Baca("select * from tbpenjualan,tbdetailjual where tbpenjualan.faktur=tbdetailjual.faktur and keterangan like 'Retur Transaksi " & ft & "%' order by id_produk='" & hp & "'")
+            Assert.Equal(2, .Rows.Count)
             Assert.Equal("-2/-90000/-30000", .Rows(0)!qty & "/" & .Rows(0)!total & "/" & .Rows(0)!laba)
+            Assert.Equal("-1/-1000000/-100000", .Rows(1)!qty & "/" & .Rows(1)!total & "/" & .Rows(1)!laba)
         End With
     End Sub
 

@@ -201,8 +201,9 @@ Public Class StockTests
         Jalan(Sub()
                   Ketik(f, "")
                   Assert.Equal(0, Forms.frmTambahBeli.dtList.Rows.Count)
-                  Ketik(f, "K" & kabel)
-                  Forms.frmEditPilihBeli.tQty.Text = 3
+                  ' The quantity prefix fills the line dialog's quantity and total.
+                  Ketik(f, "3*K" & kabel)
+                  Assert.Equal({"3", "30.000"}, {Forms.frmEditPilihBeli.tQty.Text, Forms.frmEditPilihBeli.tTotal.Text})
                   Forms.frmEditPilihBeli.bSimpan.PerformClick()
                   Ketik(f, "BRG" & hp)
                   For Each s In {sn1, sn2}
@@ -235,8 +236,8 @@ Public Class StockTests
         Dim f = Buka("mnMasuk", Function() Forms.frmMasuk.bTambah, Function() Forms.frmTambahMasuk)
         SupplierBaru(f, sup)
         Jalan(Sub()
-                  Ketik(f, "2*K" & kabel)
-                  Forms.frmEditPilihMasuk.tQty.Text = 4
+                  Ketik(f, "4*K" & kabel)
+                  Assert.Equal({"4", "40.000"}, {Forms.frmEditPilihMasuk.tQty.Text, Forms.frmEditPilihMasuk.tTotal.Text})
                   Forms.frmEditPilihMasuk.bSimpan.PerformClick()
                   Ketik(f, "BRG" & hp)
                   Forms.frmEditPilihMasuk.tSN.Text = sn1
