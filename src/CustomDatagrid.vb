@@ -169,8 +169,8 @@ Public Class CustomDatagrid
     ''' and column headers grow to their fonts, e.g. 28 px for 14 pt.
     ''' </summary>
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
-        If ColumnHeadersHeight < ColumnHeadersDefaultCellStyle.Font.Height + 6 Then ColumnHeadersHeight = ColumnHeadersDefaultCellStyle.Font.Height + 6
-        Dim tinggi As Integer = DefaultCellStyle.Font.Height + 6
+        Dim kepala As Integer = ColumnHeadersDefaultCellStyle.Font.Height + 6, tinggi As Integer = DefaultCellStyle.Font.Height + 6
+        If ColumnHeadersHeight < kepala Then ColumnHeadersHeight = kepala
         If RowTemplate.Height < tinggi Then
             RowTemplate.Height = tinggi
             For Each r As DataGridViewRow In Rows

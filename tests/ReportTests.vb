@@ -193,7 +193,7 @@ Public Class ReportTests
     ''' The Laporan preset with a page tinggi mm high (and the wide right margin these page breaks
     ''' were worked out with) while kerja runs; the dialog's Terapkan builds the preview with it.
     ''' </summary>
-    Shared Sub MarginLebar(terapkan As Button, kerja As Action, Optional tinggi As Integer = 297)
+    Shared Sub MarginLebar(terapkan As Button, kerja As Action, tinggi As Integer)
         Dim pr = Setting.PrinterLaporan(Setting.PrinterLaporan.CurrentPreset)
         Dim margin = pr.Margins, ukuran = pr.Ukuran
         pr.Margins = New Printing.Margins(10, 60, 10, 10)
