@@ -369,7 +369,7 @@ Public Class clsCetakBarang
             ' width, since vertical text grows downward.
             g.DrawString(arrString(i) & " ", fn, Brushes.Black, p.X + iX + iMark, Y, sf)
 
-            Y += g.MeasureString(arrString(i) & " ", fn).Width
+            Y += g.MeasureString(arrString(i) & " ", fn, 0, New StringFormat(StringFormatFlags.MeasureTrailingSpaces)).Width
 
         Next
 
@@ -527,7 +527,7 @@ Public Class clsCetakBarang
 
             ' Advances the in-line offset by the width of the word just drawn, including its
             ' space.
-            iMark += g.MeasureString(arrString(i) & " ", fn).Width
+            iMark += g.MeasureString(arrString(i) & " ", fn, 0, New StringFormat(StringFormatFlags.MeasureTrailingSpaces)).Width
 
         Next
 

@@ -186,7 +186,7 @@ Public Class clsFakturBeli
             ' Each word is drawn separately at the left edge plus iX plus iX1. iX1 accumulates the
             ' measured width of the words already on the line.
             g.DrawString(arr(i) + " ", fn, Brushes.Black, p.X + iX + iX1, CSng(Y), sf)
-            iX1 = CInt(iX1 + g.MeasureString(arr(i) + " ", fn).Width)
+            iX1 = CInt(iX1 + g.MeasureString(arr(i) + " ", fn, 0, New StringFormat(StringFormatFlags.MeasureTrailingSpaces)).Width)
         Next
         Y += fn.Height
         iHeight += fn.Height

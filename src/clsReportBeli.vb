@@ -335,7 +335,7 @@ ULang:
             ' Each word is drawn separately at the running offset X, and X grows by the measured
             ' width of the word and its space.
             g.DrawString(strs(i) & " ", fn, Brushes.Black, p.X + iX + X, Y, sf)
-            X += g.MeasureString(strs(i) & " ", fn).Width
+            X += g.MeasureString(strs(i) & " ", fn, 0, New StringFormat(StringFormatFlags.MeasureTrailingSpaces)).Width
         Next
         Y += fn.Height : Y2 += fn.Height
         Return Y - Y2

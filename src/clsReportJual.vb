@@ -322,7 +322,7 @@ x1:
                 End If
             End If
             g.DrawString(_Arr(i) + " ", fn, Brushes.Black, p.X + iX + _WSpasi, Y, sf)
-            _WSpasi += g.MeasureString(_Arr(i) + " ", fn).Width
+            _WSpasi += g.MeasureString(_Arr(i) + " ", fn, 0, New StringFormat(StringFormatFlags.MeasureTrailingSpaces)).Width
         Next
         Y += fn.Height
         _Return += fn.Height

@@ -299,7 +299,7 @@ Check_continue_high:
             ' Every word is drawn at the running x offset ix2, which then grows by the word's
             ' measured width.
             g.DrawString(space(i) & " ", fn, Brushes.Black, p.X + iX + ix2, Y, sf)
-            ix2 += g.MeasureString(space(i) & " ", fn).Width
+            ix2 += g.MeasureString(space(i) & " ", fn, 0, New StringFormat(StringFormatFlags.MeasureTrailingSpaces)).Width
         Next
         Y += fn.Height
         tinggi += fn.Height

@@ -338,7 +338,7 @@ GenerateD:
             ' Each word is drawn separately at the accumulated width instead of redrawing the
             ' whole line.
             g.DrawString(splt(i) & " ", fn, Brushes.Black, p.X + iX + iWidth, Y, sf)
-            iWidth += g.MeasureString(splt(i) & " ", fn).Width
+            iWidth += g.MeasureString(splt(i) & " ", fn, 0, New StringFormat(StringFormatFlags.MeasureTrailingSpaces)).Width
         Next
         Y += fn.Height : iHeight += fn.Height
         Return Y - iHeight

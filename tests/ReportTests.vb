@@ -169,9 +169,10 @@ Public Class ReportTests
 
     ''' <summary>
     ''' Prints through the preview's Cetak button and its print dialog (answered with the PDF
-    ''' printer) and returns the text of the PDF printed since, without whitespace (Mono runs the
-    ''' words of a line together anyway), once it holds marker.
+    ''' printer) and returns the text of the PDF printed since, without whitespace (pdftotext's
+    ''' columns vary), once it holds marker; Dicetak keeps that text with its spaces, one a gap.
     ''' </summary>
+    Shared Dicetak As String
     Shared Function Cetak(pv As clsPreview, marker As String) As String
         Dim folder = If(Environment.GetEnvironmentVariable("KASIR_PDF"), Environment.GetEnvironmentVariable("HOMEDRIVE") & "/PDF")
         Dim awal = Now, teks = ""
@@ -180,7 +181,8 @@ Public Class ReportTests
         Tunggu(Function()
                    For Each f In IO.Directory.GetFiles(folder, "*.pdf").Where(Function(x) IO.File.GetLastWriteTime(x) >= awal)
                        Dim pdf = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & f & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
-                       teks = Text.RegularExpressions.Regex.Replace(pdf.StandardOutput.ReadToEnd, "\s", "")
+                       Dicetak = Text.RegularExpressions.Regex.Replace(pdf.StandardOutput.ReadToEnd, "\s+", " ")
+                       teks = Dicetak.Replace(" ", "")
                        If teks.Contains(marker) Then Return True
                    Next
                    Return False
@@ -405,8 +407,13 @@ Public Class ReportTests
     <Fact>
     Sub StockOutPreviewShowsEveryModeAndPrints()
         UjiPratinjau(Function() Forms.frmLaporan.mnKeluar, Function() Forms.frmLaporKeluar, Function() Forms.frmCetakKeluar, 2, {2, 1, 0},
-                     Sub(d) Assert.Matches("1\.AKSESORIST7.*CHARGERT7.*KABELT7.*Jumlah:3Total:Rp75\.000Modal:Rp50\.000Laba:Rp25\.0002\.VOUCHERT7.*Jumlah:2Total:Rp12\.000.*Jumlah:5Total:Rp87\.000Modal:Rp60\.000Laba:Rp27\.000",
-                                           Cetak(Pratinjau(d.pPreview), "LaporanStokKeluar(PengelompokanBerdasarkanKategori)Tanggal:10Maret2001-11Maret2001")))
+                     Sub(d)
+                         Assert.Matches("1\.AKSESORIST7.*CHARGERT7.*KABELT7.*Jumlah:3Total:Rp75\.000Modal:Rp50\.000Laba:Rp25\.0002\.VOUCHERT7.*Jumlah:2Total:Rp12\.000.*Jumlah:5Total:Rp87\.000Modal:Rp60\.000Laba:Rp27\.000",
+                                        Cetak(Pratinjau(d.pPreview), "LaporanStokKeluar(PengelompokanBerdasarkanKategori)Tanggal:10Maret2001-11Maret2001"))
+                         ' Words laid out one by one keep their spaces.
+                         Assert.Contains("Laporan Stok Keluar", Dicetak)
+                         Assert.Contains("CHARGER T7", Dicetak)
+                     End Sub)
     End Sub
 
     ''' <summary>
