@@ -15,6 +15,8 @@ export TEMP=$USERPROFILE/AppData/Local/Temp TMP=$USERPROFILE/AppData/Local/Temp
 export ProgramData=$HOMEDRIVE/ProgramData ProgramFiles=$HOMEDRIVE/ProgramFiles ALLUSERSPROFILE=$HOMEDRIVE/ProgramData
 export ComSpec=$KASIR_STUBS/cmd.exe PATHEXT=.COM\;.EXE\;.BAT\;.CMD
 export MONO_IOMAP=all
+# The Windows fonts the forms name get fonts of their widths (stubs/fonts.conf).
+export FONTCONFIG_FILE=$KASIR_STUBS/fonts.conf
 # The shop's Windows is Indonesian: Mono takes the culture (id-ID, currency Rp) from LANG.
 export LANG=id_ID.UTF-8
 # mysql/mysqldump asked for -hlocalhost (the program's default server) use the stand-in's socket
