@@ -153,6 +153,8 @@ Public Class CustomDatagrid
             Next
             If .Width >= AllColumnWidth Then
                 .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+                ' Mono lays the columns out in Fill only at a later layout: it is done now.
+                .PerformLayout()
             Else
                 If Me.HorizontalScrollBar.Visible = False Then
                     Columns(Columns.Count - 1).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
@@ -178,6 +180,16 @@ Public Class CustomDatagrid
             Next
         End If
         MyBase.OnPaint(e)
+    End Sub
+
+    ''' <summary>
+    ''' Mono's Fill, when set, gives hidden columns their share too, and hiding a column raises no
+    ''' event nor lays the grid out: a Fill grid is laid out again when its columns' state changes,
+    ''' which Mono reports as they are displayed, so only the visible columns share its width.
+    ''' </summary>
+    Protected Overrides Sub OnColumnStateChanged(ByVal e As DataGridViewColumnStateChangedEventArgs)
+        MyBase.OnColumnStateChanged(e)
+        If AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill Then PerformLayout()
     End Sub
 
     Private Sub CustomDatagrid_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
