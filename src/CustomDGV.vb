@@ -72,7 +72,7 @@ Public Class CustomDGV
     Public Function Check(ByVal Col As String, ByVal val As String) As Boolean
         Dim i As Integer
         For i = 0 To Rows.Count - 1
-            If Me.Item(Col, i).Value = val Then Return True
+            If Not IsDBNull(Me.Item(Col, i).Value) AndAlso Me.Item(Col, i).Value = val Then Return True
         Next
         Return False
     End Function
