@@ -112,6 +112,7 @@ Public Class clsCetakBarang
     ''' Row number inside the current group, reset with each heading.
     ''' </summary>
     Private iNum As Integer
+    Private SisaSubtotal As Boolean
 
     ''' <summary>
     ''' Set in DrawHeader; Spasing is the width of "MM" and keeps the total labels clear of their
@@ -178,6 +179,7 @@ Public Class clsCetakBarang
         ColHarga = ColDisc + g.MeasureString(SimbolKurs & " 99.999.999", fnDetail).Width
         ColModal = ColHarga + g.MeasureString(SimbolKurs & " 9999.999.999", fnDetail).Width
         ColDes = ColModal + g.MeasureString("99.999.999", fnDetail).Width
+        g.Dispose()
 
         Select Case Mode
             Case "Inventaris"
@@ -308,7 +310,7 @@ Public Class clsCetakBarang
 
             arrStr = arrStr & arrString(i) & " "
 
-            xBatas = p.IH + p.Y + Ymark - BatasString
+            xBatas = p.IH + p.Y - Ymark - BatasString
 
             size = g.MeasureString(arrStr, fn)
             ' Moves to a new column only when the run holds at least two words; the trailing space
@@ -327,6 +329,8 @@ Public Class clsCetakBarang
                 size = g.MeasureString(arrStr, fn)
 
                 If (size.Width > xBatas) And wrap Then
+                    arrStr2 = ""
+                    ArrStr3 = ""
                     ' Characters go into ArrStr3 until its measured width passes the limit, and
                     ' every later character goes into arrStr2, which becomes the word carried into
                     ' the next column.
@@ -388,8 +392,8 @@ Public Class clsCetakBarang
 
     ''' <summary>
     ''' Collects words until the text is wider than p.IW - iX - BatasString (with at least two
-    ''' words), then draws the collected line, including the word that overflowed, centred, and
-    ''' starts a new line. The last line is drawn when the final word is reached. Afterwards Y sits
+    ''' words), then draws the collected line without the word that overflowed, centred, and
+    ''' starts a new line with that word. The last line is drawn when the final word is reached. Afterwards Y sits
     ''' below the text, and the return value is the starting Y.
     ''' </summary>
     Private Function DrawCenter(ByVal str As String, ByVal fn As Font, Optional ByVal iX As Integer = 0, Optional ByVal wrap As Boolean = True, Optional ByVal BatasString As Integer = 0) As Integer
@@ -415,17 +419,18 @@ Public Class clsCetakBarang
 
             If (size.Width > (p.IW - iX - BatasString)) And (arrStr.Split(" ").Count > 2) And wrap Then
 
-                ' Left(..., Len - 1) drops the trailing space so the centring is not pushed off by
-                ' it.
-                g.DrawString(Left(arrStr, Len(arrStr) - 1), fn, Brushes.Black, ((p.W - BatasString) / 2) + iX + (p.X / 2), Y, sf)
+                ' The line is drawn without the word that overflowed and the spaces around it, so
+                ' the centring is not pushed off; that word starts the next line.
+                g.DrawString(Left(arrStr, Len(arrStr) - Len(arrString(i)) - 2), fn, Brushes.Black, ((p.W - BatasString) / 2) + iX + (p.X / 2), Y, sf)
 
-                arrStr = ""
+                arrStr = arrString(i) & " "
 
                 Y += fn.Height
                 iMark += fn.Height
 
 
-            ElseIf i = arrString.Count - 1 Then
+            End If
+            If i = arrString.Count - 1 Then
 
                 g.DrawString(Left(arrStr, Len(arrStr) - 1), fn, Brushes.Black, ((p.W - BatasString) / 2) + iX + (p.X / 2), Y, sf)
 
@@ -488,6 +493,7 @@ Public Class clsCetakBarang
                 ' One word wider than the whole line is split by characters; the part that fits is
                 ' drawn and the rest starts a new line.
                 If (size.Width > (p.IW - iX - BatasString)) And wrap Then
+                    arrStr2 = "" : ArrStr3 = ""
                     For Each ss As Char In arrStr
 
                         Dim sz As SizeF = g.MeasureString(ArrStr3, fn)
@@ -603,7 +609,7 @@ Public Class clsCetakBarang
 
     ''' <summary>
     ''' Repeats DrawLeft's wrapping without drawing to find the Y after the text. It returns True
-    ''' when that Y reaches p.IH or more, so True means the text does not fit.
+    ''' when that Y reaches p.IH + p.Y or more, so True means the text does not fit.
     ''' </summary>
     Private Function CanDraw(ByVal str As String, ByVal fn As Font, Optional ByVal iX As Integer = 0, Optional ByVal wrap As Boolean = True, Optional ByVal BatasString As Integer = 0) As Boolean
 
@@ -639,6 +645,7 @@ Public Class clsCetakBarang
                 size = g.MeasureString(arrStr, fn)
 
                 If (size.Width > (p.IW - iX - BatasString)) And wrap Then
+                    arrStr2 = "" : ArrStr3 = ""
                     For Each ss As Char In arrStr
 
                         Dim sz As SizeF = g.MeasureString(ArrStr3, fn)
@@ -675,7 +682,7 @@ Public Class clsCetakBarang
         ' Counts the last line, as DrawLeft does.
         ht += fn.Height
 
-        If ht >= p.IH Then
+        If ht >= p.IH + p.Y Then
             Return True
         End If
 
@@ -719,6 +726,7 @@ Public Class clsCetakBarang
                 size = g.MeasureString(arrStr, fn)
 
                 If (size.Width > (p.IW - iX - BatasString)) And wrap Then
+                    arrStr2 = "" : ArrStr3 = ""
                     For Each ss As Char In arrStr
 
                         Dim sz As SizeF = g.MeasureString(ArrStr3, fn)
@@ -855,7 +863,7 @@ Public Class clsCetakBarang
         Potongan2 = 0
         Modal2 = 0
 
-        iNum = 0
+        iNum = 0 : SisaSubtotal = False
     End Sub
 
     ''' <summary>
@@ -932,6 +940,9 @@ Public Class clsCetakBarang
         Dim bottom As Integer
 
         Dim Jumlah As Integer = Filter2
+        Dim fn6 As New Font("Times New Roman", 6)
+        Dim fn7 As New Font("Times New Roman", 7)
+        Dim fnBold8 As New Font("Times New Roman", 8, FontStyle.Bold)
 
 
         Y = p.Y
@@ -964,11 +975,11 @@ Public Class clsCetakBarang
             Dim r As DataRow = Table.Rows(i)
 
             If p.ShowNamaToko Then
-                X += DrawVLeft(UCase(p.NamaToko), New Font("Times New Roman", 6), X)
+                X += DrawVLeft(UCase(p.NamaToko), fn6, X)
             End If
 
             If p.ShowHarga Then
-                DrawLeft(NoRp(r("harga_jual")), New Font("Times New Roman", 8, FontStyle.Bold), X, True, Pot)
+                DrawLeft(NoRp(r("harga_jual")), fnBold8, X, True, Pot)
                 Y += 2
             End If
 
@@ -983,11 +994,11 @@ Public Class clsCetakBarang
             bottom = -p.Y
 
             If p.ShowKode Then
-                bottom += GetHeightString(r("kode_produk"), New Font("Times New Roman", 6), X, True, Pot)
+                bottom += GetHeightString(r("kode_produk"), fn6, X, True, Pot)
             End If
 
             If p.ShowNamaProduk Then
-                bottom += GetHeightString(r("nama_produk"), New Font("Times New Roman", 7), X, True, Pot)
+                bottom += GetHeightString(r("nama_produk"), fn7, X, True, Pot)
             End If
 
             ' When the text would pass the bottom edge, it is pulled up to end there, and a white
@@ -998,23 +1009,23 @@ Public Class clsCetakBarang
                 g.FillRectangle(Brushes.White, X + p.X, Y, X + p.IW, p.IH + fnCode.Height)
 
                 If p.ShowKode Then
-                    DrawLeft(r("kode_produk"), New Font("Times New Roman", 6), X, True, Pot)
+                    DrawLeft(r("kode_produk"), fn6, X, True, Pot)
                     Y -= 2
                 End If
 
                 If p.ShowNamaProduk Then
-                    DrawLeft(r("nama_produk"), New Font("Times New Roman", 7), X, True, Pot)
+                    DrawLeft(r("nama_produk"), fn7, X, True, Pot)
                 End If
             Else
                 ' Otherwise the text goes directly below the barcode, pulled up 2 pixels.
                 Y -= 2
                 If p.ShowKode Then
-                    DrawLeft(r("kode_produk"), New Font("Times New Roman", 6), X, True, Pot)
+                    DrawLeft(r("kode_produk"), fn6, X, True, Pot)
                     Y -= 2
                 End If
 
                 If p.ShowNamaProduk Then
-                    DrawLeft(r("nama_produk"), New Font("Times New Roman", 7), X, True, Pot)
+                    DrawLeft(r("nama_produk"), fn7, X, True, Pot)
                 End If
             End If
 
@@ -1025,8 +1036,13 @@ Public Class clsCetakBarang
             X += p.IW
 
             Y = p.Y
+            fnCode.Dispose()
 
         Next
+
+        fn6.Dispose()
+        fn7.Dispose()
+        fnBold8.Dispose()
 
     End Sub
 
@@ -1044,6 +1060,7 @@ Public Class clsCetakBarang
 
         Dim fnCode As New Font("code 39-hoch-logitogo", 22 + p.BarcodeSize)
         Dim fnNama As New Font("Times New Roman", 7)
+        Dim fnBold8 As New Font("Times New Roman", 8, FontStyle.Bold)
 
         Dim kX As Integer = X
         Dim pTop As Integer
@@ -1105,7 +1122,7 @@ Public Class clsCetakBarang
             DrawRight(p.NamaToko, fnNama, p.IW - kX - w1 + 15, False)
 
             If p.ShowHarga Then
-                DrawLeft(NoRp(r("harga_jual")), New Font("Times New Roman", 8, FontStyle.Bold), kX + 2, True, w2 - w1 - kX - 5)
+                DrawLeft(NoRp(r("harga_jual")), fnBold8, kX + 2, True, w2 - w1 - kX - 5)
 
                 Y += 2
             End If
@@ -1123,6 +1140,7 @@ Public Class clsCetakBarang
 
         Next
 
+        fnCode.Dispose() : fnNama.Dispose() : fnBold8.Dispose()
 
     End Sub
 
@@ -1150,6 +1168,7 @@ Public Class clsCetakBarang
             Catch ex As Exception
                 NamaFilter = "LAIN-LAIN"
             End Try
+            If SisaSubtotal Then SisaSubtotal = False : halBaru = True : GoTo Keluar
 
             If Not xFilter = NamaFilter Then
                 ' A heading is drawn directly only for the first row of the report, or for the
@@ -1164,6 +1183,7 @@ Judul:
                     If (p.IH + p.Y) < Y + GetHeightString(Me.Filter, fnHeader) + GetHeightString(Me.Filter, fnHeader2) Then
                         e.HasMorePages = True
                         iKonten = i
+                        iNum = 0
                         Y = p.Y
                         Page += 1
                         Exit Sub
@@ -1268,17 +1288,18 @@ Keluar:
 
                 ' The subtotal needs four header lines when Leveling.LevelIndex is 0, otherwise
                 ' two. iNum and the totals survive a page break, so on the next page the row at
-                ' iKonten takes the Keluar path again and prints the subtotal there.
+                ' iKonten takes the Keluar path again and prints the subtotal there; after the final
+                ' row SisaSubtotal sends the next page straight to Keluar.
                 If p.IH + p.Y < Y + (GetHeightString(Me.Filter, fnHeader2) * IIf(Leveling.LevelIndex = 0, 4, 2)) Then
                     e.HasMorePages = True
-                    iKonten = i
+                    iKonten = i : SisaSubtotal = halBaru
                     Y = p.Y
                     Page += 1
                     Exit Sub
                 End If
 
                 ' Short rule over the value columns only.
-                DrawlineX(p.IW - ColDisc - Spasing, p.IW + p.X)
+                DrawlineX(p.IW + p.X - ColDisc - Spasing, p.IW + p.X)
 
                 Y = DrawRight("Jumlah ", fnHeader2, ColQty + Spasing)
                 Y = DrawRight(":", fnHeader2, ColQty - 5 + g.MeasureString(SimbolKurs, fnHeader2).Width)
