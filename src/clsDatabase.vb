@@ -60,6 +60,7 @@ Public Class clsDatabase
             Reader = objCmd.ExecuteReader()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Kesalahan")
+            Return False
         End Try
         Return Reader.HasRows
     End Function
@@ -225,6 +226,7 @@ Public Class clsDatabase
                 Reader = Command.ExecuteReader()
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Kesalahan")
+                Return Nothing
             End Try
             Return Reader
         End If
@@ -241,6 +243,7 @@ Public Class clsDatabase
             Reader = Command.ExecuteReader()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Kesalahan")
+            Return Nothing
         End Try
         Return Reader
     End Function
@@ -263,9 +266,9 @@ Public Class clsDatabase
         Execute("LOAD DATA INFILE '" & CheckString(ofd.FileName) & "' REPLACE INTO TABLE `" & TableName & "` FIELDS TERMINATED BY ';' ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\r\n'", False)
     End Sub
 
-    Sub ImporCSVSilent(ByVal TableName As String, filename As String)
+    Sub ImporCSVSilent(ByVal TableName As String, filename As String, Optional ByVal AkhirBaris As String = "\r\n")
         Delete(TableName)
-        Execute("LOAD DATA INFILE '" & CheckString(filename) & "' REPLACE INTO TABLE `" & TableName & "` FIELDS TERMINATED BY ';' ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '\r\n'", False)
+        Execute("LOAD DATA INFILE '" & CheckString(filename) & "' REPLACE INTO TABLE `" & TableName & "` FIELDS TERMINATED BY ';' ENCLOSED BY '""' ESCAPED BY '\\' LINES TERMINATED BY '" & AkhirBaris & "'", False)
     End Sub
 
     Sub ExportCSV(ByVal Query As String)
@@ -276,7 +279,7 @@ Public Class clsDatabase
         If rLt = Windows.Forms.DialogResult.Cancel Then
             Exit Sub
         End If
-        Query = Query & " INTO OUTFILE '" & CheckString(SFD.FileName) & "' FIELDS ENCLOSED BY '""' TERMINATED BY ';' ESCAPED BY '""' LINES TERMINATED BY '\r\n';"
+        Query = Query & " INTO OUTFILE '" & CheckString(SFD.FileName) & "' FIELDS ENCLOSED BY '""' TERMINATED BY ';' ESCAPED BY '\\' LINES TERMINATED BY '\r\n';"
         Execute(Query, False)
     End Sub
 
@@ -315,12 +318,15 @@ Public Class clsDatabase
                 Exit Sub
             End If
             Dim debugstr As String = My.Computer.FileSystem.ReadAllText(ofd.FileName)
-            If debugstr.Length = Replace(debugstr, param, "", , , CompareMethod.Text).Length Then
+            If param <> "" AndAlso debugstr.Length = Replace(debugstr, param, "", , , CompareMethod.Text).Length Then
                 MsgBox("File salah! Pastikan file diimpor dari hasil ekspor aplikasi yang sama", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Impor Database")
                 Exit Sub
             End If
-            SendCommand(PathDrive & "  cd " & PathDump & "\" & " &&  mysql -h " & Server & " -P " & Port & " -u " & UserID & " -p" & Password & " " & Database & " < """ & ofd.FileName & """")
-            MsgBox("Database berhasil diimpor", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Impor Database")
+            If RunCommand(PathDrive & "  cd " & PathDump & "\" & " &&  mysql -h " & Server & " -P " & Port & " -u " & UserID & " -p" & Password & " " & Database & " < """ & ofd.FileName & """") Then
+                MsgBox("Database berhasil diimpor", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Impor Database")
+            Else
+                MsgBox("Database gagal diimpor", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Impor Database")
+            End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Impor Database")
         End Try
@@ -382,6 +388,16 @@ Public Class clsDatabase
         info = Nothing
     End Sub
 
+    Private Function RunCommand(ByVal command As String) As Boolean
+        Dim info As New System.Diagnostics.ProcessStartInfo("cmd.exe", "/c " & command)
+        info.UseShellExecute = False
+        info.CreateNoWindow = True
+        Using pr As Process = Process.Start(info)
+            pr.WaitForExit()
+            Return pr.ExitCode = 0
+        End Using
+    End Function
+
     Public Proses As Boolean = True
 
     Private Sub Async_Data_Received(sender As Object, e As System.Diagnostics.DataReceivedEventArgs)
@@ -424,21 +440,25 @@ Notisan:
         If Reader.HasRows Then
             Reader.Read()
             MsgBox(ID & " telah dipakai " & Reader(0), MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Duplikat " & Replace(ColumnName, "_", " "))
+            Reader.Close()
             Return True
         End If
+        Reader.Close()
         Return False
     End Function
 
     Function CheckDuplicateUpdate(ByVal newValue As String, ByVal oldValue As String, ByVal colName As String, ByVal oTable As String) As Boolean
         Dim strSQL As String = String.Format("select {0} from {1} where {0}=@p0 and {0}<>@p1", colName, oTable)
         Reader = ExecuteReaderWithValues(strSQL, newValue, oldValue)
-        Return Reader.HasRows
+        CheckDuplicateUpdate = Reader.HasRows
+        Reader.Close()
     End Function
 
     Function CheckDuplicateInsert(ByVal newValue As String, ByVal colName As String, ByVal oTable As String) As Boolean
         Dim strSQL As String = String.Format("select {0} from {1} where {0}=@p0", colName, oTable)
         Reader = ExecuteReaderWithValues(strSQL, newValue)
-        Return Reader.HasRows
+        CheckDuplicateInsert = Reader.HasRows
+        Reader.Close()
     End Function
 
 End Class
