@@ -116,15 +116,14 @@ Public Class clsFakturBeli
             ' the trailing space. "Samsung " splits into 2 parts and never breaks, while "Samsung
             ' Galaxy " splits into 3. A single over-long word is therefore never broken here.
             If sztmp.Width > p.IW - iX - BatasString And arrnew.Split(" ").Count > 2 And wrap Then
-                g.DrawString(Left(arrnew, Len(arrnew) - 1), fn,
+                g.DrawString(Left(arrnew, Len(arrnew) - Len(arr(i)) - 2), fn,
                              Brushes.Black, (p.W - BatasString)/2 + iX + p.X/2, CSng(Y), sf)
-                arrnew = ""
+                arrnew = arr(i) + " "
                 Y += fn.Height
                 iHeight += fn.Height
-            Else
-                If i = arr.Count - 1 Then
-                    g.DrawString(Left(arrnew, Len(arrnew) - 1), fn, Brushes.Black, (p.W - BatasString)/2 + iX + p.X/2, CSng(Y), sf)
-                End If
+            End If
+            If i = arr.Count - 1 Then
+                g.DrawString(Left(arrnew, Len(arrnew) - 1), fn, Brushes.Black, (p.W - BatasString)/2 + iX + p.X/2, CSng(Y), sf)
             End If
         Next
         Y += fn.Height
@@ -165,6 +164,7 @@ Public Class clsFakturBeli
                 ' next line.
                 If sz.Width > p.IW - iX - BatasString And wrap Then
                     Dim c As Char
+                    strx = "" : strnew = ""
                     For Each c In arrnew
                         Dim szx As SizeF = g.MeasureString(strx, fn)
                         If szx.Width > p.IW - iX - BatasString Then
@@ -241,6 +241,7 @@ Public Class clsFakturBeli
                 Dim sz As SizeF = g.MeasureString(arrnew, fn)
                 If sz.Width > p.IW - iX - BatasString And wrap Then
                     Dim c As Char
+                    strx = "" : strnew = ""
                     For Each c In arrnew
                         Dim szx As SizeF = g.MeasureString(strx, fn)
                         If szx.Width > p.IW - iX - BatasString Then
@@ -288,6 +289,7 @@ Public Class clsFakturBeli
                 Dim sz As SizeF = g.MeasureString(arrnew, fn)
                 If sz.Width > p.IW - iX - BatasString And wrap Then
                     Dim c As Char
+                    strx = "" : strnew = ""
                     For Each c In arrnew
                         Dim szx As SizeF = g.MeasureString(strx, fn)
                         If szx.Width > p.IW - iX - BatasString Then
@@ -553,6 +555,7 @@ Public Class clsFakturBeli
         DrawRight("Harga", fnHeader, iSubTotal)
         Drawline()
 
+        Dim iAwal As Integer = iKonten
         For i As Integer = iKonten To Table.Rows.Count - 1
             Inf = Table.Rows(i)
             ' A row is drawn only if its wrapped description still ends above the reserved bottom
@@ -585,9 +588,12 @@ Public Class clsFakturBeli
                 Item += Inf("qty")
             End If
         Next
-        ' Page is 4 only right after the fourth page overflowed. Clearing HasMorePages ends the
-        ' job there, and the grand total block below then prints on that page.
-        If Page = 4 Then e.HasMorePages = False
+        ' A page that overflowed without drawing any row can never progress. Clearing HasMorePages
+        ' ends the job there, and the grand total block below then prints on that page.
+        If e.HasMorePages AndAlso iKonten = iAwal Then
+            e.HasMorePages = False
+            Page -= 1
+        End If
         ' The summary always starts at the same height, however many rows the page holds.
         Y = p.IH - iHeight
         Drawline()
@@ -599,19 +605,24 @@ Public Class clsFakturBeli
         ' them.
         Dim yVal As Integer = Y
         Dim pFont As New Font(fnHeader.FontFamily, fnHeader.Size + 2, fnHeader.Style)
-        ' When the row in Inf has a discount, Subtotal is total plus potongan. For example, total
-        ' 950000 with potongan 50000 gives 1000000. This block prints on every page.
-        If Inf("potongan") > 0 Then
+        ' When the rows have discounts, Subtotal is total plus the summed discount, each potongan
+        ' per unit. For example, total 950000 with potongan 25000 on 2 units gives 1000000. This
+        ' block prints on every page.
+        Dim TotalPotongan As Decimal = 0
+        For Each r As DataRow In Table.Rows
+            TotalPotongan += r("potongan") * r("qty")
+        Next
+        If TotalPotongan > 0 Then
             ' The offset puts the left edge of each smaller label under the left edge of "Grand
             ' Total" in the larger font.
             Y = DrawRight("Subtotal", fnHeader,
                      CInt(iHarga + jarak + g.MeasureString("Grand Total", pFont).Width - g.MeasureString("Subtotal", fnHeader).Width))
             Y = DrawRight(":  " & SimbolKurs, fnHeader, iHarga)
-            DrawRight(NoTitik(Inf("total") + Inf("potongan")), fnHeader)
+            DrawRight(NoTitik(Inf("total") + TotalPotongan), fnHeader)
             Y = DrawRight("Potongan", fnHeader,
                           CInt(iHarga + jarak + g.MeasureString("Grand Total", pFont).Width - g.MeasureString("Potongan", fnHeader).Width))
             Y = DrawRight(":  " & SimbolKurs, fnHeader, iHarga)
-            DrawRight(NoTitik(Inf("Potongan")), fnHeader)
+            DrawRight(NoTitik(TotalPotongan), fnHeader)
         End If
         ' Grand total, payment, change, amount in words and signatures appear only on the final
         ' page.
@@ -650,6 +661,7 @@ Public Class clsFakturBeli
             DrawCenter("(.....................................)", fnDetail, iQty + xxt, True, sx)
 
         End If
+        pFont.Dispose()
         ' Returns the cursor to the top for the next page.
         Y = p.Y
     End Sub
