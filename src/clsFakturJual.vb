@@ -121,12 +121,14 @@ Public Class clsFakturJual
             tmp &= arr(xCnt) & " "
             Dim sz = g.MeasureString(tmp, fn)
             If sz.Width > p.IW - iX - BatasString And tmp.Split(" ").Count > 2 And wrap Then
-                ' Left(tmp, Len - 1) drops the trailing space before the text is drawn.
-                g.DrawString(Microsoft.VisualBasic.Left(tmp, Microsoft.VisualBasic.Len(tmp) - 1), fn, Brushes.Black, (p.W - BatasString) / 2 + iX + p.X / 2, Y, sf)
-                tmp = ""
+                ' The line is drawn without the word that overflowed and its space, and that word
+                ' starts the next line.
+                g.DrawString(Microsoft.VisualBasic.Left(tmp, Microsoft.VisualBasic.Len(tmp) - Microsoft.VisualBasic.Len(arr(xCnt)) - 2), fn, Brushes.Black, (p.W - BatasString) / 2 + iX + p.X / 2, Y, sf)
+                tmp = arr(xCnt) & " "
                 Y += fn.Height
                 pos += fn.Height
-            ElseIf xCnt = arr.Count - 1 Then
+            End If
+            If xCnt = arr.Count - 1 Then
                 g.DrawString(Microsoft.VisualBasic.Left(tmp, Microsoft.VisualBasic.Len(tmp) - 1), fn, Brushes.Black, (p.W - BatasString) / 2 + iX + p.X / 2, Y, sf)
             End If
         Next
@@ -173,6 +175,7 @@ Public Class clsFakturJual
                     ' and the rest go into varTmp2. Because the check runs before each append,
                     ' the head can pass the limit by one character. The tail is not split
                     ' again.
+                    varTmp = "" : varTmp2 = ""
                     For Each c As Char In tmp
                         Dim szLen As SizeF = g.MeasureString(varTmp, fn)
                         If szLen.Width > p.IW - iX - BatasString Then
@@ -255,6 +258,7 @@ Public Class clsFakturJual
             Else
                 sz = g.MeasureString(tmp, fn)
                 If sz.Width > p.IW - iX - BatasString And wrap Then
+                    varTmp = "" : varTmp2 = ""
                     For Each c As Char In tmp
                         Dim szLen As SizeF = g.MeasureString(varTmp2, fn)
                         If szLen.Width > p.IW - iX - BatasString Then
@@ -303,6 +307,7 @@ Public Class clsFakturJual
             Else
                 sz = g.MeasureString(tmp, fn)
                 If sz.Width > p.IW - iX - BatasString And wrap Then
+                    varTmp = "" : varTmp2 = ""
                     For Each c As Char In tmp
                         Dim szLen As SizeF = g.MeasureString(varTmp2, fn)
                         If szLen.Width > p.IW - iX - BatasString Then
@@ -494,15 +499,19 @@ Public Class clsFakturJual
         Drawline()
         X1 = g.MeasureString("Kembalian", fnInfo).Width + 10
 
-        ' After the loop, dr is the last item row, so potongan, total, bayar and pembayaran
-        ' are read from it. Subtotal is total plus potongan.
-        If dr("potongan") > 0 Then
+        ' After the loop, dr is the last item row, so total, bayar and pembayaran are read
+        ' from it. Subtotal is total plus the discounts of all rows, each potongan per unit.
+        Dim TotalPotongan As Decimal = 0
+        For Each r As DataRow In Table.Rows
+            TotalPotongan += r("potongan") * r("qty")
+        Next
+        If TotalPotongan > 0 Then
             Y = DrawLeft("Subtotal", fnInfo)
             Y = DrawLeft(":", fnInfo, X1)
-            DrawRight(FormatNumber(dr("total") + dr("potongan"), 0), fnInfo)
+            DrawRight(FormatNumber(dr("total") + TotalPotongan, 0), fnInfo)
             Y = DrawLeft("Potongan", fnInfo)
             Y = DrawLeft(":", fnInfo, X1)
-            DrawRight(FormatNumber(dr("potongan"), 0), fnInfo)
+            DrawRight(FormatNumber(TotalPotongan, 0), fnInfo)
         End If
         Y = DrawLeft("Total", fnInfo)
         Y = DrawLeft(":", fnInfo, X1)
@@ -591,7 +600,7 @@ Public Class clsFakturJual
         DrawLeft(dr("tanggal") & " " & dr("waktu"), fnDetail, X1 + X2)
 
         ' X1 is reused as the width of the operator name. The right-hand colons sit just left
-        ' of that value. The customer labels below also use this X1.
+        ' of that value. The customer labels below go back to the label column.
         X1 = g.MeasureString(dr("operator"), fnDetail).Width
         Y -= 2 * fnDetail.Height
 
@@ -606,6 +615,7 @@ Public Class clsFakturJual
         DrawRight(dr("operator"), fnDetail)
 
         Drawline()
+        X1 = g.MeasureString("Tanggal/Waktu  ", fnDetail).Width
 
         Y = DrawLeft("Cust", fnDetail)
         Y = DrawLeft(":", fnDetail, X1)
@@ -643,6 +653,7 @@ Public Class clsFakturJual
         DrawRight("Harga", fnHeader, iSubTotal)
         Drawline()
         ' The loop resumes at iKonten. The comments below explain the break test.
+        Dim iAwal As Int32 = iKonten
         For i As Int32 = iKonten To Table.Rows.Count - 1
             dr = Table.Rows(i)
 
@@ -672,10 +683,11 @@ Public Class clsFakturJual
             Item += dr("qty")
 
         Next
-        ' When a break has just raised Page to 4, HasMorePages is cleared. Printing then ends
-        ' with this page, which receives the closing block.
-        If Page = 4 Then
+        ' A page that broke without drawing any row can never progress, so HasMorePages is
+        ' cleared. Printing then ends with this page, which receives the closing block.
+        If e.HasMorePages AndAlso iKonten = iAwal Then
             e.HasMorePages = False
+            Page -= 1
         End If
         ' The summary band always starts at this fixed height, wherever the items ended.
         Y = p.IH - hRow
@@ -689,17 +701,21 @@ Public Class clsFakturJual
         Dim iY As Int32 = Y
         ' The grand total uses the header font enlarged by 2.
         Dim f As New Font(fnHeader.FontFamily, fnHeader.Size + 2, fnHeader.Style)
-        If dr("potongan") > 0 Then
+        Dim TotalPotongan As Decimal = 0
+        For Each r As DataRow In Table.Rows
+            TotalPotongan += r("potongan") * r("qty")
+        Next
+        If TotalPotongan > 0 Then
             ' The offset adds the width of "Grand Total" in f and subtracts the label's own
             ' width. This makes each right-aligned label start at the same left edge as the
             ' grand total.
             Y = DrawRight("Subtotal", fnHeader, iHarga + X2 + g.MeasureString("Grand Total", f).Width - g.MeasureString("Subtotal", fnHeader).Width)
             Y = DrawRight(":  " & SimbolKurs, fnHeader, iHarga)
-            DrawRight(NoTitik(dr("total") + dr("potongan")), fnHeader)
+            DrawRight(NoTitik(dr("total") + TotalPotongan), fnHeader)
 
             Y = DrawRight("Potongan", fnHeader, iHarga + X2 + g.MeasureString("Grand Total", f).Width - g.MeasureString("Potongan", fnHeader).Width)
             Y = DrawRight(":  " & SimbolKurs, fnHeader, iHarga)
-            DrawRight(NoTitik(dr("Potongan")), fnHeader)
+            DrawRight(NoTitik(TotalPotongan), fnHeader)
         End If
         ' The closing block appears only on the page where the item loop finished, or on the
         ' forced last page.
@@ -743,6 +759,7 @@ Public Class clsFakturJual
             Y += 35
             DrawCenter("(.....................................)", fnDetail, iQty + X4, True, X3)
         End If
+        f.Dispose()
         ' The cursor goes back to the top so the next PrintPage call starts at p.Y.
         Y = p.Y
     End Sub
