@@ -125,6 +125,7 @@ Public Class clsReportBeli : Inherits PrintDocument
         ColDes = ColModal + g.MeasureString("99.999.999", fnDetail).Width
 
         Dim Tinggi As Integer
+        Dim Kepala As Integer = GetHeightString(a.NamaToko, fnJudul) + GetHeightString(a.Keterangan, fnKeterangan) * 3 + GetHeightString("M", fnHeader) + GetHeightString("M", fnDetail)
         Select Case Mode
             Case "Pengelompokan"
                 ' Groups by product within each Filter value and orders by the Filter column
@@ -186,13 +187,12 @@ ULang:
                     If Leveling.LevelIndex = 0 Then Tinggi += GetHeightString(NoTitik(Total - Modal), fnHeader2)
                     If Not Terakhir Then GoTo pAwal
                 Next
-                ' Counts whole pages by repeated subtraction. With p.IH + p.Y = 1000 and Tinggi =
-                ' 2350, the steps are 2350 to 1350 (Pages 2) and 1350 to 350 (Pages 3), so Pages
-                ' ends at 3.
+                ' Counts whole pages by repeated subtraction. Each page holds p.IH, and every
+                ' further page repeats the header, so it takes p.IH less the header height.
                 Pages = 1
-                Do Until Tinggi < p.IH + p.Y
+                Do Until Tinggi <= p.IH
                     Pages += 1
-                    Tinggi -= p.IH + p.Y
+                    Tinggi -= p.IH - Kepala
                 Loop
 
                 AddHandler PrintPage, AddressOf PrintLaporanPengelompokan
@@ -212,9 +212,9 @@ ULang:
                     Tinggi += GetHeightString(r("nama_produk"), fnDetail, ColNo, True, ColDes)
                 Next
                 Pages = 1
-                Do Until Tinggi < p.IH + p.Y
+                Do Until Tinggi <= p.IH
                     Pages += 1
-                    Tinggi -= p.IH + p.Y
+                    Tinggi -= p.IH - Kepala
                 Loop
 
                 AddHandler PrintPage, AddressOf PrintLaporanPenggabungan
@@ -234,13 +234,14 @@ ULang:
                     Tinggi += GetHeightString(r(Replace(Filter, " ", "_")), fnDetail, ColNo, True, ColDes)
                 Next
                 Pages = 1
-                Do Until Tinggi < p.IH + p.Y
+                Do Until Tinggi <= p.IH
                     Pages += 1
-                    Tinggi -= p.IH + p.Y
+                    Tinggi -= p.IH - Kepala
                 Loop
 
                 AddHandler PrintPage, AddressOf PrintLaporanRingkas
         End Select
+        g.Dispose()
     End Sub
 
 #Region "Generate"
@@ -312,6 +313,7 @@ ULang:
                 ' A single word wider than the space is split by characters. The part that fits
                 ' (s2) is drawn on this line and the rest (tmpstr2) goes onto the next.
                 If l.Width > p.IW - iX - BatasString And wrap Then
+                    s2 = "" : tmpstr2 = ""
                     For Each s As Char In tmpstr
                         Dim l2 As SizeF
                         l2 = g.MeasureString(s2, fn)
@@ -418,6 +420,7 @@ ULang:
             Else
                 l = g.MeasureString(tmpstr, fn)
                 If l.Width > p.IW - iX - BatasString And wrap Then
+                    s2 = "" : tmpstr2 = ""
                     For Each s As Char In tmpstr
                         Dim l2 As SizeF
                         l2 = g.MeasureString(s2, fn)
@@ -470,6 +473,7 @@ ULang:
             Else
                 l = g.MeasureString(tmpstr, fn)
                 If l.Width > p.IW - iX - BatasString And wrap Then
+                    s2 = "" : tmpstr2 = ""
                     For Each s As Char In tmpstr
                         Dim l2 As SizeF
                         l2 = g.MeasureString(s2, fn)
@@ -702,6 +706,7 @@ pAwal:
             If p.IH + p.Y < Y + GetHeightString(Filter, fnHeader) + GetHeightString(Filter, fnHeader2) Then
                 e.HasMorePages = True
                 iKonten = i : Y = p.Y
+                iNum = 0
                 Page += 1
                 Exit Sub
             Else
@@ -766,9 +771,9 @@ ULang:
                 Page += 1
                 Exit Sub
             Else
-                ' A short rule that starts at p.IW - ColDisc - Spasing and runs to the right
-                ' margin, above the subtotal.
-                DrawlineX(p.IW - ColDisc - Spasing, p.IW + p.X)
+                ' A short rule that starts ColDisc + Spasing left of the right margin and runs to
+                ' it, above the subtotal.
+                DrawlineX(p.IW + p.X - ColDisc - Spasing, p.IW + p.X)
                 Y = DrawRight("Jumlah ", fnHeader2, ColQty + Spasing)
                 Y = DrawRight(":", fnHeader2, ColQty - 5 + g.MeasureString("Rp", fnHeader2).Width)
                 DrawRight(NoTitik(Qty), fnHeader2)
