@@ -136,6 +136,7 @@ Public Class clsReportMasuk
 
         ' Each branch runs its query, adds up an estimated content height to set Pages, and
         ' attaches the matching PrintPage handler.
+        Dim Kepala As Integer = GetHeightString(a.NamaToko, fnJudul) + GetHeightString(a.Keterangan, fnKeterangan) * 3 + GetHeightString("M", fnHeader) + GetHeightString("M", fnDetail)
         Select Case Mode
             Case "Pengelompokan"
                 ' Groups per product within each value of the filter column. harga_pokok is total
@@ -201,13 +202,11 @@ GenerateD:
                     ' current row's group.
                     If Not sL Then GoTo Generate2
                 Next
-                ' Counts whole page heights (p.IH + p.Y). For example, 2500 with a page of 1100
-                ' goes 2500 → 1400 → 300, giving Pages = 3. An exact multiple such as 2200 also
-                ' gives 3.
+                ' Counts whole pages: each further page holds p.IH less the repeated header.
                 Pages = 1
-                Do While iHeight >= p.IH + p.Y
+                Do While iHeight > p.IH
                     Pages += 1
-                    iHeight -= (p.IH + p.Y)
+                    iHeight -= p.IH - Kepala
                 Loop
                 AddHandler PrintPage, AddressOf PrintLaporanPengelompokan
             Case "Penggabungan"
@@ -227,9 +226,9 @@ GenerateD:
                     iHeight += GetHeightString(r("nama_produk"), fnDetail, ColNo, True, ColDes)
                 Next
                 Pages = 1
-                Do While iHeight >= p.IH + p.Y
+                Do While iHeight > p.IH
                     Pages += 1
-                    iHeight -= (p.IH + p.Y)
+                    iHeight -= p.IH - Kepala
                 Loop
                 AddHandler PrintPage, AddressOf PrintLaporanPenggabungan
             Case "Ringkas"
@@ -252,12 +251,13 @@ GenerateD:
                     iHeight += GetHeightString(r(Replace(Filter, " ", "_")), fnDetail, ColNo, True, ColDes)
                 Next
                 Pages = 1
-                Do While iHeight >= p.IH + p.Y
+                Do While iHeight > p.IH
                     Pages += 1
-                    iHeight -= (p.IH + p.Y)
+                    iHeight -= p.IH - Kepala
                 Loop
                 AddHandler PrintPage, AddressOf PrintLaporanRingkas
         End Select
+        g.Dispose()
 
     End Sub
 
@@ -318,6 +318,7 @@ GenerateD:
             Else 'Kalau tidak memenuhi Kondisi di atas
                 strL = g.MeasureString(TextBawah, fn)
                 If strL.Width > p.IW - iX - BatasString And wrap Then
+                    DataSisa = "" : HasilPisah = ""
                     For Each Huruf In TextBawah
                         Dim strPisah As SizeF = g.MeasureString(DataSisa, fn)
                         If strPisah.Width > p.IW - iX - BatasString Then
@@ -406,6 +407,7 @@ GenerateD:
             Else 'Kalau tidak memenuhi Kondisi di atas
                 strL = g.MeasureString(TextBawah, fn)
                 If strL.Width > p.IW - iX - BatasString And wrap Then
+                    DataSisa = "" : HasilPisah = ""
                     For Each Huruf In TextBawah
                         Dim strPisah As SizeF = g.MeasureString(DataSisa, fn)
                         If strPisah.Width > p.IW - iX - BatasString Then
@@ -447,6 +449,7 @@ GenerateD:
             Else 'Kalau tidak memenuhi Kondisi di atas
                 strL = g.MeasureString(TextBawah, fn)
                 If strL.Width > p.IW - iX - BatasString And wrap Then
+                    DataSisa = "" : HasilPisah = ""
                     For Each Huruf In TextBawah
                         Dim strPisah As SizeF = g.MeasureString(DataSisa, fn)
                         If strPisah.Width > p.IW - iX - BatasString Then
@@ -674,6 +677,7 @@ Generate2:
             If p.IH + p.Y < Y + GetHeightString(Filter, fnHeader) + GetHeightString(Filter, fnHeader2) Then
                 e.HasMorePages = True
                 iKonten = i
+                iNum = 0
                 Y = p.Y
                 Page += 1
                 Exit Sub
@@ -726,9 +730,9 @@ GenerateD:
                 Page += 1
                 Exit Sub
             End If
-            ' Short rule spanning only the numeric columns, from p.IW - ColDisc - Spasing to the
-            ' right edge.
-            DrawlineX(p.IW - ColDisc - Spasing, p.IW + p.X)
+            ' Short rule spanning only the numeric columns, from ColDisc + Spasing left of the
+            ' right edge to the right edge.
+            DrawlineX(p.IW + p.X - ColDisc - Spasing, p.IW + p.X)
             Y = DrawRight("Jumlah ", fnHeader2, ColQty + Spasing)
             Y = DrawRight(":", fnHeader2, ColQty - 5 + g.MeasureString("Rp", fnHeader2).Width)
             DrawRight(NoTitik(Qty), fnHeader2)
