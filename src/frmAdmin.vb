@@ -72,10 +72,25 @@ Public Class frmAdmin
 
     Private Sub tcari_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tcari.TextChanged
         Try
-            db.ActiveTable.DefaultView.RowFilter = "username like '%" & sender.text & "%'"
+            db.ActiveTable.DefaultView.RowFilter = "username like '%" & FilterText(CStr(sender.text)) & "%'"
         Catch ex As Exception
         End Try
     End Sub
+
+    Private Function FilterText(ByVal value As String) As String
+        Dim sb As New System.Text.StringBuilder
+        For Each ch As Char In value
+            Select Case ch
+                Case "["c, "]"c, "*"c, "%"c
+                    sb.Append("[").Append(ch).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(ch)
+            End Select
+        Next
+        Return sb.ToString()
+    End Function
 
     Private Sub dgv_CellClick(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgv.CellClick
         Edit()
