@@ -17,6 +17,7 @@ Public Class frmBayarBeli
         ' Without this, the form's KeyDown and KeyPress handlers would not see keys sent to the
         ' focused control.
         Me.KeyPreview = True
+        Me.CancelButton = bBatal
     End Sub
 
     Private Sub frmBayarBeli_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -56,7 +57,7 @@ Public Class frmBayarBeli
                         If tBayar.SelectionLength = 0 Then
                             tBayar.AppendText(e.KeyChar)
                         Else
-                            tBayar.Text = Replace(tBayar.Text, tBayar.SelectedText, e.KeyChar)
+                            tBayar.SelectedText = e.KeyChar
                         End If
                     End If
                 End If
