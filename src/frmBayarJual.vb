@@ -10,6 +10,7 @@ Public Class frmBayarJual
         ' KeyPreview lets the form's KeyDown and KeyPress handlers see keys before the focused
         ' control, so Enter saves from any field.
         Me.KeyPreview = True
+        Me.CancelButton = bBatal
     End Sub
 
     Private Sub frmBayarJual_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -92,9 +93,8 @@ Public Class frmBayarJual
                         If tBayar.SelectionLength = 0 Then
                             tBayar.AppendText(e.KeyChar)
                         Else
-                            ' Replace swaps every occurrence of the selected text, not only the
-                            ' selection itself.
-                            tBayar.Text = Replace(tBayar.Text, tBayar.SelectedText, e.KeyChar)
+                            ' The typed key takes the place of the current selection only.
+                            tBayar.SelectedText = e.KeyChar
                         End If
                     End If
                 End If
