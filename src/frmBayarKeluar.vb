@@ -14,6 +14,7 @@ Public Class frmBayarKeluar
         ' Without KeyPreview, the form-level KeyDown and KeyPress handlers below would not see
         ' keys typed into the text boxes.
         KeyPreview = True
+        CancelButton = bBatal
     End Sub
 
     Private Sub frmBayarKeluar_KeyDown(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
@@ -52,9 +53,8 @@ Public Class frmBayarKeluar
                         If tBayar.SelectionLength = 0 Then
                             tBayar.AppendText(e.KeyChar)
                         Else
-                            ' Replace changes every occurrence of the selected text, so with
-                            ' "1010" and "10" selected, typing 5 gives "55".
-                            tBayar.Text = Replace(tBayar.Text, tBayar.SelectedText, e.KeyChar)
+                            ' The typed key replaces only the selection.
+                            tBayar.SelectedText = e.KeyChar
                         End If
                     End If
                 End If
