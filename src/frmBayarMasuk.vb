@@ -17,6 +17,7 @@ Public Class frmBayarMasuk
         ' Without this, the form's KeyDown and KeyPress would not fire while a child control has
         ' focus.
         Me.KeyPreview = True
+        Me.CancelButton = bBatal
 
     End Sub
 
@@ -69,9 +70,8 @@ Public Class frmBayarMasuk
                             tBayar.AppendText(e.KeyChar) 'penambahah karakter
 
                         Else
-                            ' Replace changes every occurrence of the selected text, not only the
-                            ' selection.
-                            tBayar.Text = Replace(tBayar.Text, tBayar.SelectedText, e.KeyChar)
+                            ' The typed character replaces only the selection.
+                            tBayar.SelectedText = e.KeyChar
 
                         End If
                     End If
