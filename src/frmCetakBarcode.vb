@@ -80,6 +80,7 @@ grid:
             Try
                 'Menyimpan isi dari textbox tCari ke dalam variable kodeproduk
                 Dim kodeproduk As String
+                Dim jumlah As Integer
                 Select Case e.KeyCode
                     ' With KeyPreview on, Enter in the search box arrives here. If several rows
                     ' match and the current one's code equals the typed text exactly, ignoring
@@ -87,9 +88,13 @@ grid:
                     Case Keys.Return
                         'Jika terdapat lebih dari 1 produk dengan kode yang sama
                         kodeproduk = tCari.Text
-                        If dgv.Rows.Count > 1 Then
+                        jumlah = 0
+                        For Each r As DataGridViewRow In dgv.Rows
+                            If UCase(r.Cells("kode_produk").Value) = UCase(kodeproduk) Then jumlah += 1
+                        Next
+                        If jumlah > 1 Then
                             If UCase(dgv.CurrentRow.Cells("kode_produk").Value) = UCase(kodeproduk) Then
-                                MsgBox("Terdapat " & dgv.Rows.Count & " produk dengan kode barang ini. Silahkan pilih yang sesuai!", MsgBoxStyle.Exclamation, "Duplikasi Kode Barang")
+                                MsgBox("Terdapat " & jumlah & " produk dengan kode barang ini. Silahkan pilih yang sesuai!", MsgBoxStyle.Exclamation, "Duplikasi Kode Barang")
                                 'Ambil data barang variable kodeproduk
                                 'Menambahkan text diakhir teks secara otomatis untuk trigger filter data pada datagridview dgv
                                 'Mengubah visibility datagridview dgv
@@ -113,7 +118,7 @@ selesai:
                         e.Handled = True
                     Case Keys.Down
                         'Membuat pilihan dalam datagridview dgv bergerak kebawah
-                        If dgv.Visible Then
+                        If dgv.Visible AndAlso (tCari.Focused OrElse dgv.Focused) Then
                             With dgv
                                 .Focus()
                                 .setBaris(.CurrentRow.Index + 1)
@@ -122,7 +127,7 @@ selesai:
                         End If
                     Case Keys.Up
                         'Membuat pilihan dalam datagridview dgv bergerak keatas
-                        If dgv.Visible Then
+                        If dgv.Visible AndAlso (tCari.Focused OrElse dgv.Focused) Then
                             With dgv
                                 .Focus()
                                 .setBaris(.CurrentRow.Index - 1)
@@ -472,9 +477,8 @@ selesai:
                     If tCari.SelectionLength = 0 Then
                         tCari.AppendText(e.KeyChar)
                     Else
-                        ' Replace swaps every occurrence of the selected text, not only the
-                        ' selected range.
-                        tCari.Text = Replace(tCari.Text, tCari.SelectedText, e.KeyChar)
+                        ' The typed character replaces only the selected range.
+                        tCari.SelectedText = e.KeyChar
                     End If
                 End If
                 ' Character code 1 is Ctrl+A. The line above has already appended it, so it is
