@@ -18,6 +18,7 @@ Public Class frmCetakHarga
     ''' "X" priced 150000 is sent as "X|150000".
     ''' </summary>
     Public Sub pilih()
+        If dgv.CurrentRow Is Nothing Then Exit Sub
         If Not IsNothing(Preview) Then
             Preview.Dispose()
         End If
@@ -33,23 +34,28 @@ Public Class frmCetakHarga
     Private Sub frmCetakHarga_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If Not Me.Enabled Then Exit Sub
         Dim KataKunci As String
+        Dim jumlah As Integer
 
         Try
             Select Case e.KeyCode
                 Case Keys.Enter
                     KataKunci = tCari.Text
                     ' When the current row's code equals the typed text, ignoring case, and more
-                    ' than one row is listed, the code jumps to exit_enter and skips pilih so the
+                    ' than one listed row has that code, the code jumps to exit_enter and skips pilih so the
                     ' user picks from the list.
-                    If dgv.Rows.Count > 1 Then
+                    jumlah = 0
+                    For Each r As DataGridViewRow In dgv.Rows
+                        If UCase(r.Cells("kode_produk").Value) = UCase(KataKunci) Then jumlah += 1
+                    Next
+                    If jumlah > 1 Then
                         If UCase(dgv.CurrentRow.Cells("kode_produk").Value) = UCase(KataKunci) Then
-                            MsgBox("Terdapat " & dgv.Rows.Count & " produk dengan kode barang ini. Silahkan pilih yang sesuai!", MsgBoxStyle.Exclamation, "Duplikasi Kode Barang")
+                            MsgBox("Terdapat " & jumlah & " produk dengan kode barang ini. Silahkan pilih yang sesuai!", MsgBoxStyle.Exclamation, "Duplikasi Kode Barang")
                             KataKunci = dgv.CurrentRow.Cells("kode_produk").Value
                             ' Changing the text refilters through TextChanged, so the exact-code
                             ' filter and making the grid visible must come after this line or they
                             ' would be overwritten.
                             tCari.Text &= Chr(160)
-                            dgv.Filter("kode_produk='" & KataKunci & "'")
+                            dgv.Filter("kode_produk='" & Replace(KataKunci, "'", "''") & "'")
                             dgv.Visible = True
                             GoTo exit_enter
                         End If
@@ -60,14 +66,14 @@ exit_enter:
                 Case Keys.Down
                     ' Up and Down only move the grid's row while it is shown; Handled stops
                     ' further processing of the key.
-                    If Not dgv.Visible Then Exit Select
+                    If Not dgv.Visible OrElse Not (tCari.Focused OrElse dgv.Focused) Then Exit Select
                     With dgv
                         .Focus()
                         .setBaris(.CurrentRow.Index + 1)
                         e.Handled = True
                     End With
                 Case Keys.Up
-                    If Not dgv.Visible Then Exit Select
+                    If Not dgv.Visible OrElse Not (tCari.Focused OrElse dgv.Focused) Then Exit Select
                     With dgv
                         .Focus()
                         .setBaris(.CurrentRow.Index - 1)
@@ -94,9 +100,9 @@ exit_enter:
                         If tCari.SelectionLength = 0 Then
                             tCari.AppendText(e.KeyChar)
                         Else
-                            ' Replace changes every occurrence of the selected text, so with
-                            ' "abab" and "ab" selected, typing "x" gives "xx".
-                            tCari.Text = Replace(tCari.Text, tCari.SelectedText, e.KeyChar)
+                            ' Only the selected text is replaced, so with "abab" and the
+                            ' first "ab" selected, typing "x" gives "xab".
+                            tCari.SelectedText = e.KeyChar
                         End If
                     End If
                 End If
@@ -139,7 +145,7 @@ exit_enter:
             Else
                 ' Substring match on name or code, e.g. "sam" becomes nama_produk like '%sam%' or
                 ' kode_produk like '%sam%'.
-                Filter = "nama_produk like '%" & tCari.Text & "%' or kode_produk like '%" & tCari.Text & "%'"
+                Filter = "nama_produk like '%" & Replace(tCari.Text, "'", "''") & "%' or kode_produk like '%" & Replace(tCari.Text, "'", "''") & "%'"
             End If
             dgv.Filter(Filter)
             If dgv.Rows.Count = 0 Then
