@@ -68,8 +68,8 @@ Public Class frmEditPilihBeli
         Dim Qtyb As Integer = tBaru.Value
         Dim Stok As Integer = tStok.Value
         Dim Qty As Integer = tQty.Value
-        Dim hargaQtyl As Integer = Qtyl * Stok
-        Dim hargaQtyb As Integer = Qtyb * Qty
+        Dim hargaQtyl As Int64 = CLng(Qtyl) * Stok
+        Dim hargaQtyb As Int64 = CLng(Qtyb) * Qty
         Dim TotalQty As Integer = Stok + Qty
         Me.tMarkup.Text = FormatNumber((hargaQtyl + hargaQtyb) / TotalQty, 0)
         ' When stock and qty are both zero the division is 0/0, and this check then shows the new
@@ -84,10 +84,10 @@ Public Class frmEditPilihBeli
         End If
         With frmTambahBeli
             Dim dr01 As DataRow
-            ' This product's serials in dtSNList are replaced as a whole: the old entries are
-            ' deleted first, then every scanned one is added back.
+            ' When editing, this product's serials in dtSNList are replaced as a whole: the old
+            ' entries are deleted first, then every scanned one is added back.
             For Each dr01 In .dtSNList.Select("id_produk='" & idProduk & "'")
-                dr01.Delete()
+                If editb Then dr01.Delete()
             Next
 
             ' Iterating the table rows rather than the view means serials hidden by the tCari
