@@ -24,7 +24,9 @@ Public Class frmEditPilihJual
             ' The cost price rides in tJual.Tag until it is copied into a new line.
             tJual.Tag = .Cells("harga_pokok").Value
             tStok.Text = .Cells("stok").Value
+            cLevel_SelectedIndexChanged(cLevel, EventArgs.Empty)
             tQty.Text = 1
+            tTotal.Text = (tJual.Value - tDiskon.Value) * tQty.Value
         End With
     End Sub
     Sub edit(ByVal dr As DataGridViewRow)
@@ -35,11 +37,11 @@ Public Class frmEditPilihJual
             frmTambahJual.DGV.Filter("id_produk='" & .Cells("id_produk").Value & "'")
             dr2 = frmTambahJual.DGV.CurrentRow
             tNama.Text = .Cells("nama_produk").Value
-            tJual.Text = .Cells("harga").Value
             tQty.Text = .Cells("qty").Value
             ' When the index changes, cLevel_SelectedIndexChanged runs, reloading tJual from dr2
-            ' and recomputing tTotal.
+            ' and recomputing tTotal; the line's stored price is then put back.
             cLevel.SelectedIndex = .Cells("level").Value
+            tJual.Text = .Cells("harga").Value
             tStok.Text = dr2.Cells("stok").Value
             tDiskon.Text = .Cells("disc_(rp)").Value
             tTotal.Text = .Cells("subtotal").Value
@@ -91,9 +93,10 @@ Public Class frmEditPilihJual
                         Else
                             .Rows(i).Item("HARGA") = tJual.Value
                         End If
-                        ' Per-unit discounts add up: 1000 existing plus 500 new gives 1500.
-                        .Rows(i).Item("disc_(rp)") = tDiskon.Value + Nomer(.Rows(i).Item("disc_(rp)"))
-                        ' E.g. (50000 − 1500) × 4 = 194000.
+                        ' Per-unit discounts are averaged over the merged quantity: 1000 on 2 existing
+                        ' units plus 500 on 2 new gives 750.
+                        If Nomer(.Rows(i).Item("qty")) <> 0 Then .Rows(i).Item("disc_(rp)") = (tDiskon.Value * tQty.Value + Nomer(.Rows(i).Item("disc_(rp)")) * (Nomer(.Rows(i).Item("qty")) - tQty.Value)) / Nomer(.Rows(i).Item("qty"))
+                        ' E.g. (50000 − 750) × 4 = 197000.
                         .Rows(i).Item("subtotal") = Nomer(Nomer(.Rows(i).Item("harga")) - Nomer(.Rows(i).Item("disc_(RP)"))) * Nomer(.Rows(i).Item("qty"))
                         frmTambahJual.listDGV.setBaris(i)
                         ' Jumping past Rows.Add keeps a repeated product on one line.
