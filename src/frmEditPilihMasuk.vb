@@ -53,7 +53,7 @@ Public Class frmEditPilihMasuk
             tTotal.Text = tBaru.Value * tQty.Value
         End If
 
-        Dim harga_pokok1, harga_pokok2 As Integer
+        Dim harga_pokok1, harga_pokok2 As Long
         harga_pokok1 = tLama.Value
         harga_pokok2 = tBaru.Value
         Dim s1, s2, s As Integer, harga_pokok As Double
@@ -72,11 +72,12 @@ Public Class frmEditPilihMasuk
         If tQty.Value = 0 Then
             MsgBox("Masukkan Stok", MsgBoxStyle.Exclamation, "Data Tidak Lengkap") : Exit Sub
         End If
-        ' Deleting this product's serials and re-adding every table row makes the grid the full
-        ' set. The tCari row filter does not hide rows from DataSource.rows.
+        ' In edit mode this product's serials are replaced by the table's rows; in add mode the
+        ' table's rows are appended to the serials already listed. The tCari row filter does not
+        ' hide rows from DataSource.rows.
         Dim dt2() As DataRow = frmTambahMasuk.dtSNList.Select("id_produk='" & idProduk & "'")
         For i As Integer = 0 To dt2.Length - 1
-            dt2(i).Delete()
+            If editb Then dt2(i).Delete()
         Next
         For Each dr1 As DataRow In DGVSN.DataSource.rows
             frmTambahMasuk.dtSNList.Rows.Add(dr1("sn"), idProduk)
