@@ -8,8 +8,9 @@
 ''' </summary>
 Public Class frmImpor
     ''' <summary>
-    ''' The lookup tables are loaded once per save and not refreshed inside the loop, so a name new
-    ''' to the database builds an insert statement on every row that carries it.
+    ''' The lookup tables are loaded once per save. Only dtSupplier gains a row for each supplier
+    ''' inserted in the loop, so a category or vendor name new to the database builds an insert
+    ''' statement on every row that carries it.
     ''' </summary>
     Dim dt, dtProduk, dtSupplier, dtKategori, dtVendor As DataTable
     ''' <summary>
@@ -59,21 +60,23 @@ Public Class frmImpor
 
             ' Only the first line is used, to count columns. For example, "A01;Kabel;10" gives
             ' three columns for the temporary table.
-            Dim lines() = BacaFile(xImpor.FileName).Split(vbCr)
+            Dim isi As String = BacaFile(xImpor.FileName)
+            Dim lines() = isi.Split(New Char() {ControlChars.Cr, ControlChars.Lf})
             Dim splits() = lines(0).Split(";"c)
 
             BuatTabelSementara(splits.Length)
-            db.ImporCSVSilent("tbsementara", xImpor.FileName)
+            db.ImporCSVSilent("tbsementara", xImpor.FileName, If(isi.Contains(vbCrLf), "\r\n", "\n"))
             dt = db.GetDatatable("select * from tbsementara")
             dgv.DataSource = dt
             dgv.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.DisplayedCells
 
-            ' Any failure in the steps above is swallowed, and the grid keeps whatever it last
-            ' showed.
+            ' Any failure in the steps above is reported, and the grid is cleared.
             OneOne()
 
         Catch ex As Exception
-
+            dgv.DataSource = Nothing
+            dt = Nothing
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Impor")
         End Try
     End Sub
 
@@ -242,9 +245,14 @@ Public Class frmImpor
             End Try
 
             If dtSupplier.Select("nama_supplier='" & EscFilter(supid) & "'").Length = 0 Then
+                Dim sid = db.Notis("tbsupplier", "id_supplier", "S", 4)
                 query = query & "insert into tbsupplier values('" & _
-                db.Notis("tbsupplier", "id_supplier", "S", 4) & "','" & _
+                sid & "','" & _
                 EscSql(supid) & "','-','-','-') on duplicate key update id_supplier=id_supplier;"
+                Dim rSup As DataRow = dtSupplier.NewRow()
+                rSup("id_supplier") = sid
+                rSup("nama_supplier") = supid
+                dtSupplier.Rows.Add(rSup)
 
             End If
 
