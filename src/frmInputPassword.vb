@@ -13,8 +13,8 @@ Public Class frmInputPassword
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        ' Any runtime error jumps to L0, which reports only when the connection is closed, so
-        ' other failures pass silently.
+        ' Any runtime error jumps to L0, which reports a closed connection or else the error
+        ' description.
         On Error GoTo L0
         If tUser.Text = "" Then
             MsgBox("Harap masukkan username", MsgBoxStyle.Exclamation, "Data Belum Lengkap")
@@ -65,11 +65,13 @@ Public Class frmInputPassword
             .Reader.Dispose()
         End With
 L0:
-        ' L0 is also reached when the normal path ends, because no Exit Sub comes before it. The
-        ' message appears only if the connection is closed.
+        ' L0 is also reached when the normal path ends, because no Exit Sub comes before it. A
+        ' message appears if the connection is closed or if a runtime error occurred.
         If db.Connection.State = ConnectionState.Closed Then
             MsgBox("Database MySql tidak terpasang dengan benar." & vbCrLf & _
               "Silahkan hubungi kontak kami di www.galnetor.com !", MsgBoxStyle.Exclamation, "Kesalahan")
+        ElseIf Err.Number <> 0 Then
+            MsgBox(Err.Description, MsgBoxStyle.Exclamation, "Kesalahan")
         End If
 
 
