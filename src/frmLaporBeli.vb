@@ -142,10 +142,10 @@ Public Class frmLaporBeli
                     query = query & .Update("tbdetailBeli")
                 End With
                 ' The stock row is changed only for ids without #. The value is built as text, for
-                ' example "stok+2" for a qty of 2.
+                ' example "stok-2" for a qty of 2.
                 If Not id.Contains("#") Then
                     db.Edit("id_produk='" & SqlText(id) & "'")
-                    db.Items("stok", "stok+" & qty, True)
+                    db.Items("stok", "stok-" & qty, True)
                     query = query & db.Update("tbproduk")
                 End If
                 .Execute(query)
@@ -209,7 +209,7 @@ Public Class frmLaporBeli
 
                     notisbrgkeluar = notisbrgkeluar + .Update("tbdetailkeluar")
                     .Edit("id_produk='" & SqlText(rs("id_produk")) & "'")
-                    .Items("stok", "stok+" & rs("qty"), True)
+                    .Items("stok", "stok-" & rs("qty"), True)
                     notisbrgkeluar += db.Update("tbproduk")
                     notisbrgkeluar += SetMutasi(nfaktur, rs("id_produk"), "keluar", rs("qty"))
                 End With
@@ -252,19 +252,20 @@ Public Class frmLaporBeli
     Sub FilterData()
         Try
             Dim pencarian As String
+            Dim cari As String = tCari.Text.Replace("'", "''")
             If cFilter.SelectedIndex = 0 Then
                 If cOperator.Text = "SEMUA" Then
-                    pencarian = "faktur like '%" & tCari.Text & "%'"
+                    pencarian = "faktur like '%" & cari & "%'"
                 Else
-                    pencarian = "faktur like '%" & tCari.Text & "%' and operator='" & cOperator.Text & "'"
+                    pencarian = "faktur like '%" & cari & "%' and operator='" & cOperator.Text & "'"
                 End If
             Else
                 If cOperator.Text = "SEMUA" Then
-                    pencarian = "nama_produk like '%" & tCari.Text & "%' or faktur like '%" & tCari.Text & "%'"
+                    pencarian = "nama_produk like '%" & cari & "%' or faktur like '%" & cari & "%'"
                 Else
                     ' The parentheses make the operator condition apply to both matches. Without
                     ' them AND binds first, and a faktur match from any operator would pass.
-                    pencarian = "(nama_produk like '%" & tCari.Text & "%' or faktur like '%" & tCari.Text & "%')  and operator='" & cOperator.Text & "'"
+                    pencarian = "(nama_produk like '%" & cari & "%' or faktur like '%" & cari & "%')  and operator='" & cOperator.Text & "'"
                 End If
             End If
 
@@ -285,7 +286,7 @@ Public Class frmLaporBeli
     ''' </summary>
     Sub hitung()
         Dim dt As DataTable
-        Dim total = 0
+        Dim total As Decimal = 0
         If cFilter.SelectedIndex = 0 Then
             dt = dtRingkas
         Else
