@@ -42,7 +42,7 @@ Public Class frmLaporJual
         dgvSN.Columns("id_produk").Visible = False
         dgvSN.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
         dgv.DataSource = Nothing
-        ' Re-enabled on every reload because SN mode disables it further down.
+        ' Re-enabled on every reload.
         Me.bHapus.Enabled = True
         If cFilter.SelectedIndex = 0 Then
             ' Groups the detail lines per invoice. For example, 5 units at cost 10,000 plus 1 at
@@ -69,7 +69,7 @@ Public Class frmLaporJual
             dgv.Columns("id_produk").Visible = False
             dgv.Columns("modal").Visible = False
             bHapus.Text = "[DEL] Retur"
-            bHapus.Enabled = False
+            bHapus.Enabled = True
             dgv.Columns("total").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
             With dgv.Columns("total").DefaultCellStyle
                 .Format = "#,##0"
@@ -85,9 +85,10 @@ Public Class frmLaporJual
     End Sub
     ''' <summary>
     ''' Mode 0 deletes the whole invoice, mode 1 returns an item line, and mode 2 returns the
-    ''' selected row's serial. Any error in mode 2, such as having no current row, is swallowed.
+    ''' selected row's serial. Any error in mode 2 is shown in a message.
     ''' </summary>
     Private Sub bHapus_Click(sender As System.Object, e As System.EventArgs) Handles bHapus.Click
+        If dgv.CurrentRow Is Nothing Then Exit Sub
         If cFilter.SelectedIndex = 0 Then
             HapusTransaksi()
         ElseIf cFilter.SelectedIndex = 1 Then
@@ -96,6 +97,7 @@ Public Class frmLaporJual
             Try
                 ReturBarang(dgv.CurrentRow.Cells("sn").Value)
             Catch ex As Exception
+                MsgBox(ex.Message, vbExclamation, "Kesalahan")
             End Try
         End If
     End Sub
@@ -140,6 +142,8 @@ Public Class frmLaporJual
                         qty1 = InputBox("Masukkan Qty/Jumlah yang diretur!", "Retur Penjualan " & nama_produk, qty)
                         If qty1 = "" Then Exit Sub
                         If Not IsNumeric(qty1) Then
+                            MsgBox("Harap isi qty dengan benar", vbExclamation, "Kesalahan")
+                        ElseIf Val(qty1) <= 0 Then
                             MsgBox("Harap isi qty dengan benar", vbExclamation, "Kesalahan")
                         ElseIf Val(qty1) > Val(qty) Then
                             MsgBox("Qty tidak boleh lebih dari qty penjualan!", vbExclamation, "Kesalahan")
@@ -194,6 +198,12 @@ Public Class frmLaporJual
                             cek &= db.Update("tbproduk")
                             '==MUTASI==
                             cek &= SetMutasi(f, id_produk, "penjualan", -qty)
+                            If SN <> "" Then
+                                .Add()
+                                .Items("sn", SN)
+                                .Items("id_produk", id_produk)
+                                cek &= .Update("tbsnproduk")
+                            End If
                         End If
                         ' The header, the detail row, and any stock and mutation writes all go
                         ' through this one Execute call.
@@ -323,17 +333,18 @@ Public Class frmLaporJual
         If o = "SEMUA" Then
             o = " like '%%'"
         Else
-            o = "='" & o & "'"
+            o = "='" & o.Replace("'", "''") & "'"
         End If
+        Dim cari As String = tCari.Text.Replace("'", "''")
 
         Dim f As String
         If cFilter.SelectedIndex = 0 Then
-            f = "faktur like '%" & tCari.Text & "%' and operator " & o
+            f = "faktur like '%" & cari & "%' and operator " & o
         Else
             If cFilter.SelectedIndex = 1 Then
-                f = "(nama_produk like '%" & tCari.Text & "%' or kode_produk like '%" & tCari.Text & "%') and operator " & o
+                f = "(nama_produk like '%" & cari & "%' or kode_produk like '%" & cari & "%') and operator " & o
             Else
-                f = "(nama_produk like '%" & tCari.Text & "%' or kode_produk like '%" & tCari.Text & "%' or sn like '%" & tCari.Text & "%') and operator " & o
+                f = "(nama_produk like '%" & cari & "%' or kode_produk like '%" & cari & "%' or sn like '%" & cari & "%') and operator " & o
             End If
 
 
@@ -358,8 +369,8 @@ Public Class frmLaporJual
         Else
             dt = dtSN
         End If
-        Dim pokok As Integer
-        Dim jumlah As Integer
+        Dim pokok As Decimal
+        Dim jumlah As Decimal
         For Each dr As DataRowView In dt.DefaultView
             jumlah += dr("total")
             pokok += dr("modal")
