@@ -117,7 +117,7 @@ Public Class frmLaporMasuk
                 ' stock change.
                 If Not id_produk.Contains("#") Then
                     .Edit("id_produk='" & SqlText(id_produk) & "'")
-                    .Items("stok", "stok+" & qty, True)
+                    .Items("stok", "stok-" & qty, True)
                     str &= db.Update("tbproduk")
                 End If
                 ' The header insert, detail insert and stock update are run together as one
@@ -176,7 +176,7 @@ Public Class frmLaporMasuk
                     hapus &= .Update("tbdetailkeluar")
 
                     .Edit("id_produk='" & SqlText(dr("id_produk")) & "'")
-                    .Items("stok", "stok+" & dr("qty"), True)
+                    .Items("stok", "stok-" & dr("qty"), True)
                     hapus &= db.Update("tbproduk")
 
                     hapus &= SetMutasi(InsNota, dr("id_produk"), "keluar", dr("qty"))
@@ -253,14 +253,13 @@ Public Class frmLaporMasuk
     ''' </summary>
     Public Sub hitung()
         Dim dt As DataTable
-        Dim total As Integer = 0
+        Dim total As Long = 0
         If cFilter.SelectedIndex = 0 Then
             dt = dtRingkas
         Else
             dt = dtdetail
         End If
-        ' Each visible row's total is added into an Integer, so a null total or a sum above the
-        ' Integer range throws here.
+        ' Each visible row's total is added into a Long, so a null total throws here.
         For Each r As DataRowView In dt.DefaultView
             total += r("total")
         Next
