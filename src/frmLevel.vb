@@ -43,8 +43,8 @@ Public Class frmLevel
 
         ' Duplicate names are checked against the grid's DataTable rather than the database, with
         ' quotes doubled for DataTable.Select syntax; keeping the unchanged name is allowed.
-        If tLevel.Tag <> "" And dt.Select("nama_level='" & Replace(tLevel.Text, "'", "''") & "'").Length > 0 And tLevel.Text <> tLevel.Tag Then
-            MsgBox(tLevel.Tag & " sudah ada. Silahkan gunakan nama lain!", MsgBoxStyle.Exclamation, "Duplikasi Data")
+        If dt.Select("nama_level='" & Replace(tLevel.Text, "'", "''") & "'").Length > 0 And tLevel.Text <> tLevel.Tag Then
+            MsgBox(tLevel.Text & " sudah ada. Silahkan gunakan nama lain!", MsgBoxStyle.Exclamation, "Duplikasi Data")
             tLevel.Focus()
             Exit Sub
         End If
