@@ -94,19 +94,20 @@ Public Class frmMasuk
 
         Try
             Dim str As String
+            Dim cari As String = tCari.Text.Replace("'", "''")
             ' Example: invoice view, search "12", operator "kasir1" gives faktur like '%12%' and
             ' operator='kasir1'; the detail view matches nama_produk instead of faktur.
             If cFilter.SelectedIndex = 0 Then
                 If cOperator.Text = "SEMUA" Then
-                    str = "faktur like '%" & tCari.Text & "%'"
+                    str = "faktur like '%" & cari & "%'"
                 Else
-                    str = "faktur like '%" & tCari.Text & "%' and operator='" & cOperator.Text & "'"
+                    str = "faktur like '%" & cari & "%' and operator='" & cOperator.Text & "'"
                 End If
             Else
                 If cOperator.Text = "SEMUA" Then
-                    str = "nama_produk like '%" & tCari.Text & "%'"
+                    str = "nama_produk like '%" & cari & "%'"
                 Else
-                    str = "nama_produk like '%" & tCari.Text & "%' and operator='" & cOperator.Text & "'"
+                    str = "nama_produk like '%" & cari & "%' and operator='" & cOperator.Text & "'"
                 End If
             End If
 
@@ -146,7 +147,7 @@ Public Class frmMasuk
         Dim dtxx As DataTable
         ' Example: two visible invoices of 150000 and 75000 give "Total Masuk : 225,000" (grouping
         ' follows the culture), and with 2 of 5 rows visible lInfo reads "Total Transaksi : 2/5".
-        Dim total As Integer = 0
+        Dim total As Decimal = 0
         If cFilter.SelectedIndex = 0 Then
             dtxx = dtRingkas
         Else
@@ -171,6 +172,9 @@ Public Class frmMasuk
         With dgv
             ' Remembered as the row above the one being deleted, for setBaris after the reload;
             ' for the first row it is -1.
+            If .CurrentRow Is Nothing Then
+                Exit Sub
+            End If
             Dim oldindex As Integer = .CurrentRow.Index - 1
             With .CurrentRow
                 If MsgBox("Hapus Transaksi " & .Cells("faktur").Value & " ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Hapus Masuk") = MsgBoxResult.No Then
@@ -235,7 +239,7 @@ Public Class frmMasuk
                             ' Serials come from the loaded dgvSN table, matched by product and
                             ' invoice; each is removed from tbsnproduk and recorded in tbsnkeluar
                             ' under the new outgoing invoice.
-                            q &= "delete from tbsnproduk where sn='" & SqlText(drxx("sn")) & "';"
+                            q &= "delete from tbsnproduk where sn='" & SqlText(drxx("sn")) & "' and id_produk='" & SqlText(drxx("id_produk")) & "' limit 1;"
                             .Add()
                             .Items("sn", drxx("sn"), False)
                             .Items("id_produk", drxx("id_produk"), False)
