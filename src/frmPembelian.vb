@@ -101,21 +101,23 @@ Public Class frmPembelian
 
         Try
             Dim Filter As String
+            Dim cari As String = tCari.Text.Replace("'", "''")
             If cFilter.SelectedIndex = 0 Then
                 If cOperator.Text = "SEMUA" Then
-                    Filter = "faktur like '%" & tCari.Text & "%'"
+                    Filter = "faktur like '%" & cari & "%'"
                 Else
-                    Filter = "faktur like '%" & tCari.Text & "%' and operator='" & cOperator.Text & "'"
+                    Filter = "faktur like '%" & cari & "%' and operator='" & cOperator.Text & "'"
                 End If
 
             Else
                 If cOperator.Text = "SEMUA" Then
-                    Filter = "nama_produk like '%" & tCari.Text & "%'"
+                    Filter = "nama_produk like '%" & cari & "%'"
                 Else
-                    Filter = "nama_produk like '%" & tCari.Text & "%' and operator='" & cOperator.Text & "'"
+                    Filter = "nama_produk like '%" & cari & "%' and operator='" & cOperator.Text & "'"
                 End If
             End If
             dgv.Filter(Filter)
+            hitung()
         Catch ex As Exception
 
         End Try
@@ -154,7 +156,7 @@ Public Class frmPembelian
     ''' </summary>
     Sub hitung()
         Dim x As DataTable
-        Dim i As Integer = 0
+        Dim i As Decimal = 0
         If cFilter.SelectedIndex = 0 Then x = dtRingkas Else x = dtdetail
         For Each v As DataRowView In x.DefaultView
             i += v("total")
@@ -168,6 +170,7 @@ Public Class frmPembelian
     End Sub
 
     Sub HapusTransaksi()
+        If dgv.CurrentRow Is Nothing Then Exit Sub
         With dgv.CurrentRow
             ' The row above the one being deleted is reselected after the reload; for the first
             ' row this is -1.
@@ -245,7 +248,7 @@ Public Class frmPembelian
                     ' Every serial of this product on this invoice is removed from tbsnproduk and
                     ' recorded in tbsnkeluar under f. The rows come from the day table tampil
                     ' loaded into dgvSN.
-                    q += "delete from tbsnproduk where sn='" & SqlText(rSN("sn")) & "';"
+                    q += "delete from tbsnproduk where sn='" & SqlText(rSN("sn")) & "' and id_produk='" & SqlText(rSN("id_produk")) & "' limit 1;"
 
                     db.Add()
                     db.Items("sn", rSN("sn"), False)
@@ -307,6 +310,7 @@ Public Class frmPembelian
             ' With no rows in dgv, the serial grid gets a filter on a fixed invoice value so that
             ' it no longer shows the previous invoice's serials.
             dgvSN.Filter("faktur='xxx'")
+            hitung()
         Else
             Try
                 If dgv.CurrentRow.Index < 0 Then Exit Sub
@@ -321,8 +325,7 @@ Public Class frmPembelian
             Catch ex As Exception
 
             End Try
-            ' hitung runs only when dgv has rows, so with an empty grid the totals keep their
-            ' previous text.
+            ' hitung runs in both branches, so with an empty grid the totals are reset as well.
             hitung()
         End If
     End Sub
