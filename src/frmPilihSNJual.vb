@@ -59,6 +59,7 @@ Public Class frmPilihSNJual
                             hargaX = dRl.Cells("harga_grosir_" & ilvl).Value
                         Catch ex As Exception
                             hargaX = dRl.Cells("harga_jual").Value
+                            Exit While
                         End Try
                     End While
                     Dim xx = CLng(hargaX)
@@ -73,13 +74,16 @@ Public Class frmPilihSNJual
             Dim qty As Long = 0
             dRl = Nothing
 
-            ' Every checked serial number, filtered or not, is added to dtSNList. The first one
-            ' already there shows a warning and stops the whole add, leaving the form open.
+            ' Every checked serial number, filtered or not, is added to dtSNList once none of them
+            ' is there already; the first one found shows a warning and stops the add, leaving the
+            ' form open.
             For Each r As DataRow In dgvSN.DataSource.rows
                 If r(0) = True Then
                     If .dtSNList.Select("sn='" & r("sn") & "'").Count > 0 Then MsgBox(r("sn") & " sudah ada!", MsgBoxStyle.Exclamation, "Duplikasi") : dgvSN.SetBarisX(r("sn"), 1) : Exit Sub
-                    .dtSNList.Rows.Add(r("sn"), r("id_produk"))
                 End If
+            Next
+            For Each r As DataRow In dgvSN.DataSource.rows
+                If r(0) = True Then .dtSNList.Rows.Add(r("sn"), r("id_produk"))
             Next
 
             qty = lKet.Tag
@@ -150,7 +154,7 @@ lanj:
         Try
             ' Shows only serial numbers containing the typed text that belong to the product id
             ' held in Tag.
-            dgvSN.Filter("sn like '%" & tCari.Text & "%' and id_produk='" & Me.Tag & "'")
+            dgvSN.Filter("sn like '%" & Replace(tCari.Text, "'", "''") & "%' and id_produk='" & Me.Tag & "'")
             hitung()
         Catch ex As Exception
 
@@ -179,7 +183,7 @@ lanj:
                         If tCari.SelectionLength = 0 Then
                             tCari.AppendText(e.KeyChar)
                         Else
-                            tCari.Text = Replace(tCari.Text, tCari.SelectedText, e.KeyChar)
+                            tCari.SelectedText = e.KeyChar
                         End If
                     End If
                 End If
