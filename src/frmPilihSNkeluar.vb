@@ -44,7 +44,7 @@ Public Class frmPilihSNkeluar
 
     ''' <summary>
     ''' Takes the product from frmTambahKeluar's current row, appends each ticked serial to dtSNList
-    ''' as it passes the duplicate check, then adds to or updates that product's line in dtList.
+    ''' once none of them is already there, then adds to or updates that product's line in dtList.
     ''' </summary>
     Public Sub tambah()
         With frmTambahKeluar
@@ -69,7 +69,11 @@ Public Class frmPilihSNkeluar
                         dgvSN.SetBarisX(r!sn, 1)
                         Exit Sub
                     End If
+                End If
+            Next
 
+            For Each r In dgvSN.DataSource.rows
+                If r(0) = True Then
                     .dtSNList.Rows.Add(r!sn, r!id_produk)
                 End If
             Next
@@ -141,7 +145,7 @@ selesai:
         Try
             ' Shows only serials containing the typed text and belonging to the product id in
             ' Me.Tag; an error from the expression leaves the previous filter.
-            dgvSN.Filter("sn like '%" & tCari.Text & "%'" & " and id_produk='" & Me.Tag & "'")
+            dgvSN.Filter("sn like '%" & Replace(tCari.Text, "'", "''") & "%'" & " and id_produk='" & Me.Tag & "'")
             hitung()
         Catch ex As Exception
         End Try
@@ -173,7 +177,7 @@ selesai:
                                     If .SelectionLength = 0 Then
                                         .AppendText(e.KeyChar)
                                     Else
-                                        .Text = Replace(.Text, .SelectedText, e.KeyChar)
+                                        .SelectedText = e.KeyChar
                                     End If
 
                                 End If
