@@ -175,18 +175,21 @@ Public Class frmPrinter
             If .CekPreset(tPresetStruk.Text) Then
                 MsgBox(tPresetStruk.Text & " sudah digunakan! silahkan pakai nama lain!", MsgBoxStyle.Critical, "Gagal Disimpan")
             Else
+                ' The sizes and margins are built from text through implicit conversion, so a
+                ' non-numeric text throws here, and this handler has no Try.
+                Dim UkuranBaru As Size = New Size(tLebarStruk.Text, tTinggiStruk.Text)
+                Dim MarginBaru As Printing.Margins = New Printing.Margins(tKiriStruk.Text, tKananStruk.Text, tAtasStruk.Text, tBawahStruk.Text)
                 ' This check must run before .Preset is overwritten because it compares the old
                 ' name. For example, if the active preset "Default" is renamed "Kasir",
                 ' CurrentPreset becomes "Kasir".
                 If .Preset = Setting.PrinterStruk.CurrentPreset Then
                     Setting.PrinterStruk.CurrentPreset = tPresetStruk.Text
+                    cPresetStruk.Tag = tPresetStruk.Text
                 End If
                 .Preset = tPresetStruk.Text
                 .NamaPrinter = cPrinterStruk.Text
-                ' The sizes and margins are built from text through implicit conversion, so a
-                ' non-numeric text throws here, and this handler has no Try.
-                .Ukuran = New Size(tLebarStruk.Text, tTinggiStruk.Text)
-                .Margins = New Printing.Margins(tKiriStruk.Text, tKananStruk.Text, tAtasStruk.Text, tBawahStruk.Text)
+                .Ukuran = UkuranBaru
+                .Margins = MarginBaru
                 .Footer = tFooterStruk.Text
                 .Logo = cxLogoStruk.Checked
                 .Mode = cModeStruk.SelectedIndex
@@ -217,10 +220,11 @@ Public Class frmPrinter
                 .deletePreset(cPresetStruk.Text)
                 .PresetToCombobox(cPresetStruk)
                 ' When the deleted preset was the active one, the first remaining preset becomes
-                ' active. The Tag itself is not changed in this branch.
+                ' active, and the Tag follows it.
                 If cPresetStruk.Tag = cPresetStruk.AccessibleName Then
                     cPresetStruk.SelectedIndex = 0
                     .CurrentPreset = cPresetStruk.Text
+                    cPresetStruk.Tag = .CurrentPreset
                     lPresetStruk.Text = "Digunakan : " & .CurrentPreset
                 End If
             End With
@@ -292,13 +296,16 @@ Public Class frmPrinter
             If .CekPreset(tPresetLaporan.Text) Then
                 MsgBox(tPresetLaporan.Text & " sudah digunakan! silahkan pakai nama lain!", MsgBoxStyle.Critical, "Gagal Disimpan")
             Else
+                Dim UkuranBaru As Size = New Size(tLebarLaporan.Text, tTinggiLaporan.Text)
+                Dim MarginBaru As Printing.Margins = New Printing.Margins(tKiriLaporan.Text, tKananLaporan.Text, tAtasLaporan.Text, tBawahLaporan.Text)
                 If .Preset = Setting.PrinterLaporan.CurrentPreset Then
                     Setting.PrinterLaporan.CurrentPreset = tPresetLaporan.Text
+                    cPresetLaporan.Tag = tPresetLaporan.Text
                 End If
                 .Preset = tPresetLaporan.Text
                 .NamaPrinter = cPrinterLaporan.Text
-                .Ukuran = New Size(tLebarLaporan.Text, tTinggiLaporan.Text)
-                .Margins = New Printing.Margins(tKiriLaporan.Text, tKananLaporan.Text, tAtasLaporan.Text, tBawahLaporan.Text)
+                .Ukuran = UkuranBaru
+                .Margins = MarginBaru
                 .Logo = cxLogoLaporan.Checked
                 .FontFamily = cFamilyLaporan.Text
                 .FontSize = tSizeLaporan.Value
@@ -325,6 +332,7 @@ Public Class frmPrinter
                 If cPresetLaporan.Tag = cPresetLaporan.AccessibleName Then
                     cPresetLaporan.SelectedIndex = 0
                     .CurrentPreset = cPresetLaporan.Text
+                    cPresetLaporan.Tag = .CurrentPreset
                     lPresetLaporan.Text = "Digunakan : " & .CurrentPreset
                 End If
             End With
