@@ -276,10 +276,10 @@ Public Class frmProduk
         Try
             Dim fltr As String
 
-            fltr = "nama_produk like '%" & tCari.Text & "%' "
-            If cKategori.Text <> "SEMUA" Then fltr &= "and kategori='" & cKategori.Text & "' "
+            fltr = "nama_produk like '%" & tCari.Text.Replace("'", "''") & "%' "
+            If cKategori.Text <> "SEMUA" Then fltr &= "and kategori='" & cKategori.Text.Replace("'", "''") & "' "
             If cVendor.Text <> "SEMUA" Then
-                fltr &= "and vendor='" & cVendor.Text & "'"
+                fltr &= "and vendor='" & cVendor.Text.Replace("'", "''") & "'"
             End If
             dgv.Filter(fltr)
             hitung()
