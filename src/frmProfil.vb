@@ -39,12 +39,13 @@ Public Class frmProfil
 
         Try
             ' Overwrites banner.jpg beside the executable, but the displayed image is loaded from
-            ' the chosen file; any failure is silently ignored.
+            ' the chosen file; any failure is reported to the user.
             My.Computer.FileSystem.CopyFile(diag.FileName, Path.GetDirectoryName(Application.ExecutablePath) & "\banner.jpg", True)
             Setting.Profil.Banner = GetImage(diag.FileName)
             Tampil()
 
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Profil")
         End Try
     End Sub
 
