@@ -45,6 +45,7 @@ Public Class frmPulsaMulti
             cJenis.DisplayMember = "SEMUA"
             pending = False
         Catch ex As Exception
+            pending = False
 
         End Try
     End Sub
@@ -70,7 +71,7 @@ Public Class frmPulsaMulti
             If pending Then Exit Sub
             Dim filter As String = "id_pulsa=" & dgvPulsa.CurrentRow.Cells("id_pulsa").Value &
                                   " and nominal like '%" & tCariNominal.Text.Replace("'", "''") & "%' "
-            If cJenis.Text <> "SEMUA" Then filter &= "and jenis='" & cJenis.Text & "'"
+            If cJenis.Text <> "SEMUA" Then filter &= "and jenis='" & cJenis.Text.Replace("'", "''") & "'"
             dgvNominal.Filter(filter)
         Catch ex As Exception
             ' Any failure, such as no current product, falls back to the filter id_pulsa=-1, so
