@@ -100,14 +100,14 @@ Public Class frmTambahJual
 
 
                 If Bagian.Count = 1 Or Not IsNumeric(Bagian(0)) Then
-                    Filters = "nama_produk like '%" & tCari.Text & "%' or kode_produk like '%" & tCari.Text & "%'"
+                    Filters = "nama_produk like '%" & Replace(tCari.Text, "'", "''") & "%' or kode_produk like '%" & Replace(tCari.Text, "'", "''") & "%'"
                 Else
                     ' A quantity with nothing after the separator, such as '5*', is treated like
                     ' an empty search.
                     If Bagian(1) = "" Then
                         Filters = "nama_produk ='" & Chr(160) & "'"
                     Else
-                        Filters = "nama_produk like '%" & Bagian(1) & "%' or kode_produk like '%" & Bagian(1) & "%'"
+                        Filters = "nama_produk like '%" & Replace(Bagian(1), "'", "''") & "%' or kode_produk like '%" & Replace(Bagian(1), "'", "''") & "%'"
                     End If
                 End If
 
@@ -184,7 +184,7 @@ Public Class frmTambahJual
     Sub edit(ByVal id As String)
         If tNotrans.Text = "OTOMATIS" Then
         Else
-            LoadData()
+            If dtList.Columns.Count = 0 Then LoadData()
             Dim dw As DataTable
             dw = db.GetDatatable("select TANGGAL,tbpenjualan.faktur,waktu,id_produk,kode_produk, nama_produk,harga_pokok, tbdetailjual.level,harga_jual,potongan, qty,tbdetailjual.total, nama_customer,operator from tbpenjualan,tbdetailjual where " & _
                                  " tbpenjualan.faktur=tbdetailjual.faktur  AND tbpenjualan.faktur='" & MySqlHelper.EscapeString(id & "") & "'")
@@ -390,6 +390,7 @@ grosir:
                     cc = .Cells("harga_grosir_" & nn).Value
                 Catch ex As Exception
                     cc = .Cells("harga_jual").Value
+                    Exit While
                 End Try
 
             End While
@@ -668,17 +669,17 @@ nextproses:
                         If tCari.SelectionLength = 0 Then
                             tCari.AppendText(e.KeyChar)
                         Else
-                            tCari.Text = Replace(tCari.Text, tCari.SelectedText, e.KeyChar, 1)
+                            tCari.SelectedText = e.KeyChar
                         End If
                     End If
 
                 End If
             End If
-            ' Asc 1 is the Ctrl+A control character. If tCari was not focused, the branch above
-            ' has just appended that character, so the last character is dropped before selecting
-            ' all.
+            ' Asc 1 is the Ctrl+A control character. If neither tCari nor a customer box was
+            ' focused, the branch above has just appended that character, so the last character
+            ' is dropped before selecting all.
             If Asc(e.KeyChar) = 1 Then
-                If Not tCari.Focused Then
+                If Not tCari.Focused And Not cCustomer.Focused And Not tAlamat.Focused And Not tTelp.Focused Then
                     tCari.Focus()
                     tCari.Text = Strings.Left(tCari.Text, Len(tCari.Text) - 1)
                     tCari.SelectAll()
@@ -736,7 +737,7 @@ nextproses:
                         ' product table decides what Enter picks.
                         If DGV.Rows.Count >= 2 Then
                             Dim dt As DataTable = DGV.DataSource
-                            Dim dw() As DataRow = dt.Select("kode_produk='" & pp & "'")
+                            Dim dw() As DataRow = dt.Select("kode_produk='" & Replace(pp, "'", "''") & "'")
                             If dw.Length = 0 Then
                             ElseIf dw.Length > 0 Then
                                 If DGV.CurrentRow.Cells("kode_produk").Value = dw(0)("kode_produk") And DGV.RowCount = 1 Then
@@ -746,10 +747,10 @@ nextproses:
                                     ' fires TextChanged, and the code filter then replaces that
                                     ' filter. On the next Enter no exact code matches, so Pilih
                                     ' opens the dialog for the highlighted row.
-                                    MsgBox("Terdapat " & DGV.Rows.Count & " produk dengan kode barang ini. Silahkan pilih yang sesuai!", MsgBoxStyle.Exclamation, "Duplikasi Kode Barang")
+                                    MsgBox("Terdapat " & dw.Length & " produk dengan kode barang ini. Silahkan pilih yang sesuai!", MsgBoxStyle.Exclamation, "Duplikasi Kode Barang")
                                     pp = DGV.CurrentRow.Cells("kode_produk").Value
                                     tCari.Text &= Chr(160)
-                                    DGV.Filter("kode_produk='" & pp & "'")
+                                    DGV.Filter("kode_produk='" & Replace(pp, "'", "''") & "'")
                                     DGV.Visible = True
                                     e.Handled = True
                                     Exit Select
@@ -934,7 +935,7 @@ nextproses:
                 Next
 
                 dtList.Rows.Remove(dtList.Rows(listDGV.CurrentRow.Index))
-                listDGV.setBaris(listDGV.CurrentRow.Index)
+                If listDGV.CurrentRow IsNot Nothing Then listDGV.setBaris(listDGV.CurrentRow.Index)
             End If
             hitung()
         Catch ex As Exception
