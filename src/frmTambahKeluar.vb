@@ -85,7 +85,7 @@ Public Class frmTambahKeluar
                 ' "3*abc" gives {"3","ABC"}, so only ABC is matched. "abc" gives one part and
                 ' "x*abc" has a non-numeric head, so both match on the whole text.
                 If data.Count = 1 Or Not IsNumeric(data(0)) Then
-                    FilterNama = "nama_produk like '%" & tCari.Text & "%' or kode_produk like '%" & tCari.Text & "%'"
+                    FilterNama = "nama_produk like '%" & Replace(tCari.Text, "'", "''") & "%' or kode_produk like '%" & Replace(tCari.Text, "'", "''") & "%'"
                 Else
                     If data(1) = "" Then
                         'jika setelah pengali adalah null, maka tutup filter
@@ -93,7 +93,7 @@ Public Class frmTambahKeluar
                     Else
                         ' Matches the uppercased part after the separator against either the name
                         ' or the code.
-                        FilterNama = "nama_produk like '%" & data(1) & "%' or kode_produk like '%" & data(1) & "%'"
+                        FilterNama = "nama_produk like '%" & Replace(data(1), "'", "''") & "%' or kode_produk like '%" & Replace(data(1), "'", "''") & "%'"
                     End If
                 End If
 
@@ -467,19 +467,18 @@ selesai:
                         If tCari.SelectionLength = 0 Then
                             tCari.AppendText(e.KeyChar)
                         Else
-                            ' With a selection, Replace swaps the selected text for the key
-                            ' everywhere that text occurs, not only at the selection.
-                            tCari.Text = Replace(tCari.Text, tCari.SelectedText, e.KeyChar)
+tCari.SelectedText = e.KeyChar
                         End If
 
                     End If
 
                 End If
             End If
-            ' Char 1 is Ctrl+A. When tCari was not focused, the block above has already appended
-            ' that control character, so it is trimmed before the whole search text is selected.
+            ' Char 1 is Ctrl+A. When neither tCari nor the customer box was focused, the block above
+            ' has already appended that control character, so it is trimmed before the whole search
+            ' text is selected.
             If Asc(e.KeyChar) = 1 Then
-                If Not tCari.Focused Then
+                If Not tCari.Focused And Not cCustomer.Focused Then
                     tCari.Focus()
                     tCari.Text = Microsoft.VisualBasic.Left(tCari.Text, Len(tCari.Text) - 1)
                     tCari.SelectAll()
@@ -538,7 +537,7 @@ selesai:
                         ' the filtered rows, so products outside the LIKE match still count.
                         Dim dt As DataTable = DGV.DataSource
 
-                        Dim dr() As DataRow = dt.Select("kode_produk='" & kodebarang & "'")
+                        Dim dr() As DataRow = dt.Select("kode_produk='" & Replace(kodebarang, "'", "''") & "'")
                         ' No exact code match means the highlighted row is added.
                         If dr.Length = 0 Then GoTo selesai
 
@@ -552,7 +551,7 @@ selesai:
                             'dg kode 3,34 dan 35 serta
                             If DGV.CurrentRow.Cells("kode_produk").Value = dr(0)("kode_produk") And dr.Length > 1 Then
                                 'maka apabila terdapat lebih dari satu kode yang sama maka 'konfirmasi.
-                                MsgBox("Terdapat " & DGV.Rows.Count & " produk dengan kode barang ini. Silahkan pilih yang sesuai!", MsgBoxStyle.Exclamation, "Duplikasi Kode Barang")
+                                MsgBox("Terdapat " & dr.Length & " produk dengan kode barang ini. Silahkan pilih yang sesuai!", MsgBoxStyle.Exclamation, "Duplikasi Kode Barang")
                                 'filter kodebarang =buat agar user input yang akan memilih sendiri barang mana
                                 kodebarang = DGV.CurrentRow.Cells("kode_produk").Value
                                 ' Appending a character changes tCari and runs FilterData through
@@ -560,7 +559,7 @@ selesai:
                                 ' Visible = True below then replace that result, so the user picks
                                 ' among the duplicates.
                                 tCari.Text &= Chr(160)
-                                DGV.Filter("kode_produk='" & kodebarang & "'")
+                                DGV.Filter("kode_produk='" & Replace(kodebarang, "'", "''") & "'")
                                 DGV.Visible = True
                                 GoTo finkode
                             End If
@@ -739,7 +738,7 @@ finkode:
                 Next
                 ' Removing by grid index relies on listDGV rows staying in dtList order.
                 dtList.Rows.Remove(dtList.Rows(listDGV.CurrentRow.Index))
-                listDGV.setBaris(listDGV.CurrentRow.Index)
+                If listDGV.CurrentRow IsNot Nothing Then listDGV.setBaris(listDGV.CurrentRow.Index)
 
             End If
             hitung()
