@@ -214,10 +214,10 @@ Public Class frmTambahProduk
                 str += .Update("tbdetailKeluar")
 
                 ' serial number
-                If cSN.Checked = True And DGVSN.Rows.Count > 0 Then
-                    For i = 0 To DGVSN.Rows.Count - 1 Step 1
+                If cSN.Checked = True And dt.Rows.Count > 0 Then
+                    For i = 0 To dt.Rows.Count - 1 Step 1
                         .Add()
-                        .Items("sn", DGVSN.Item(0, i).Value, False)
+                        .Items("sn", dt.Rows(i).Item(0), False)
                         .Items("id_produk", newid, False)
                         .Items("faktur", newfaktur, False)
                         str += .Update("tbsnkeluar")
@@ -257,10 +257,10 @@ Public Class frmTambahProduk
                 str += .Update("tbdetailMasuk")
 
                 ' serial number
-                If cSN.Checked = True And DGVSN.Rows.Count > 0 Then
-                    For i = 0 To DGVSN.Rows.Count - 1 Step 1
+                If cSN.Checked = True And dt.Rows.Count > 0 Then
+                    For i = 0 To dt.Rows.Count - 1 Step 1
                         .Add()
-                        .Items("sn", DGVSN.Item(0, i).Value, False)
+                        .Items("sn", dt.Rows(i).Item(0), False)
                         .Items("id_produk", newid, False)
                         .Items("faktur", newfaktur, False)
                         str += .Update("tbsnmasuk")
@@ -277,10 +277,10 @@ Public Class frmTambahProduk
             End If
 
             ' The product's own serial list is written whatever the sign of the stock.
-            If cSN.Checked = True And DGVSN.Rows.Count > 0 Then
-                For i = 0 To DGVSN.Rows.Count - 1 Step 1
+            If cSN.Checked = True And dt.Rows.Count > 0 Then
+                For i = 0 To dt.Rows.Count - 1 Step 1
                     .Add()
-                    .Items("sn", DGVSN.Item(0, i).Value, False)
+                    .Items("sn", dt.Rows(i).Item(0), False)
                     .Items("id_produk", newid, False)
                     str += .Update("tbsnproduk")
                 Next
