@@ -85,9 +85,8 @@ Module mdlCetak
                     .Rows.Add()
                     .Rows(.Rows.Count - 1).Item("Faktur") = "JL000TEST"
                     .Rows(.Rows.Count - 1).Item("tanggal") = ToDate(Today)
-                    ' "hh" is the 12-hour clock, so 14:05:09 prints as 02:05:09 with no AM/PM
-                    ' marker.
-                    .Rows(.Rows.Count - 1).Item("waktu") = Format(TimeOfDay, "hh:mm:ss")
+                    ' "HH" is the 24-hour clock, so 14:05:09 prints as 14:05:09.
+                    .Rows(.Rows.Count - 1).Item("waktu") = Format(TimeOfDay, "HH:mm:ss")
                     .Rows(.Rows.Count - 1).Item("total") = 62500
                     .Rows(.Rows.Count - 1).Item("bayar") = 62500
                     .Rows(.Rows.Count - 1).Item("pembayaran") = "Tunai"
