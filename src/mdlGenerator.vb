@@ -211,7 +211,7 @@ Module mdlGenerator
         Dim strNextChar As String
         Dim X As Integer
 
-        sval = FormatNumber(sval, 0)
+        sval = Replace(FormatNumber(sval, 0), System.Globalization.NumberFormatInfo.CurrentInfo.NumberGroupSeparator, ".")
 
         If Len(sval) < 1 Then
             sval = 0
