@@ -264,10 +264,10 @@ Module mdlMain
         ' The flag is raised before the command is written, so Start waits even if a marker line
         ' arrives quickly.
         ProsesCMD = True
-        ' The first command, such as "C:", switches the drive. Because && runs each step only if
-        ' the previous one succeeded, "---end---" is echoed only when install and net start both
-        ' succeed.
-        Write(String.Format("{0} && cd ""{0}\masterdb\bin"" && mysqld-jp --install ""mysqld-jp"" --defaults-file={0}\masterdb\bin\my.ini && net start mysqld-jp && echo ---end---", SystemFolder))
+        ' The first command, such as "C:", switches the drive. Because & runs the next step even
+        ' when the previous one failed, net start runs even if install fails, and "---end---" is
+        ' always echoed.
+        Write(String.Format("{0} && cd ""{0}\masterdb\bin"" && mysqld-jp --install ""mysqld-jp"" --defaults-file={0}\masterdb\bin\my.ini & net start mysqld-jp & echo ---end---", SystemFolder))
     End Sub
     ''' <summary>
     ''' Credentials are stored encoded in Setting and are decoded with BacaKode before use. A
