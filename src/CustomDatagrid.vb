@@ -83,7 +83,7 @@ Public Class CustomDatagrid
     Public Function Check(ByVal Col As String, ByVal val As String) As Boolean
         Dim i As Integer
         For i = 0 To Rows.Count - 1
-            If Me.Item(Col, i).Value = val Then Return True
+            If Not IsDBNull(Me.Item(Col, i).Value) AndAlso Me.Item(Col, i).Value = val Then Return True
         Next
         Return False
     End Function
