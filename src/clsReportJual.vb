@@ -91,6 +91,7 @@ Public Class clsReportJual
     ''' report. sM and Spasing are widths measured in DrawHeader.
     ''' </summary>
     Dim iFilter, iNum, sM, Spasing As Integer
+    Dim SisaSubtotal As Boolean
     ''' <summary>
     ''' Unsuffixed totals belong to the current group; totals ending in 2 are the grand totals for
     ''' the whole report.
@@ -122,6 +123,7 @@ Public Class clsReportJual
         ColHarga = ColDisc + g.MeasureString("Rp 99.999.999", fnDetail).Width
         ColModal = ColHarga + g.MeasureString("Rp 9999.999.999", fnDetail).Width
         ColDes = ColModal + g.MeasureString("99.999.999", fnDetail).Width
+        Dim Kepala As Integer = GetHeightString(a.NamaToko, fnJudul) + GetHeightString(a.Keterangan, fnKeterangan) * 3 + GetHeightString("M", fnHeader) + GetHeightString("M", fnDetail)
         Select Case Mode
             Case "Pengelompokan"
 
@@ -197,13 +199,12 @@ x1:
 
                     End If
                 Next
-                ' Converts total height into pages by repeatedly removing one page height (p.IH +
-                ' p.Y). Example: a height of 2500 with a page height of 1000 gives Pages 2, then
-                ' 3, and stops at 500, so Pages = 3.
+                ' Converts total height into pages by repeatedly removing what one further page
+                ' holds: p.IH less the repeated header.
                 Pages = 1
-                While _height >= p.IH + p.Y
+                While _height > p.IH
                     Pages += 1
-                    _height -= p.IH + p.Y
+                    _height -= p.IH - Kepala
                 End While
                 AddHandler PrintPage, AddressOf PrintLaporanPengelompokan
             Case "Penggabungan"
@@ -219,9 +220,9 @@ x1:
                     _height += GetHeightString(r("nama_produk"), fnDetail, ColNo, True, ColDes)
                 Next
                 Pages = 1
-                While _height >= p.IH + p.Y
+                While _height > p.IH
                     Pages += 1
-                    _height -= p.IH + p.Y
+                    _height -= p.IH - Kepala
                 End While
                 AddHandler PrintPage, AddressOf PrintLaporanPenggabungan
             Case "Ringkas"
@@ -240,12 +241,13 @@ x1:
                     _height += GetHeightString(r(Replace(Filter, " ", "_")), fnDetail, ColNo, True, ColDes)
                 Next
                 Pages = 1
-                While _height >= p.IH + p.Y
+                While _height > p.IH
                     Pages += 1
-                    _height -= p.IH + p.Y
+                    _height -= p.IH - Kepala
                 End While
                 AddHandler PrintPage, AddressOf PrintLaporanRingkas
         End Select
+        g.Dispose()
 
     End Sub
 #Region "Private Method"
@@ -302,6 +304,7 @@ x1:
 
             Else
                 If g.MeasureString(_tmp, fn).Width > p.IW - iX - BatasString And wrap Then
+                    _temp = "" : _tempStr = ""
                     For Each _chr As Char In _tmp
                         If g.MeasureString(_temp, fn).Width > p.IW - iX - BatasString Then
                             _tempStr = _tempStr + _chr
@@ -383,6 +386,7 @@ x1:
                 _Y += fn.Height
             Else
                 If g.MeasureString(_tmp, fn).Width > p.IW - iX - BatasString And wrap Then
+                    _temp = "" : _tempStr = ""
                     For Each _chr As Char In _tmp
                         If g.MeasureString(_temp, fn).Width > p.IW - iX - BatasString Then
                             _tempStr = _tempStr + _chr
@@ -430,6 +434,7 @@ x1:
                 _Return += fn.Height
             Else
                 If g.MeasureString(_tmp, fn).Width > p.IW - iX - BatasString And wrap Then
+                    _temp = "" : _tempStr = ""
                     For Each _chr As Char In _tmp
                         If g.MeasureString(_temp, fn).Width > p.IW - iX - BatasString Then
                             _tempStr = _tempStr + _chr
@@ -552,7 +557,7 @@ x1:
         Me.xFilter = "" : Me.iFilter = 0
         Me.Total = 0 : Me.Qty = 0 : Me.Potongan = 0 : Me.Modal = 0
         Me.Total2 = 0 : Me.Qty2 = 0 : Me.Potongan2 = 0 : Me.Modal2 = 0
-        iNum = 0
+        iNum = 0 : SisaSubtotal = False
     End Sub
 
     ''' <summary>
@@ -664,6 +669,7 @@ x1:
             Catch ex As Exception
                 _length = "LAIN-LAIN"
             End Try
+            If SisaSubtotal Then SisaSubtotal = False : Last = True : GoTo x1
 
             If xFilter <> _length Then
                 ' The header is opened directly for the very first row, or for the first row on a
@@ -762,13 +768,13 @@ x1:
                 ' as the point to resume from.
                 If p.IH + p.Y < (Y + GetHeightString(Filter, fnHeader2) * IIf(Leveling.LevelIndex = 0, 4, 2)) Then
                     e.HasMorePages = True
-                    iKonten = i
+                    iKonten = i : SisaSubtotal = Last
                     Y = p.Y
                     Page += 1 : Exit Sub
                 End If
                 ' The short rule spans only the subtotal columns, from the Disc column to the
                 ' right margin.
-                Call DrawlineX(p.IW - ColDisc - Me.Spasing, (p.IW + p.X))
+                Call DrawlineX(p.IW + p.X - ColDisc - Me.Spasing, (p.IW + p.X))
                 Y = DrawRight("Jumlah ", fnHeader2, ColQty + (Me.Spasing))
                 Y = DrawRight(":", fnHeader2, ColQty - 5 + g.MeasureString("Rp", fnHeader2).Width) : DrawRight(NoTitik(Qty), fnHeader2)
                 Y = DrawRight("Total ", fnHeader2, ColQty + (Me.Spasing) + GetMeasureDiff("Jumlah ", "Total ", fnHeader2)) : Y = DrawRight(": Rp", fnHeader2, ColQty - 4) : DrawRight(NoTitik(Total), fnHeader2)

@@ -119,6 +119,7 @@ Public Class clsReportKeluar
         ColHarga = ColDisc + g.MeasureString("Rp 99.999.999", fnDetail).Width
         ColModal = ColHarga + g.MeasureString("Rp 9999.999.999", fnDetail).Width
         ColDes = ColModal + g.MeasureString("99.999.999", fnDetail).Width
+        Dim Kepala As Integer = GetHeightString(a.NamaToko, fnJudul) + GetHeightString(a.Keterangan, fnKeterangan) * 3 + GetHeightString("M", fnHeader) + GetHeightString("M", fnDetail)
         Select Case Mode
             Case "Pengelompokan"
                 ' Returns one row per product within each group value. harga_pokok is (sum of
@@ -177,10 +178,10 @@ Loops:
 Check_continue_high:
                 '* Jika Lebih Dari Satu Halaman *'
                 Pages = 1
-                ' Counts how many page heights fit into the total, e.g. with p.IH + p.Y at 1000
-                ' and tinggi at 2350, two subtractions leave 350 and Pages becomes 3.
-                Do Until tinggi < p.IH + p.Y
-                    tinggi -= p.IH + p.Y
+                ' Counts how many pages the total takes; each further page holds p.IH less the
+                ' repeated header.
+                Do Until tinggi <= p.IH
+                    tinggi -= p.IH - Kepala
                     Pages += 1
                 Loop
                 '* End *'
@@ -201,8 +202,8 @@ Check_continue_high:
 
                 '* Jika Lebih Dari Satu Halaman *'
                 Pages = 1
-                Do Until tinggi < p.IH + p.Y
-                    tinggi -= p.IH + p.Y
+                Do Until tinggi <= p.IH
+                    tinggi -= p.IH - Kepala
                     Pages += 1
                 Loop
                 '* End *'
@@ -222,13 +223,14 @@ Check_continue_high:
                     tinggi += GetHeightString(r(Replace(Filter, " ", "_")), fnDetail, ColNo, True, ColDes)
                 Next
                 Pages = 1
-                Do Until tinggi < p.IH + p.Y
-                    tinggi -= p.IH + p.Y
+                Do Until tinggi <= p.IH
+                    tinggi -= p.IH - Kepala
                     Pages += 1
                 Loop
                 AddHandler PrintPage, AddressOf PrintLaporanRingkas
 
         End Select
+        g.Dispose()
     End Sub
 
 #Region "Fungsi"
@@ -282,6 +284,7 @@ Check_continue_high:
                 tinggi += fn.Height
             ElseIf (g.MeasureString(tsr, fn).Width > p.IW - iX - BatasString) And wrap Then
                 Dim ktk As Char
+                tpr = "" : tempstr = ""
                 For Each ktk In tsr
                     If g.MeasureString(tpr, fn).Width > p.IW - iX - BatasString Then tempstr = tempstr & ktk Else tpr = tpr & ktk
                 Next
@@ -363,6 +366,7 @@ Check_continue_high:
                 tinggi += fn.Height
             ElseIf (g.MeasureString(tsr, fn).Width > p.IW - iX - BatasString) And wrap Then
                 Dim ktk As Char
+                tpr = "" : tempstr = ""
                 For Each ktk In tsr
                     If g.MeasureString(tpr, fn).Width > p.IW - iX - BatasString Then tempstr = tempstr & ktk Else tpr = tpr & ktk
                 Next
@@ -397,6 +401,7 @@ Check_continue_high:
                 tinggi += fn.Height
             ElseIf (g.MeasureString(tsr, fn).Width > p.IW - iX - BatasString) And wrap Then
                 Dim ktk As Char
+                tpr = "" : tempstr = ""
                 For Each ktk In tsr
                     If g.MeasureString(tpr, fn).Width > p.IW - iX - BatasString Then tempstr = tempstr & ktk Else tpr = tpr & ktk
                 Next
@@ -706,7 +711,7 @@ Check_continues_page:
                 Page += 1
                 Exit Sub
             Else
-                DrawlineX(p.IW - ColDisc - Spasing, p.IW + p.X)
+                DrawlineX(p.IW + p.X - ColDisc - Spasing, p.IW + p.X)
                 Y = DrawRight("Jumlah ", fnHeader2, ColQty + Spasing)
                 Y = DrawRight(":", fnHeader2, ColQty - 5 + g.MeasureString("Rp", fnHeader2).Width)
                 DrawRight(NoTitik(Qty), fnHeader2)
