@@ -159,22 +159,23 @@ Public Class frmKeluar
             If Op = "SEMUA" Then
                 Op = " like '%%'"
             Else
-                Op = "='" & Op & "'"
+                Op = "='" & Op.Replace("'", "''") & "'"
             End If
 
             If Cst = "SEMUA" Then
                 Cst = " like '%%'"
             Else
-                Cst = "='" & Cst & "'"
+                Cst = "='" & Cst.Replace("'", "''") & "'"
             End If
+            Dim cari As String = tCari.Text.Replace("'", "''")
             ' View 0 searches the invoice number, view 1 the product name or code, and view 2 also
             ' the serial.
             If cFilter.SelectedIndex = 0 Then
-                KEY = "faktur like '%" & tCari.Text & "%' and operator " & Op & " and nama_customer " & Cst
+                KEY = "faktur like '%" & cari & "%' and operator " & Op & " and nama_customer " & Cst
             ElseIf cFilter.SelectedIndex = 1 Then
-                KEY = "(nama_produk like '%" & tCari.Text & "%' or kode_produk like '%" & tCari.Text & "%') and operator " & Op & " and nama_customer " & Cst
+                KEY = "(nama_produk like '%" & cari & "%' or kode_produk like '%" & cari & "%') and operator " & Op & " and nama_customer " & Cst
             Else
-                KEY = "(nama_produk like '%" & tCari.Text & "%' or kode_produk like '%" & tCari.Text & "%' or sn like '%" & tCari.Text & "%') and operator " & Op & " and nama_customer " & Cst
+                KEY = "(nama_produk like '%" & cari & "%' or kode_produk like '%" & cari & "%' or sn like '%" & cari & "%') and operator " & Op & " and nama_customer " & Cst
             End If
 
             dgv.Filter(KEY)
@@ -224,7 +225,7 @@ Public Class frmKeluar
         On Error Resume Next
 
         Dim dt As DataTable
-        Dim total As Integer = 0
+        Dim total As Decimal = 0
 
         If cFilter.SelectedIndex = 0 Then dt = dtRingkas Else dt = dtdetail
 
@@ -247,9 +248,10 @@ Public Class frmKeluar
 
     ''' <summary>
     ''' View 0 deletes the whole invoice, view 1 returns a line item, and view 2 returns the single
-    ''' serial in the current row. In view 2, errors such as having no current row are ignored.
+    ''' serial in the current row. In view 2, errors are shown in a message.
     ''' </summary>
     Private Sub bHapus_Click(sender As Object, e As EventArgs) Handles bHapus.Click
+        If dgv.CurrentRow Is Nothing Then Exit Sub
         If cFilter.SelectedIndex = 0 Then
             HapusTransaksi()
         ElseIf cFilter.SelectedIndex = 1 Then
@@ -258,6 +260,7 @@ Public Class frmKeluar
             Try
                 ReturBarang(dgv.CurrentRow.Cells("sn").Value)
             Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Kesalahan")
             End Try
         End If
     End Sub
@@ -302,7 +305,7 @@ Public Class frmKeluar
                 Do
                     nqty = InputBox("Masukkan Qty/Jumlah yang diretur!", "Retur Keluar " & NAMA, qty)
                     If nqty = "" Then Exit Sub
-                    If Not IsNumeric(nqty) Then
+                    If Not IsNumeric(nqty) OrElse CDbl(nqty) <= 0 Then
                         MsgBox("Harap isi qty dengan benar", MsgBoxStyle.Exclamation, "Kesalahan")
                     ElseIf CDbl(nqty) > CDbl(qty) Then
                         MsgBox("Qty tidak boleh lebih dari qty Keluar!", MsgBoxStyle.Exclamation, "Kesalahan")

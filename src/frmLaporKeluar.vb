@@ -374,18 +374,19 @@ Public Class frmLaporKeluar
         If operater = "SEMUA" Then
             operater = " like '%%'"
         Else
-            operater = "='" & operater & "'"
+            operater = "='" & operater.Replace("'", "''") & "'"
         End If
+        Dim cari As String = tCari.Text.Replace("'", "''")
 
 
         Dim sql As String
 
         If cFilter.SelectedIndex = 0 Then
-            sql = "faktur like '%" & tCari.Text & "%' and operator " & operater
+            sql = "faktur like '%" & cari & "%' and operator " & operater
         ElseIf cFilter.SelectedIndex = 1 Then
-            sql = "(nama_produk like '%" & tCari.Text & "%' or kode_produk like '%" & tCari.Text & "%') and operator " & operater
+            sql = "(nama_produk like '%" & cari & "%' or kode_produk like '%" & cari & "%') and operator " & operater
         Else
-            sql = "(nama_produk like '%" & tCari.Text & "%' or kode_produk like '%" & tCari.Text & "%' or sn like '%" & tCari.Text & "%') and operator " & operater
+            sql = "(nama_produk like '%" & cari & "%' or kode_produk like '%" & cari & "%' or sn like '%" & cari & "%') and operator " & operater
         End If
         dgv.Filter(sql)
         hitung()
@@ -410,7 +411,7 @@ Public Class frmLaporKeluar
             dt = dtdetail
         Else : dt = dtSN
         End If
-        Dim modal, jumlah As Integer
+        Dim modal, jumlah As Decimal
         For Each dv As DataRowView In dt.DefaultView
             jumlah += dv("total")
             modal += dv("modal")

@@ -134,21 +134,22 @@ Public Class frmPenjualan
             If op = "SEMUA" Then
                 op = " like '%%'"
             Else
-                op = "='" + op + "'"
+                op = "='" + op.Replace("'", "''") + "'"
             End If
             If pelanggan = "SEMUA" Then
                 pelanggan = " like '%%'"
             Else
-                pelanggan = "='" + pelanggan + "'"
+                pelanggan = "='" + pelanggan.Replace("'", "''") + "'"
             End If
+            Dim cari As String = tCari.Text.Replace("'", "''")
             If cFilter.SelectedIndex = 0 Then
-                filter = "faktur like '%" & tCari.Text & "%' and operator " + op + " and nama_customer " + pelanggan ' giliran cari faktur
+                filter = "faktur like '%" & cari & "%' and operator " + op + " and nama_customer " + pelanggan ' giliran cari faktur
             ElseIf cFilter.SelectedIndex = 1 Then
                 ' In item mode the text matches either the product name or the product code.
-                filter = "(nama_produk like '%" & tCari.Text & "%' or kode_produk like '%" & tCari.Text & "%') and operator " + op + " and nama_customer " + pelanggan 'giliran cari prroduk
+                filter = "(nama_produk like '%" & cari & "%' or kode_produk like '%" & cari & "%') and operator " + op + " and nama_customer " + pelanggan 'giliran cari prroduk
             Else 'Cari IMEI
                 ' In serial mode the text may also match the serial number itself.
-                filter = "(nama_produk like '%" & tCari.Text & "%' or kode_produk like '%" & tCari.Text & "%' or sn like '%" & tCari.Text & "%') and operator " + op + " and nama_customer " + pelanggan
+                filter = "(nama_produk like '%" & cari & "%' or kode_produk like '%" & cari & "%' or sn like '%" & cari & "%') and operator " + op + " and nama_customer " + pelanggan
             End If
             dgv.Filter(filter)
         Catch ex As Exception
@@ -189,11 +190,11 @@ Public Class frmPenjualan
     Public Sub hitung()
         bHapus.Enabled = Log.Level = "SUPERADMIN"
         ' Under On Error Resume Next a failing statement is skipped and the next one runs. A row
-        ' whose total cannot be added to the Integer tot, such as a null total, is therefore left
+        ' whose total cannot be added to tot, such as a null total, is therefore left
         ' out instead of stopping the loop.
         On Error Resume Next
         Dim data As DataTable
-        Dim tot As Integer = 0
+        Dim tot As Decimal = 0
         If cFilter.SelectedIndex = 0 Then
             data = dtRingkas
         ElseIf cFilter.SelectedIndex = 1 Then
@@ -215,9 +216,10 @@ Public Class frmPenjualan
     ''' <summary>
     ''' The delete button does different work in each mode: invoice mode deletes the whole sale,
     ''' item mode records a quantity return, and serial mode returns the single serial on the
-    ''' current row. Errors in serial mode are swallowed.
+    ''' current row. Errors in serial mode are shown in a message.
     ''' </summary>
     Private Sub bHapus_Click(sender As Object, e As EventArgs) Handles bHapus.Click
+        If dgv.CurrentRow Is Nothing Then Exit Sub
         If cFilter.SelectedIndex = 0 Then
             HapusTransaksi()
         ElseIf cFilter.SelectedIndex = 1 Then
@@ -226,7 +228,7 @@ Public Class frmPenjualan
             Try
                 ReturBarang(dgv.CurrentRow.Cells("sn").Value)
             Catch ex As Exception
-
+                MsgBox(ex.Message, vbExclamation, "Kesalahan")
             End Try
         End If
     End Sub
@@ -283,7 +285,7 @@ InputQty:
             If tqty = "" Then
                 Exit Sub
             End If
-            If Not IsNumeric(tqty) Then
+            If Not IsNumeric(tqty) OrElse CDbl(tqty) <= 0 Then
                 MsgBox("Harap isi qty dengan benar", vbExclamation, "Kesalahan")
                 GoTo InputQty
             Else
