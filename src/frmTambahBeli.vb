@@ -81,12 +81,12 @@ Public Class frmTambahBeli
                 ' Split with limit 2 keeps any further * inside the search part.
                 Dim bagian() As String = Split(UCase(tCari.Text), UCase(Pengali), 2)
                 If bagian.Count = 1 Or IsNumeric(bagian(0)) = False Then
-                    sKr = "nama_produk like '%" & tCari.Text & "%' or kode_produk like '%" & tCari.Text & "%'"
+                    sKr = "nama_produk like '%" & Replace(tCari.Text, "'", "''") & "%' or kode_produk like '%" & Replace(tCari.Text, "'", "''") & "%'"
                 Else
                     If bagian(1) = "" Then
                         sKr = "nama_produk ='" & Chr(160) & "'"
                     Else
-                        sKr = "nama_produk like '%" & bagian(1) & "%' or kode_produk like '%" & bagian(1) & "%'"
+                        sKr = "nama_produk like '%" & Replace(bagian(1), "'", "''") & "%' or kode_produk like '%" & Replace(bagian(1), "'", "''") & "%'"
                     End If
                 End If
             End If
@@ -304,15 +304,15 @@ Public Class frmTambahBeli
                         If tCari.SelectionLength = 0 Then
                             tCari.AppendText(e.KeyChar)
                         Else
-                            tCari.Text = Replace(tCari.Text, tCari.SelectedText, e.KeyChar)
+                            tCari.SelectedText = e.KeyChar
                         End If
                     End If
                 End If
             End If
-            ' When focus was outside tCari, the branch above has already appended this character,
-            ' so Left(..., Len - 1) takes it off again before all text is selected.
+            ' When focus was outside tCari and cSupplier, the branch above has already appended this
+            ' character, so Left(..., Len - 1) takes it off again before all text is selected.
             If Asc(e.KeyChar) = 1 Then
-                If tCari.Focused = False Then
+                If tCari.Focused = False And cSupplier.Focused = False Then
                     tCari.Focus()
                     tCari.Text = Microsoft.VisualBasic.Left(tCari.Text, Len(tCari.Text) - 1)
                     tCari.SelectAll()
@@ -344,8 +344,9 @@ Public Class frmTambahBeli
                             With DGV.CurrentRow
                                 ' An exact code match while several rows are listed means the code
                                 ' is shared, so the user must choose among them.
-                                If UCase(.Cells("kode_produk").Value) = UCase(c) Then
-                                    MsgBox("Terdapat " & DGV.Rows.Count & " produk dengan kode barang ini. Silahkan pilih yang sesuai!", vbExclamation, "Duplikasi Kode Barang")
+                                Dim jumlah As Integer = DGV.DataSource.Select("kode_produk='" & Replace(c, "'", "''") & "'").Length
+                                If UCase(.Cells("kode_produk").Value) = UCase(c) And jumlah > 1 Then
+                                    MsgBox("Terdapat " & jumlah & " produk dengan kode barang ini. Silahkan pilih yang sesuai!", vbExclamation, "Duplikasi Kode Barang")
                                     c = DGV.CurrentRow.Cells("kode_produk").Value
                                     ' Appending Chr(160) raises TextChanged and runs FilterData
                                     ' first; the code filter on the next line then replaces that
@@ -353,7 +354,7 @@ Public Class frmTambahBeli
                                     ' code on the next Enter, so that press falls through to
                                     ' Pilih.
                                     tCari.Text &= Chr(160)
-                                    DGV.Filter("kode_produk='" & c & "'")
+                                    DGV.Filter("kode_produk='" & Replace(c, "'", "''") & "'")
                                     ' Made visible again because FilterData may have hidden DGV
                                     ' just before.
                                     DGV.Visible = True

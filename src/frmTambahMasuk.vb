@@ -71,14 +71,14 @@ Public Class frmTambahMasuk
                 ' No separator, or a non-numeric part before it (x*abc), means the whole typed
                 ' text is the search term.
                 If Kata.Count = 1 Or Not IsNumeric(Kata(0)) Then
-                    Filter = "nama_produk like '%" & tCari.Text & "%' or kode_produk like '%" & tCari.Text & "%'"
+                    Filter = "nama_produk like '%" & Replace(tCari.Text, "'", "''") & "%' or kode_produk like '%" & Replace(tCari.Text, "'", "''") & "%'"
                 Else
                     ' A quantity with nothing after the separator, such as 5*, is treated like an
                     ' empty search.
                     If Kata(1) = "" Then
                         Filter = "nama_produk ='" & Chr(160) & "'"
                     Else
-                        Filter = "nama_produk like '%" & (Kata(1)) & "%' or kode_produk like '%" & (Kata(1)) & "%'"
+                        Filter = "nama_produk like '%" & Replace(Kata(1), "'", "''") & "%' or kode_produk like '%" & Replace(Kata(1), "'", "''") & "%'"
                     End If
                 End If
             End If
@@ -298,9 +298,7 @@ Public Class frmTambahMasuk
                         If tCari.SelectionLength = 0 Then
                             tCari.AppendText(e.KeyChar)
                         Else
-                            ' Replace swaps every occurrence of the selected text, not only the
-                            ' selected span.
-                            tCari.Text = Replace(tCari.Text, tCari.SelectedText, e.KeyChar)
+tCari.SelectedText = e.KeyChar
                         End If
                     End If
                 End If
@@ -309,7 +307,7 @@ Public Class frmTambahMasuk
             ' Ctrl+A arrives as character 1; the forwarding above has already appended it, so it
             ' is trimmed off again before the whole search text is selected.
             If Asc(e.KeyChar) = 1 Then
-                If Not tCari.Focused Then
+                If Not tCari.Focused And Not cSupplier.Focused Then
                     tCari.Focus()
                     tCari.Text = Strings.Left(tCari.Text, Len(tCari.Text) - 1)
                     tCari.SelectAll()
@@ -345,15 +343,16 @@ Public Class frmTambahMasuk
                             ' A duplicate is assumed when several rows match and the highlighted
                             ' one carries exactly the typed code; the user must then choose among
                             ' the rows with that code.
-                            If UCase(DGV.CurrentRow.Cells("kode_produk").Value) = UCase(kode) Then ' jika kode barang duplikat
-                                MsgBox("Terdapat " & DGV.Rows.Count & " produk dengan kode barang ini. Silahkan pilih yang sesuai!", MsgBoxStyle.Exclamation, "Duplikasi Kode Barang")
+                            Dim jumlah As Integer = DGV.DataSource.Select("kode_produk='" & Replace(kode, "'", "''") & "'").Length
+                            If UCase(DGV.CurrentRow.Cells("kode_produk").Value) = UCase(kode) And jumlah > 1 Then ' jika kode barang duplikat
+                                MsgBox("Terdapat " & jumlah & " produk dengan kode barang ini. Silahkan pilih yang sesuai!", MsgBoxStyle.Exclamation, "Duplikasi Kode Barang")
                                 kode = DGV.CurrentRow.Cells("kode_produk").Value
                                 ' Changing the text refilters through TextChanged first, so the
                                 ' exact-code filter on the next line must come after it or it
                                 ' would be overwritten; the appended Chr(160) also keeps a
                                 ' repeated Enter from matching the code again.
                                 tCari.Text &= Chr(160)
-                                DGV.Filter("kode_produk='" & kode & "'")
+                                DGV.Filter("kode_produk='" & Replace(kode, "'", "''") & "'")
                                 DGV.Visible = True
                                 e.Handled = True
                                 Exit Sub
