@@ -93,9 +93,7 @@ Public Class frmJualPulsa
                         If tBeli.SelectionLength = 0 Then
                             tBeli.AppendText(e.KeyChar)
                         Else
-                            ' Replace swaps every occurrence of the selected text, so selecting
-                            ' "5" in "505" and typing 7 gives "707".
-                            tBeli.Text = Replace(tBeli.Text, tBeli.SelectedText, e.KeyChar)
+                            tBeli.SelectedText = e.KeyChar
                         End If
                     End If
                 End If
