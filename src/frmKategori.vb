@@ -105,7 +105,7 @@ Public Class frmKategori
     End Sub
 
     Private Sub TCari_TextChanged(sender As System.Object, e As System.EventArgs) Handles tCari.TextChanged
-        dgv.Filter("kategori like '%" & sender.text & "%'")
+        dgv.Filter("kategori like '%" & Replace(sender.text, "'", "''") & "%'")
     End Sub
 
     Private Sub dgv_RowStateChanged(sender As Object, e As System.Windows.Forms.DataGridViewRowStateChangedEventArgs) Handles dgv.RowStateChanged

@@ -113,7 +113,7 @@ Public Class frmVendor
 
     Private Sub TCari_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tCari.TextChanged
         ' Runs on every keystroke and puts the raw text inside the LIKE pattern.
-        dgv.Filter("vendor like '%" & sender.text & "%'")
+        dgv.Filter("vendor like '%" & Replace(sender.text, "'", "''") & "%'")
     End Sub
 
     ''' <summary>
