@@ -171,12 +171,12 @@ Public Class frmEditProduk
             q = .Update("tbProduk")
             'PROSES SERIAL NUMBER
             q &= "Delete from tbsnproduk where id_produk='" & xidSql & "';"
-            ' With serial numbers on, one row is written per grid row, using the grid's first
-            ' column.
-            If cSN.Checked And DGVSN.Rows.Count > 0 Then
+            ' With serial numbers on, one row is written per serial in dt, shown by the grid or
+            ' hidden by its search filter.
+            If cSN.Checked And dt.Select().Length > 0 Then
                 'apabila dengan SN
-                For i As Integer = 0 To DGVSN.Rows.Count - 1
-                    q &= "insert into tbsnproduk values('" & MySqlHelper.EscapeString(Convert.ToString(DGVSN.Item(0, i).Value)) & "','" & xidSql & "') on duplicate key update sn=sn;"
+                For Each r As DataRow In dt.Select()
+                    q &= "insert into tbsnproduk values('" & MySqlHelper.EscapeString(Convert.ToString(r(0))) & "','" & xidSql & "') on duplicate key update sn=sn;"
                 Next
             Else
                 'apabila tanpa SN
@@ -281,12 +281,12 @@ Public Class frmEditProduk
                 q &= SetMutasi(xfaktur, xid, "masuk", stok)
 
                 'catat sn produk yang ditambahkan
-                For i As Integer = 0 To DGVSN.Rows.Count - 1
-                    ' A serial number in the grid that was not in the load-time snapshot is
+                For Each r As DataRow In dt.Select()
+                    ' A serial number in the list that was not in the load-time snapshot is
                     ' recorded as arriving under this invoice.
-                    If dt2.Select("sn='" & Convert.ToString(DGVSN(0, i).Value).Replace("'", "''") & "'").Length = 0 Then
+                    If dt2.Select("sn='" & Convert.ToString(r(0)).Replace("'", "''") & "'").Length = 0 Then
                         .Add()
-                        .items("sn", DGVSN(0, i).Value, False)
+                        .items("sn", r(0), False)
                         .items("id_produk", xid, False)
                         .items("faktur", xfaktur, False)
                         q &= .Update("tbsnmasuk")
