@@ -673,6 +673,9 @@ Public Class MasterTests
         Assert.True(Masuk())
         Dim nama = Unik("HP CSV")
         Dim id = TambahProduk(nama, "HP", "NO VENDOR", 2, 1000, 2000)
+        ' A backslash in the name comes back as it was.
+        Baca("update tbproduk set nama_produk=concat(nama_produk,'\\') where id_produk='" & id & "'")
+        nama &= "\"
         Dim file = IO.Path.Combine(IO.Path.GetTempPath, "produk-" & Guid.NewGuid.ToString("N") & ".csv")
         Jalan(Sub()
                   NamaFile.Enqueue(file)

@@ -254,6 +254,8 @@ Public Class ReportTests
                       Assert.Equal({"129.000", "95.000", "34.000", "Total Transaksi : 4/4"}, {.tTotal.Text, .tHPP.Text, .tLaba.Text, .lInfo.Text})
                       .tCari.Text = faktur
                       Assert.Equal({"27.000", "20.000", "Total Transaksi : 1/4"}, {.tTotal.Text, .tHPP.Text, .lInfo.Text})
+                      .tCari.Text = "T7'"
+                      Assert.Equal("Total Transaksi : 0/4", .lInfo.Text)
                       .tCari.Text = ""
                       PilihOperator(.cOperator, "t7kasir")
                       Assert.Equal({"24.000", "20.000", "4.000", "Total Transaksi : 1/4"}, {.tTotal.Text, .tHPP.Text, .tLaba.Text, .lInfo.Text})

@@ -218,8 +218,21 @@ Public Class SalesTests
         Assert.Equal(3, Pesan.Count)
         Assert.Contains("Tidak ada transaksi", Pesan(0))
         Assert.Contains("Kurang : 3", Pesan(1))
-        Dim ft = Bayar(180000)
+        ' A digit typed over the selected one replaces that digit only.
+        Jalan(Sub()
+                  Forms.frmTambahJual.bSimpan.PerformClick()
+                  With Forms.frmBayarJual
+                      .tBayar.Text = 100000
+                      .bBatal.Select()
+                      .tBayar.Select(1, 1)
+                      GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Forms.frmBayarJual, {New KeyPressEventArgs("8"c)})
+                      Assert.Equal("180.000", .tBayar.Text)
+                      .bSimpan.PerformClick()
+                  End With
+              End Sub)
         TutupKasir()
+        Dim ft As String = Nilai("select faktur from tbpenjualan order by faktur desc limit 1")
+        Assert.Equal(180000, CInt(Nilai("select bayar from tbpenjualan where faktur='" & ft & "'")))
         Assert.Equal(-1, CInt(Nilai("select stok from tbproduk where id_produk='" & id & "'")))
     End Sub
 
@@ -249,8 +262,12 @@ Public Class SalesTests
                       Assert.True(Forms.frmEditPilihJual.cLevel.Enabled)
                       Forms.frmEditPilihJual.cLevel.SelectedIndex = 1
                       Assert.Equal("9.000", Forms.frmEditPilihJual.tJual.Text)
+                      ' 1.100 off the one unit added is 100 a unit over the merged 11.
+                      Forms.frmEditPilihJual.tDiskon.Text = 1100
                       Forms.frmEditPilihJual.bSimpan.PerformClick()
                       Assert.Equal(11, .dtList.Rows(0)("qty"))
+                      Assert.Equal(100, .dtList.Rows(0)("disc_(rp)"))
+                      Assert.Equal(97900, .dtList.Rows(0)("subtotal"))
                   End With
               End Sub)
         Dim ft = Bayar(108000)
@@ -351,7 +368,8 @@ Public Class SalesTests
     <Fact>
     Sub ReceiptPrintsOnRollAndA4PresetsAndReprintsTheLast()
         Dim nama = Unik("MOUSE ")
-        Dim id = Produk(nama, 20000, 32500, 5)
+        Dim id = Produk(nama, 20000, 32500, 5), pad = Unik("PAD ")
+        Dim idPad = Produk(pad, 3000, 5000, 5)
         PilihPreset("Default")
         BukaKasir()
         Dim mulai = Now
@@ -359,8 +377,14 @@ Public Class SalesTests
         ' In the trial the shop has no name yet (the licence holds empty strings).
         Jalan(Sub()
                   Ketik("2*K" & id)
+                  ' A second line of 2: one by code, one found by name with 2.000 off, which is
+                  ' 1.000 off each.
+                  Ketik("K" & idPad)
+                  Ketik(pad)
+                  Forms.frmEditPilihJual.tDiskon.Text = 2000
+                  Forms.frmEditPilihJual.bSimpan.PerformClick()
                   Forms.frmTambahJual.bCetak.PerformClick()
-                  Forms.frmBayarJual.tBayar.Text = 70000
+                  Forms.frmBayarJual.tBayar.Text = 78000
                   Forms.frmBayarJual.bSimpan.PerformClick()
               End Sub)
         Assert.Equal({"Berhasil disimpan"}, Pesan)
@@ -369,7 +393,9 @@ Public Class SalesTests
         Dim roll = Cetakan(mulai, nama)
         Assert.Contains(ft, roll)
         Assert.Matches("32.500\s+x\s+2", roll)
-        Assert.Matches("Total\s+:\s+65.000", roll)
+        Assert.Matches("Subtotal\s+:\s+75.000", roll)
+        Assert.Matches("Potongan\s+:\s+2.000", roll)
+        Assert.Matches("Total\s+:\s+73.000", roll)
         Assert.Matches("Kembalian\s+:\s+5.000", roll)
         Assert.Contains("Terima kasih atas kunjungan Anda", roll)
         Dim toko As String = Lisensi.NamaUsaha
@@ -385,6 +411,7 @@ Public Class SalesTests
             Assert.Contains("Faktur Penjualan", a4)
             Assert.Contains("TOKO UJI SELULER", a4)
             Assert.Contains("Rp 32.500", a4)
+            Assert.Matches("Potongan\s+:\s+Rp\s+2.000", a4)
         Finally
             Lisensi.NamaUsaha = toko
             PilihPreset("Default")
@@ -490,8 +517,8 @@ Public Class SalesTests
                       For Each r As DataGridViewRow In .dgv.Rows
                           If r.Cells("faktur").Value = ft And r.Cells("id_produk").Value = id Then .dgv.CurrentCell = r.Cells(1)
                       Next
-                      ' One left to return: 2 is refused and asked again, then cancelled.
-                      Isian("2", "")
+                      ' One left to return: 2 and -1 are refused and asked again, then cancelled.
+                      Isian("2", "-1", "")
                       .bHapus.PerformClick()
                       ' The serial from the serial view: the earphones returned don't count against it.
                       .cFilter.SelectedIndex = 2
@@ -503,10 +530,11 @@ Public Class SalesTests
                       .cFilter.SelectedIndex = 0
                   End With
               End Sub)
-        Assert.Equal(3, Pesan.Count)
+        Assert.Equal(4, Pesan.Count)
         Assert.Contains("Kembali Rp 90.000", Pesan(0))
         Assert.Contains("Qty tidak boleh lebih", Pesan(1))
-        Assert.Contains("Kembali Rp 1.000.000", Pesan(2))
+        Assert.Contains("Harap isi qty dengan benar", Pesan(2))
+        Assert.Contains("Kembali Rp 1.000.000", Pesan(3))
         Assert.Equal(5, CInt(Nilai("select stok from tbproduk where id_produk='" & id & "'")))
         Assert.Equal(1, CInt(Nilai("select stok from tbproduk where id_produk='" & hp & "'")))
         Assert.Equal(1L, Nilai("select count(*) from tbsnproduk where sn='" & sn & "' and id_produk='" & hp & "'"))

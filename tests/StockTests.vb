@@ -205,12 +205,13 @@ Public Class StockTests
                   Ketik(f, "3*K" & kabel)
                   Assert.Equal({"3", "30.000"}, {Forms.frmEditPilihBeli.tQty.Text, Forms.frmEditPilihBeli.tTotal.Text})
                   Forms.frmEditPilihBeli.bSimpan.PerformClick()
-                  Ketik(f, "BRG" & hp)
+                  ' Picked twice, one serial each time: the line of 2 keeps both.
                   For Each s In {sn1, sn2}
+                      Ketik(f, "BRG" & hp)
                       Forms.frmEditPilihBeli.tSN.Text = s
                       Forms.frmEditPilihBeli.bSN.PerformClick()
+                      Forms.frmEditPilihBeli.bSimpan.PerformClick()
                   Next
-                  Forms.frmEditPilihBeli.bSimpan.PerformClick()
                   Forms.frmTambahBeli.bCetak.PerformClick()
                   Forms.frmBayarBeli.tBayar.Text = 2000000
                   Forms.frmBayarBeli.bSimpan.PerformClick()
@@ -413,18 +414,23 @@ Public Class StockTests
         Halaman("mnBeli")
         For Each tabel In {"tbpembelian", "tbmasuk"}
             Dim faktur = Unik("F"), sn1 = Unik("SN"), id = Masukan(tabel, faktur, sn1)
-            Jalan(Sub()
-                      If tabel = "tbpembelian" Then
-                          Forms.frmPembelian.bRefresh.PerformClick()
-                          Klik(Forms.frmPembelian.tCari, Forms.frmPembelian.dgv, faktur, "faktur")
-                          Forms.frmPembelian.bHapus.PerformClick()
-                      Else
-                          Forms.frmTransaksi.mnMasuk.PerformClick()
-                          Forms.frmMasuk.bRefresh.PerformClick()
-                          Klik(Forms.frmMasuk.tCari, Forms.frmMasuk.dgv, faktur, "faktur")
-                          Forms.frmMasuk.bHapus.PerformClick()
-                      End If
-                  End Sub)
+            ' A plain unit's '-' placeholder goes with its own invoice only.
+            Dim f2 = Unik("F"), id2 = Masukan(tabel, f2, "-"), lain = Produk(100, 2, "-", "-")
+            For Each f In {faktur, f2}
+                Jalan(Sub()
+                          If tabel = "tbpembelian" Then
+                              Forms.frmPembelian.bRefresh.PerformClick()
+                              Klik(Forms.frmPembelian.tCari, Forms.frmPembelian.dgv, f, "faktur")
+                              Forms.frmPembelian.bHapus.PerformClick()
+                          Else
+                              Forms.frmTransaksi.mnMasuk.PerformClick()
+                              Forms.frmMasuk.bRefresh.PerformClick()
+                              Klik(Forms.frmMasuk.tCari, Forms.frmMasuk.dgv, f, "faktur")
+                              Forms.frmMasuk.bHapus.PerformClick()
+                          End If
+                      End Sub)
+            Next
+            Assert.Equal({0L, 2L}, {Nilai("select count(*) from tbsnproduk where id_produk='" & id2 & "'"), Nilai("select count(*) from tbsnproduk where id_produk='" & lain & "'")})
             Assert.Equal(0, Nilai("select count(*) from " & tabel & " where faktur='" & faktur & "'"))
             Assert.Equal(0, Stok(id))
             Assert.Equal(0, Nilai("select count(*) from tbsnproduk where sn='" & sn1 & "'"))
