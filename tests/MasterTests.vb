@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports System.Reflection
 
 ''' <summary>
-''' Master data (issue 5) as a user meets it under Master: products, customers, suppliers,
+''' Master data as a user meets it under Master: products, customers, suppliers,
 ''' categories, vendors, phone credit and its denominations, the product settings, the stock
 ''' movement and monitor views, and the CSV export and import of products.
 ''' </summary>
