@@ -72,7 +72,7 @@ Public Class frmAdmin
 
     Private Sub tcari_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles tcari.TextChanged
         Try
-            db.ActiveTable.DefaultView.RowFilter = "username like '%" & FilterText(CStr(sender.text)) & "%'"
+            db.ActiveTable.DefaultView.RowFilter = "username like '%" & FilterText(sender.text) & "%'"
         Catch ex As Exception
         End Try
     End Sub
