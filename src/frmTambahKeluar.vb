@@ -467,7 +467,7 @@ selesai:
                         If tCari.SelectionLength = 0 Then
                             tCari.AppendText(e.KeyChar)
                         Else
-tCari.SelectedText = e.KeyChar
+                            tCari.SelectedText = e.KeyChar
                         End If
 
                     End If

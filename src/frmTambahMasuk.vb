@@ -298,7 +298,7 @@ Public Class frmTambahMasuk
                         If tCari.SelectionLength = 0 Then
                             tCari.AppendText(e.KeyChar)
                         Else
-tCari.SelectedText = e.KeyChar
+                            tCari.SelectedText = e.KeyChar
                         End If
                     End If
                 End If
