@@ -69,7 +69,6 @@ Public Class frmLaporJual
             dgv.Columns("id_produk").Visible = False
             dgv.Columns("modal").Visible = False
             bHapus.Text = "[DEL] Retur"
-            bHapus.Enabled = True
             dgv.Columns("total").HeaderCell.Style.Alignment = DataGridViewContentAlignment.MiddleRight
             With dgv.Columns("total").DefaultCellStyle
                 .Format = "#,##0"
