@@ -277,7 +277,7 @@ Public Class clsSetting
         Property CurrentPreset() As String
             Get
                 If CekPreset(sCurrentPreset) = False Then
-                    CurrentPreset = Parent.dbSetting.GetDatatable("select preset from " & Table)(0)("preset")
+                    Me.CurrentPreset = Parent.dbSetting.GetDatatable("select preset from " & Table)(0)("preset")
                 End If
                 Return sCurrentPreset
             End Get

@@ -450,6 +450,15 @@ Public Class SalesTests
             Jalan(Sub() tombol().PerformClick())
             Assert.Contains("tes print", Cetakan(mulai, "tes print"))
         Next
+        ' The active preset deleted from under it: the first remaining one becomes the active one.
+        Jalan(Sub()
+                  Setting.PrinterStruk.CurrentPreset = preset
+                  Setting.PrinterStruk.deletePreset(preset)
+                  Dim pertama = Baca("select preset from " & IdAplikasi & "_dbsetting.tbprinterstruk").Rows(0)(0)
+                  Assert.Equal(pertama, Setting.PrinterStruk.CurrentPreset)
+                  Assert.Equal(pertama, Baca("select preset from " & IdAplikasi & "_dbsetting.tbprinter where printer='tbprinterstruk'").Rows(0)(0))
+                  Setting.PrinterStruk.CurrentPreset = "Default"
+              End Sub)
     End Sub
 
     <Fact>
