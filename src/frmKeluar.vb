@@ -227,7 +227,13 @@ Public Class frmKeluar
         Dim dt As DataTable
         Dim total As Decimal = 0
 
-        If cFilter.SelectedIndex = 0 Then dt = dtRingkas Else dt = dtdetail
+        If cFilter.SelectedIndex = 0 Then
+            dt = dtRingkas
+        ElseIf cFilter.SelectedIndex = 1 Then
+            dt = dtdetail
+        Else
+            dt = dtSN
+        End If
 
         For Each row As DataRowView In dt.DefaultView
             total += row("total")

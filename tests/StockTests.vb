@@ -468,6 +468,7 @@ Public Class StockTests
                       .bHapus.PerformClick()
                       .cFilter.SelectedIndex = 2
                       Baris(.tCari, .dgv, sn1, "sn")
+                      Assert.Equal("Total Keluar : 150.000", .lTotal.Text)
                       Isian("1")
                       .bHapus.PerformClick()
                       .cFilter.SelectedIndex = 0
