@@ -238,7 +238,7 @@ x1:
                     r = Table.Rows(i)
                     ' The group value's text takes the place of the product name when heights are
                     ' estimated.
-                    _height += GetHeightString(r(Replace(Filter, " ", "_")), fnDetail, ColNo, True, ColDes)
+                    _height += GetHeightString(IIf(IsDBNull(r(Replace(Filter, " ", "_"))), "LAIN-LAIN", r(Replace(Filter, " ", "_"))), fnDetail, ColNo, True, ColDes)
                 Next
                 Pages = 1
                 While _height > p.IH
@@ -829,7 +829,7 @@ x1:
         Y += 2
         For i As Integer = iKonten To Table.Rows.Count - 1
             r = Table.Rows(i)
-            If p.IH + p.Y < (Y + GetHeightString(r(Replace(Filter, " ", "_")), fnDetail, ColNo + 20, True, ColDes)) Then
+            If p.IH + p.Y < (Y + GetHeightString(IIf(IsDBNull(r(Replace(Filter, " ", "_"))), "LAIN-LAIN", r(Replace(Filter, " ", "_"))), fnDetail, ColNo + 20, True, ColDes)) Then
                 e.HasMorePages = True
                 iKonten = i
                 Y = p.Y
@@ -844,7 +844,7 @@ x1:
             ' DataRow lookup by name ignores case here, so "QTY" finds the qty column.
             Y = DrawRight(r("QTY"), fnDetail, ColQty)
             Y = DrawRight(NoRp(r("total1")), fnDetail)
-            DrawLeft(UCase(r(Replace(Filter, " ", "_"))), fnDetail, ColNo, True, ColDes)
+            DrawLeft(UCase(IIf(IsDBNull(r(Replace(Filter, " ", "_"))), "LAIN-LAIN", r(Replace(Filter, " ", "_")))), fnDetail, ColNo, True, ColDes)
             Y += 2
             Total2 += r("total1")
             Potongan2 += r("potongan")
@@ -876,8 +876,8 @@ x1:
 
     ''' <summary>
     ''' Writes the name, price, quantity and total of every Table row as an HTML table, which
-    ''' spreadsheet programs can open as an .xls file. The text is appended, so repeated exports add
-    ''' more tables to the same file.
+    ''' spreadsheet programs can open as an .xls file. Each export replaces the file, so it holds
+    ''' this report alone.
     ''' </summary>
     Sub EksporToExcel()
         Dim s As String = "<table>"
@@ -892,7 +892,7 @@ x1:
         Next
         s += "</table>"
         Try
-            My.Computer.FileSystem.WriteAllText("C:\Test.xls", s, True)
+            My.Computer.FileSystem.WriteAllText("C:\Test.xls", s, False)
         Catch ex As Exception
 
         End Try

@@ -220,7 +220,7 @@ Check_continue_high:
                     r = Table.Rows(i)
                     ' Each row's height is the height of its wrapped group value, which is the row
                     ' label in this layout.
-                    tinggi += GetHeightString(r(Replace(Filter, " ", "_")), fnDetail, ColNo, True, ColDes)
+                    tinggi += GetHeightString(IIf(IsDBNull(r(Replace(Filter, " ", "_"))), "LAIN-LAIN", r(Replace(Filter, " ", "_"))), fnDetail, ColNo, True, ColDes)
                 Next
                 Pages = 1
                 Do Until tinggi <= p.IH
@@ -780,7 +780,7 @@ Check_continue_page:
         Dim i As Integer
         For i = iKonten To Table.Rows.Count - 1
             r = Table.Rows(i)
-            If p.IH + p.Y < Y + GetHeightString(r(Replace(Filter, " ", "_")), fnDetail, ColNo + 20, True, ColDes) Then
+            If p.IH + p.Y < Y + GetHeightString(IIf(IsDBNull(r(Replace(Filter, " ", "_"))), "LAIN-LAIN", r(Replace(Filter, " ", "_"))), fnDetail, ColNo + 20, True, ColDes) Then
                 e.HasMorePages = True
                 iKonten = i
                 Y = p.Y
@@ -795,7 +795,7 @@ Check_continue_page:
             ' Looking up a DataRow column by name ignores case, so "QTY" reads the qty column.
             Y = DrawRight(r("QTY"), fnDetail, ColQty)
             Y = DrawRight(NoRp(r("total1")), fnDetail)
-            DrawLeft(UCase(r(Replace(Filter, " ", "_"))), fnDetail, ColNo, True, ColDes)
+            DrawLeft(UCase(IIf(IsDBNull(r(Replace(Filter, " ", "_"))), "LAIN-LAIN", r(Replace(Filter, " ", "_")))), fnDetail, ColNo, True, ColDes)
             Y += 2
             '/////////hitung subservis, subtotal, subqty///////
             Total2 += r("total1")
@@ -847,8 +847,7 @@ Check_continue_page:
             Buffer &= "</tr>"
         Next
         Buffer &= "</table>"
-        ' The True argument appends, so each export adds another table to the end of the same
-        ' file.
-        My.Computer.FileSystem.WriteAllText("C:\Test.xls", Buffer, True)
+        ' False replaces the file, so it holds this report alone.
+        My.Computer.FileSystem.WriteAllText("C:\Test.xls", Buffer, False)
     End Sub
 End Class

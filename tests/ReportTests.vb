@@ -386,6 +386,8 @@ Public Class ReportTests
                          d.bRefresh.PerformClick()
                          teks = Cetak(Pratinjau(d.pPreview), "LaporanPenjualan(Penggabungan)Tanggal:01Maret2001-05Maret2001")
                          Assert.Contains("Jumlah:0Total:Rp0Modal:Rp0Laba:Rp0", teks)
+                         ' Each preview's export replaces the last one's: this range has no rows.
+                         Assert.Equal("<table></table>", My.Computer.FileSystem.ReadAllText("C:\Test.xls"))
                      End Sub)
     End Sub
 
@@ -415,6 +417,7 @@ Public Class ReportTests
                          ' Words laid out one by one keep their spaces.
                          Assert.Contains("Laporan Stok Keluar", Dicetak)
                          Assert.Contains("CHARGER T7", Dicetak)
+                         Assert.Single(System.Text.RegularExpressions.Regex.Matches(My.Computer.FileSystem.ReadAllText("C:\Test.xls"), "<table>"))
                      End Sub)
     End Sub
 
