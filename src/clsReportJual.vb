@@ -829,7 +829,8 @@ x1:
         Y += 2
         For i As Integer = iKonten To Table.Rows.Count - 1
             r = Table.Rows(i)
-            If p.IH + p.Y < (Y + GetHeightString(IIf(IsDBNull(r(Replace(Filter, " ", "_"))), "LAIN-LAIN", r(Replace(Filter, " ", "_"))), fnDetail, ColNo + 20, True, ColDes)) Then
+            Dim Kelompok As String = IIf(IsDBNull(r(Replace(Filter, " ", "_"))), "LAIN-LAIN", r(Replace(Filter, " ", "_")))
+            If p.IH + p.Y < (Y + GetHeightString(Kelompok, fnDetail, ColNo + 20, True, ColDes)) Then
                 e.HasMorePages = True
                 iKonten = i
                 Y = p.Y
@@ -844,7 +845,7 @@ x1:
             ' DataRow lookup by name ignores case here, so "QTY" finds the qty column.
             Y = DrawRight(r("QTY"), fnDetail, ColQty)
             Y = DrawRight(NoRp(r("total1")), fnDetail)
-            DrawLeft(UCase(IIf(IsDBNull(r(Replace(Filter, " ", "_"))), "LAIN-LAIN", r(Replace(Filter, " ", "_")))), fnDetail, ColNo, True, ColDes)
+            DrawLeft(UCase(Kelompok), fnDetail, ColNo, True, ColDes)
             Y += 2
             Total2 += r("total1")
             Potongan2 += r("potongan")

@@ -780,7 +780,8 @@ Check_continue_page:
         Dim i As Integer
         For i = iKonten To Table.Rows.Count - 1
             r = Table.Rows(i)
-            If p.IH + p.Y < Y + GetHeightString(IIf(IsDBNull(r(Replace(Filter, " ", "_"))), "LAIN-LAIN", r(Replace(Filter, " ", "_"))), fnDetail, ColNo + 20, True, ColDes) Then
+            Dim Kelompok As String = IIf(IsDBNull(r(Replace(Filter, " ", "_"))), "LAIN-LAIN", r(Replace(Filter, " ", "_")))
+            If p.IH + p.Y < Y + GetHeightString(Kelompok, fnDetail, ColNo + 20, True, ColDes) Then
                 e.HasMorePages = True
                 iKonten = i
                 Y = p.Y
@@ -795,7 +796,7 @@ Check_continue_page:
             ' Looking up a DataRow column by name ignores case, so "QTY" reads the qty column.
             Y = DrawRight(r("QTY"), fnDetail, ColQty)
             Y = DrawRight(NoRp(r("total1")), fnDetail)
-            DrawLeft(UCase(IIf(IsDBNull(r(Replace(Filter, " ", "_"))), "LAIN-LAIN", r(Replace(Filter, " ", "_")))), fnDetail, ColNo, True, ColDes)
+            DrawLeft(UCase(Kelompok), fnDetail, ColNo, True, ColDes)
             Y += 2
             '/////////hitung subservis, subtotal, subqty///////
             Total2 += r("total1")
